@@ -1,0 +1,57 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip_Main As System.Windows.Forms.MenuStrip
+    Friend WithEvents DateiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage_System As System.Windows.Forms.TabPage
+    Friend WithEvents Gbx_Holzquerschnitt As System.Windows.Forms.GroupBox
+    Friend WithEvents Gbx_Innenauflager As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioBtn_System_BalkenNichtAbgespriesst As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioBtn_System_BalkenAbgespriesst As System.Windows.Forms.RadioButton
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Tbx_System_Innenlager2 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox_System_Innenlager2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Tbx_System_Innenlager1 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox_System_Innenlager1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Gbx_Traegergeometrie As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Tbx_System_Schalungswichte As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Tbx_System_Schalungsdicke As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_System_Schalungswichte As System.Windows.Forms.Label
+    Friend WithEvents Lbl_System_Schalungsdicke As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Tbx_System_Achsabstand As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Tbx_System_Stuetzweite As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_System_Achsabstand As System.Windows.Forms.Label
+    Friend WithEvents Lbl_System_Stuetzweite As System.Windows.Forms.Label
+    Friend WithEvents Lbl_PicBox_SystemQuerschnitt As System.Windows.Forms.Label
+    Friend WithEvents PicBox_SystemQuerschnitt As System.Windows.Forms.PictureBox
+    Friend WithEvents Lbl_PicBox_System As System.Windows.Forms.Label
+    Friend WithEvents PicBox_System As System.Windows.Forms.PictureBox
+    Friend WithEvents TabPage_Belastung As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Verbinderanordnung As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Tragfaehigkeit As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Gebrauchstauglichkeit As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Stahlbeton As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Ausgabe As System.Windows.Forms.TabPage
+    Friend WithEvents RadioBtn_System_Rechteckquerschnitt As System.Windows.Forms.RadioButton
+    Friend WithEvents Lbl_System_Festigkeitsklasse As System.Windows.Forms.Label
+    Friend WithEvents Cbx_System_Festigkeitsklasse As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_System_Materialnorm As System.Windows.Forms.Label
+    Friend WithEvents Cbx_System_Materialnorm As System.Windows.Forms.ComboBox
+    Friend WithEvents RadioBtn_System_Dippelbaum As System.Windows.Forms.RadioButton
+    Friend WithEvents Tbx_System_Radius As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_System_Radius As System.Windows.Forms.Label
+    Friend WithEvents Tbx_System_Balkenhoehe As System.Windows.Forms.TextBox
+    Friend WithEvents Tbx_System_Balkenbreite As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_System_Balkenhoehe As System.Windows.Forms.Label
+    Friend WithEvents Lbl_System_Balkenbreite As System.Windows.Forms.Label
+    Friend WithEvents Gbx_Betonquerschnitt As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_System_DippelRadiusEinheit As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+End Class

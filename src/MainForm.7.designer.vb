@@ -1,0 +1,51 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Gbx_Durchbiegungsbeschraenkung As System.Windows.Forms.GroupBox
+    Friend WithEvents Tbx_System_Plattendicke As System.Windows.Forms.TextBox
+    Friend WithEvents Cbx_System_FestigkeitsklasseBeton As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_System_Pattendicke As System.Windows.Forms.Label
+    Friend WithEvents Lbl_System_FestigkeitsklasseBeton As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicBox_System_Dippelbaum As System.Windows.Forms.PictureBox
+    Friend WithEvents PicBox_System_DippelbaumNummer As System.Windows.Forms.PictureBox
+    Friend WithEvents DateiToolStripMenuItem_Datei As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem_new As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem_open As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Optionen As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Hilfe As ToolStripMenuItem
+    Friend WithEvents MenuItem_save As ToolStripMenuItem
+    Friend WithEvents MenuItem_quit As ToolStripMenuItem
+    Friend WithEvents DataGridView_Belastung As DataGridView
+    Friend WithEvents PicBox_Belastung As PictureBox
+    Friend WithEvents btn_Belastung_ZeileLoeschen As Button
+    Friend WithEvents Lbl_System_Nkl As Label
+    Friend WithEvents Cbx_System_Nkl As ComboBox
+    Friend WithEvents TabPage_Brandschutz As TabPage
+    Friend WithEvents TabPage_Schallschutz As TabPage
+    Friend WithEvents Gbx_Verbinderandordung_Querrichtung As GroupBox
+    Friend WithEvents RadioButton_Verbinder_Brandschutzverteilung As RadioButton
+    Friend WithEvents RadioButton_Verbinder_Gleichverteilung As RadioButton
+    Friend WithEvents Cbx_Verbinder_Reihenanzahl As ComboBox
+    Friend WithEvents Lbl_Verbinder_Reihenanzahl As Label
+    Friend WithEvents PictureBox_Verbinder_Queschnitt As PictureBox
+    Friend WithEvents Gbx_Verbinder_Auflager As GroupBox
+    Friend WithEvents CheckBox_Verbinder_AuflagerLinks90 As CheckBox
+    Friend WithEvents CheckBox_Verbinder_AuflagerRechts90 As CheckBox
+    Friend WithEvents Lbl_Verbinder_aktuelleAnzahl As Label
+    Friend WithEvents Lbl_Verbinder_BeschriftungaktuelleAnzahl As Label
+    Friend WithEvents Btn_Verbinder_Symmetrie As Button
+    Friend WithEvents Cbx_Verbinder_Verbindertyp As ComboBox
+    Friend WithEvents Lbl_Verbinder_Verbindertyp As Label
+    Friend WithEvents Lbl_Bemessungsnorm_Label As Label
+    Friend WithEvents GroupBox_Tragfaehigkeit_Auswahl_zeit As GroupBox
+    Friend WithEvents Lbl_Tragfaehigkeit_AuswahlLFK As Label
+    Friend WithEvents RadioButton_Tragfaehigkeit_too As RadioButton
+    Friend WithEvents RadioButton_Tragfaehigkeit_t0 As RadioButton
+    Friend WithEvents GroupBox_Tragfaehigkeit_Auslastung As GroupBox
+    Friend WithEvents NumUp10 As NumericUpDown
+    Friend WithEvents NumUp09 As NumericUpDown
+    Friend WithEvents NumUp08 As NumericUpDown
+End Class
