@@ -176,7 +176,7 @@ Public Class HbvTraeger
                     sammelln(0) = Me.InnenLager1.LagerPosition
                     sammelln(1) = Me.InnenLager2.LagerPosition
                     sammelln(2) = Me.Stuetzweite - zwei
-                    eindeutig = Feldmaximum(sammelln)
+                    eindeutig = Feldoperationen.Feldmaximum(sammelln)
                 End If
             End If
 
@@ -672,13 +672,13 @@ Public Class HbvTraeger
     'Feldweiser Maximalwert der Ausnutzung der Holzschubfuge
     Public ReadOnly Property MaxEtaSchraubenumrissHolz_t0 As Double
         Get
-            Return Feldmaximum(_EtaSU_t0)
+            Return Feldoperationen.Feldmaximum(_EtaSU_t0)
         End Get
     End Property
 
     Public ReadOnly Property MaxEtaSchraubenumrissHolz_too As Double
         Get
-            Return Feldmaximum(_EtaSU_too)
+            Return Feldoperationen.Feldmaximum(_EtaSU_too)
         End Get
     End Property
 
@@ -688,13 +688,13 @@ Public Class HbvTraeger
 
     Public ReadOnly Property MaxEtaSchraubenumrissBeton_t0 As Double
         Get
-            Return Feldmaximum(_EtaSUB_t0)
+            Return Feldoperationen.Feldmaximum(_EtaSUB_t0)
         End Get
     End Property
 
     Public ReadOnly Property MaxEtaSchraubenumrissBeton_too As Double
         Get
-            Return Feldmaximum(_EtaSUB_too)
+            Return Feldoperationen.Feldmaximum(_EtaSUB_too)
         End Get
     End Property
 
@@ -758,7 +758,7 @@ Public Class HbvTraeger
                 sammlerw(i) = sammler(i) + sammlerperm(i)
             Next
 
-            Return Feldmaximum(sammlerw)
+            Return Feldoperationen.Feldmaximum(sammlerw)
         End Get
     End Property
 

@@ -16,8 +16,8 @@ Public Class LastfallSchnittgroessen
         Dim _innenlager1 As New Innenlager
         Dim _innenlager2 As New Innenlager
         '############## Beginn Bugfix 17.06.2014 berechnung des Lastfalls 1 (Annahme nie kriechen oder schwinden)
-        Dim Fa_t0 As Double = hbv.BetonPlatte(Enums.Zeitpunkt.t0)
-        Dim Fa_too As Double = hbv.BetonPlatte(Enums.Zeitpunkt.too)
+        Dim Fa_t0 As Double = hbv.BetonPlatte.E_Modul(Enums.Zeitpunkt.t0)
+        Dim Fa_too As Double = hbv.BetonPlatte.E_Modul(Enums.Zeitpunkt.too)
         '############### Ende Bugfix
 
         'Innenlage1 nach _innenlager1 kopieren
@@ -43,7 +43,7 @@ Public Class LastfallSchnittgroessen
                 '############## Beginn Bugfix 17.06.2014 berechnung des Lastfalls 1 (Annahme nie kriechen oder schwinden)
 
 
-                hbv.BetonPlatte(Enums.Zeitpunkt.t0) = 0.0000001
+                hbv.BetonPlatte.E_Modul(Enums.Zeitpunkt.t0) = 0.0000001
 
 
                 schnittgroessen_t0_lf1 = New Statik.Verbundtraegerschnittgroessen(hbv, Lf, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Tragfaehigkeit)
@@ -51,7 +51,7 @@ Public Class LastfallSchnittgroessen
 
                 ' The real slab value must be back before the four runs below, so that their too
                 ' minus t0 difference is the composite long-term change.
-                hbv.BetonPlatte(Enums.Zeitpunkt.t0) = Fa_t0
+                hbv.BetonPlatte.E_Modul(Enums.Zeitpunkt.t0) = Fa_t0
 
                 schnittgroessen_t0_lf = New Statik.Verbundtraegerschnittgroessen(hbv, Lf, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Tragfaehigkeit)
                 schnittgroessen_t0_gzt_gk = New Statik.Verbundtraegerschnittgroessen(hbv, Lf, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Gebrauchstauglichkeit)
@@ -117,7 +117,7 @@ Public Class LastfallSchnittgroessen
             Lf.CharakteristischeAuflagerkraefte = schnittgroessen_t0_lf.Auflagerkraefte
         Next
         '############## Beginn Bugfix 17.06.2014 wieder den ursprünglichen Wert setzen
-        hbv.BetonPlatte(Enums.Zeitpunkt.t0) = Fa_t0
+        hbv.BetonPlatte.E_Modul(Enums.Zeitpunkt.t0) = Fa_t0
 
 
         'Innelager Existiert Boolean wieder auf den ursprünglichen Wert setzen

@@ -54,12 +54,12 @@ Partial Public Class MainForm
             ' Start values are the uncracked gross stiffnesses, b·h³/12·E and b·h·E. For example,
             ' b = 1000 and h = 120 give b·h³/12 = 1.44e8 before E is applied.
             effIyT0(i) = Me.HbvTraeger.BetonPlatte.EffPlattenbreite *
-                        (Me.HbvTraeger.BetonPlatte.Plattendicke ^ 3) / 12 * Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.t0)
-            effAT0(i) = Me.HbvTraeger.BetonPlatte.EffPlattenbreite * Me.HbvTraeger.BetonPlatte.Plattendicke * Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.t0)
+                        (Me.HbvTraeger.BetonPlatte.Plattendicke ^ 3) / 12 * Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.t0)
+            effAT0(i) = Me.HbvTraeger.BetonPlatte.EffPlattenbreite * Me.HbvTraeger.BetonPlatte.Plattendicke * Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.t0)
 
             effIy_too(i) = Me.HbvTraeger.BetonPlatte.EffPlattenbreite *
-            (Me.HbvTraeger.BetonPlatte.Plattendicke ^ 3) / 12 * Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.too)
-            effA_too(i) = Me.HbvTraeger.BetonPlatte.EffPlattenbreite * Me.HbvTraeger.BetonPlatte.Plattendicke * Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.too)
+            (Me.HbvTraeger.BetonPlatte.Plattendicke ^ 3) / 12 * Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.too)
+            effA_too(i) = Me.HbvTraeger.BetonPlatte.EffPlattenbreite * Me.HbvTraeger.BetonPlatte.Plattendicke * Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.too)
 
             'effekitve Steifigkeiten berechnen
             Me.HbvTraeger.BetonPlatte.effIy_t0(i) = Me.HbvTraeger.BetonPlatte.EffPlattenbreite *
@@ -83,10 +83,10 @@ Loop_StartIteration:
 
         For i = 0 To 200
 
-            nx_t0 = Me.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton.Schnittgroessen_t0.Item(i).Normalkraft_Beton
-            nx_too = Me.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton.Schnittgroessen_too.Item(i).Normalkraft_Beton
-            my_t0 = Me.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton.Schnittgroessen_t0.Item(i).Moment_Beton
-            my_too = Me.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton.Schnittgroessen_too.Item(i).Moment_Beton
+            nx_t0 = Me.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton.Schnittgroessen_t0(i).Normalkraft_Beton
+            nx_too = Me.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton.Schnittgroessen_too(i).Normalkraft_Beton
+            my_t0 = Me.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton.Schnittgroessen_t0(i).Moment_Beton
+            my_too = Me.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton.Schnittgroessen_too(i).Moment_Beton
 
             ' This is half the slab thickness minus the support reinforcement value at this point.
             ' For example, h = 120 and 30 give 30.
@@ -94,11 +94,11 @@ Loop_StartIteration:
 
             ' The tensile strength is taken as 0.7·fctm. Mode 1 results become bending stiffness
             ' and mode 2 results become axial stiffness.
-            beta_t0(i) = Get_Steifigkeit(Me.HbvTraeger.BetonPlatte.EffPlattenbreite, Me.HbvTraeger.BetonPlatte.Plattendicke, BSt_zso, Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.t0), 0.7 * Me.HbvTraeger.BetonPlatte.fctm, Me.HbvTraeger.BetonPlatte.VorhStuetzBew(i), my_t0, nx_t0, 1, Me.HbvTraeger.BetonPlatte.fcd)
-            beta_y_t0(i) = Get_Steifigkeit(Me.HbvTraeger.BetonPlatte.EffPlattenbreite, Me.HbvTraeger.BetonPlatte.Plattendicke, BSt_zso, Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.t0), 0.7 * Me.HbvTraeger.BetonPlatte.fctm, Me.HbvTraeger.BetonPlatte.VorhStuetzBew(i), my_t0, nx_t0, 2, Me.HbvTraeger.BetonPlatte.fcd)
+            beta_t0(i) = Get_Steifigkeit(Me.HbvTraeger.BetonPlatte.EffPlattenbreite, Me.HbvTraeger.BetonPlatte.Plattendicke, BSt_zso, Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.t0), 0.7 * Me.HbvTraeger.BetonPlatte.fctm, Me.HbvTraeger.BetonPlatte.VorhStuetzBew(i), my_t0, nx_t0, 1, Me.HbvTraeger.BetonPlatte.fcd)
+            beta_y_t0(i) = Get_Steifigkeit(Me.HbvTraeger.BetonPlatte.EffPlattenbreite, Me.HbvTraeger.BetonPlatte.Plattendicke, BSt_zso, Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.t0), 0.7 * Me.HbvTraeger.BetonPlatte.fctm, Me.HbvTraeger.BetonPlatte.VorhStuetzBew(i), my_t0, nx_t0, 2, Me.HbvTraeger.BetonPlatte.fcd)
 
-            beta_too(i) = Get_Steifigkeit(Me.HbvTraeger.BetonPlatte.EffPlattenbreite, Me.HbvTraeger.BetonPlatte.Plattendicke, BSt_zso, Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.too), 0.7 * Me.HbvTraeger.BetonPlatte.fctm, Me.HbvTraeger.BetonPlatte.VorhStuetzBew(i), my_too, nx_too, 1, Me.HbvTraeger.BetonPlatte.fcd)
-            beta_y_too(i) = Get_Steifigkeit(Me.HbvTraeger.BetonPlatte.EffPlattenbreite, Me.HbvTraeger.BetonPlatte.Plattendicke, BSt_zso, Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.too), 0.7 * Me.HbvTraeger.BetonPlatte.fctm, Me.HbvTraeger.BetonPlatte.VorhStuetzBew(i), my_too, nx_too, 2, Me.HbvTraeger.BetonPlatte.fcd)
+            beta_too(i) = Get_Steifigkeit(Me.HbvTraeger.BetonPlatte.EffPlattenbreite, Me.HbvTraeger.BetonPlatte.Plattendicke, BSt_zso, Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.too), 0.7 * Me.HbvTraeger.BetonPlatte.fctm, Me.HbvTraeger.BetonPlatte.VorhStuetzBew(i), my_too, nx_too, 1, Me.HbvTraeger.BetonPlatte.fcd)
+            beta_y_too(i) = Get_Steifigkeit(Me.HbvTraeger.BetonPlatte.EffPlattenbreite, Me.HbvTraeger.BetonPlatte.Plattendicke, BSt_zso, Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.too), 0.7 * Me.HbvTraeger.BetonPlatte.fctm, Me.HbvTraeger.BetonPlatte.VorhStuetzBew(i), my_too, nx_too, 2, Me.HbvTraeger.BetonPlatte.fcd)
 
             ' A zero result at any point aborts the run. The flag stays False, so the button can
             ' be pressed again.
@@ -126,11 +126,11 @@ Loop_StartIteration:
             Me.HbvTraeger.BetonPlatte.DehnSteifigkeit_too(i) = (beta_y_too(i) + 7 * effA_too(i)) / 8
 
             'Steifigkeitsverhältnis mit Berücksichtigung der annähernden Wirkung des Schwindens und Kriechens
-            Me.HbvTraeger.BetonPlatte.effIy_t0(i) = Me.HbvTraeger.BetonPlatte.BiegeSteifigkeit_t0(i) / Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.t0)
-            Me.HbvTraeger.BetonPlatte.effIy_too(i) = Me.HbvTraeger.BetonPlatte.BiegeSteifigkeit_too(i) / Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.too)
+            Me.HbvTraeger.BetonPlatte.effIy_t0(i) = Me.HbvTraeger.BetonPlatte.BiegeSteifigkeit_t0(i) / Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.t0)
+            Me.HbvTraeger.BetonPlatte.effIy_too(i) = Me.HbvTraeger.BetonPlatte.BiegeSteifigkeit_too(i) / Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.too)
 
-            Me.HbvTraeger.BetonPlatte.effA_t0(i) = Me.HbvTraeger.BetonPlatte.DehnSteifigkeit_t0(i) / Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.t0)
-            Me.HbvTraeger.BetonPlatte.effA_too(i) = Me.HbvTraeger.BetonPlatte.DehnSteifigkeit_too(i) / Me.HbvTraeger.BetonPlatte.Emod(Enums.Zeitpunkt.too)
+            Me.HbvTraeger.BetonPlatte.effA_t0(i) = Me.HbvTraeger.BetonPlatte.DehnSteifigkeit_t0(i) / Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.t0)
+            Me.HbvTraeger.BetonPlatte.effA_too(i) = Me.HbvTraeger.BetonPlatte.DehnSteifigkeit_too(i) / Me.HbvTraeger.BetonPlatte.E_Modul(Enums.Zeitpunkt.too)
 
         Next
 

@@ -5,16 +5,6 @@ Partial Public Class MainForm
 
 #Region " Globale Variable "
 
-    ''' <summary>
-    ''' Width in pixels of the print copies. At the 300 dpi set on them this is 6 inches (1800 /
-    ''' 300).
-    ''' </summary>
-    Public Const Seitenbreite As Integer = 1800
-    ''' <summary>
-    ''' Width in pixels of the plot copy of the connector layout. At 300 dpi this is 15 inches (4500
-    ''' / 300).
-    ''' </summary>
-    Public Const Plotbreite As Integer = 4500
 
 
     ' Grafiken für Ausdruck, feinere Auflösung, enger an Ausdruck angepaßt

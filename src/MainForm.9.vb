@@ -1,7 +1,7 @@
 Imports HbvTools.BradaVan
 Imports System.Math
 Imports DevExpress.XtraPrinting
-Imports HbvTools.BradaVan.Enums
+Imports BradaVan.Hbv.Enums
 Imports HbvTools.BradaVan.Basics
 
 
@@ -113,7 +113,7 @@ Partial Public Class MainForm
                 NBet(i) = SigmaHolz_MomentKombi(i).Normalkraft_Beton
                 ' Effective bending stiffness is the slab's effective moment of inertia at each
                 ' point times the concrete's mean modulus at t0, so it can vary along the span.
-                effEIy(i) = Me.HbvTraeger.BetonPlatte.effIy_t0(i) * Me.HbvTraeger.BetonPlatte.Emittelwert(Zeitpunkt.t0)
+                effEIy(i) = Me.HbvTraeger.BetonPlatte.effIy_t0(i) * Me.HbvTraeger.BetonPlatte.E_Modul(Zeitpunkt.t0)
             Next
 
             Me.CurveNormBet.Curve = NBet
@@ -143,7 +143,7 @@ Partial Public Class MainForm
                 NBet(i) = SigmaHolz_MomentKombi(i).Normalkraft_Beton
                 ' The long-term curve uses the long-term inertia and modulus, so the stiffness
                 ' curve changes with the selected time point.
-                effEIy(i) = Me.HbvTraeger.BetonPlatte.effIy_too(i) * Me.HbvTraeger.BetonPlatte.Emittelwert(Zeitpunkt.too)
+                effEIy(i) = Me.HbvTraeger.BetonPlatte.effIy_too(i) * Me.HbvTraeger.BetonPlatte.E_Modul(Zeitpunkt.too)
             Next
 
             Me.CurveNormBet.Curve = NBet

@@ -196,13 +196,13 @@ Public Class Sigmabox
             ' thirds of the height, with a sixth left above and below. Example: height 152 and
             ' total depth 0.32 give 101.3 / 0.32 = 316.7. The total depth must be positive.
             Mass = (((bmp.Height * 2) / 3) / (traegerSystem.BetonPlatte.Plattendicke + traegerSystem.Schalungsdicke + traegerSystem.Holzbalken.Balkenhoehe))
-            g.FillRectangle(Brush_4, X1, Y1, bmp.Width * 1 / 8, Mass * traegerSystem.BetonPlatte.Plattendicke)
-            g.DrawRectangle(Pens, X1, Y1, bmp.Width * 1 / 8, Mass * traegerSystem.BetonPlatte.Plattendicke)
+            g.FillRectangle(Brush_4, X1, Y1, CSng(bmp.Width * 1 / 8), CSng(Mass * traegerSystem.BetonPlatte.Plattendicke))
+            g.DrawRectangle(Pens, X1, Y1, CSng(bmp.Width * 1 / 8), CSng(Mass * traegerSystem.BetonPlatte.Plattendicke))
             ' Skips the formwork thickness, so the formwork shows as an empty gap between slab and
             ' beam.
             Y1 += CInt(Mass * (traegerSystem.BetonPlatte.Plattendicke + traegerSystem.Schalungsdicke))
-            g.FillRectangle(Brush_5, X1, Y1, bmp.Width * 1 / 8, Mass * traegerSystem.Holzbalken.Balkenhoehe)
-            g.DrawRectangle(Pens, X1, Y1, bmp.Width * 1 / 8, Mass * traegerSystem.Holzbalken.Balkenhoehe)
+            g.FillRectangle(Brush_5, X1, Y1, CSng(bmp.Width * 1 / 8), CSng(Mass * traegerSystem.Holzbalken.Balkenhoehe))
+            g.DrawRectangle(Pens, X1, Y1, CSng(bmp.Width * 1 / 8), CSng(Mass * traegerSystem.Holzbalken.Balkenhoehe))
             'SchwerLinie
             Penma.DashStyle = Drawing2D.DashStyle.DashDot
             X1 = bmp.Width * 1 / 10
@@ -360,11 +360,11 @@ Public Class Sigmabox
         X1 = TargetPicSize.Width * 1 / 10
         Y1 = TargetPicSize.Height * 1 / 6
         Mass = (((TargetPicSize.Height * 2) / 3) / (traegerSystem.BetonPlatte.Plattendicke + traegerSystem.Schalungsdicke + traegerSystem.Holzbalken.Balkenhoehe))
-        g.FillRectangle(Brush_4, X1, Y1, TargetPicSize.Width * 1 / 8, Mass * traegerSystem.BetonPlatte.Plattendicke)
-        g.DrawRectangle(Pens, X1, Y1, TargetPicSize.Width * 1 / 8, Mass * traegerSystem.BetonPlatte.Plattendicke)
+        g.FillRectangle(Brush_4, X1, Y1, CSng(TargetPicSize.Width * 1 / 8), CSng(Mass * traegerSystem.BetonPlatte.Plattendicke))
+        g.DrawRectangle(Pens, X1, Y1, CSng(TargetPicSize.Width * 1 / 8), CSng(Mass * traegerSystem.BetonPlatte.Plattendicke))
         Y1 += CInt(Mass * (traegerSystem.BetonPlatte.Plattendicke + traegerSystem.Schalungsdicke))
-        g.FillRectangle(Brush_5, X1, Y1, TargetPicSize.Width * 1 / 8, Mass * traegerSystem.Holzbalken.Balkenhoehe)
-        g.DrawRectangle(Pens, X1, Y1, TargetPicSize.Width * 1 / 8, Mass * traegerSystem.Holzbalken.Balkenhoehe)
+        g.FillRectangle(Brush_5, X1, Y1, CSng(TargetPicSize.Width * 1 / 8), CSng(Mass * traegerSystem.Holzbalken.Balkenhoehe))
+        g.DrawRectangle(Pens, X1, Y1, CSng(TargetPicSize.Width * 1 / 8), CSng(Mass * traegerSystem.Holzbalken.Balkenhoehe))
         'SchwerLinie
         Penma.DashStyle = Drawing2D.DashStyle.DashDot
         X1 = TargetPicSize.Width * 1 / 10

@@ -76,15 +76,15 @@ Public Class LoadsDraw
         '***************************************************************************************************************
 
         '***Beton
-        grafik.DrawRectangle(PenBlack, QuerschnittsStart.X, QuerschnittsStart.Y, (zeichenFaktor * HBV.Stuetzweite), (zeichenFaktor * HBV.BetonPlatte.Plattendicke))
+        grafik.DrawRectangle(PenBlack, QuerschnittsStart.X, QuerschnittsStart.Y, CSng((zeichenFaktor * HBV.Stuetzweite)), CSng((zeichenFaktor * HBV.BetonPlatte.Plattendicke)))
         ' Filling 1 px inside keeps the outline drawn just before it visible.
-        grafik.FillRectangle(BrushBeton2, QuerschnittsStart.X + 1, QuerschnittsStart.Y + 1, (zeichenFaktor * HBV.Stuetzweite) - 1, (zeichenFaktor * HBV.BetonPlatte.Plattendicke) - 1)
+        grafik.FillRectangle(BrushBeton2, QuerschnittsStart.X + 1, QuerschnittsStart.Y + 1, CSng((zeichenFaktor * HBV.Stuetzweite) - 1), CSng((zeichenFaktor * HBV.BetonPlatte.Plattendicke) - 1))
 
         '***BLataufbau (Balken)
-        grafik.DrawRectangle(PenBlack, QuerschnittsStart.X, QuerschnittsStart.Y + zeichenFaktor * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke), (zeichenFaktor * HBV.Stuetzweite), (zeichenFaktor * HBV.Holzbalken.Balkenhoehe))
+        grafik.DrawRectangle(PenBlack, QuerschnittsStart.X, CSng(QuerschnittsStart.Y + zeichenFaktor * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke)), CSng((zeichenFaktor * HBV.Stuetzweite)), CSng((zeichenFaktor * HBV.Holzbalken.Balkenhoehe)))
         ' The beam begins Plattendicke + Schalungsdicke below the top, so the formwork shows as an
         ' unpainted band between slab and beam.
-        grafik.FillRectangle(BrushBalken, QuerschnittsStart.X + 1, QuerschnittsStart.Y + zeichenFaktor * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke) + 1, (zeichenFaktor * HBV.Stuetzweite) - 1, (zeichenFaktor * HBV.Holzbalken.Balkenhoehe) - 1)
+        grafik.FillRectangle(BrushBalken, QuerschnittsStart.X + 1, CSng(QuerschnittsStart.Y + zeichenFaktor * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke) + 1), CSng((zeichenFaktor * HBV.Stuetzweite) - 1), CSng((zeichenFaktor * HBV.Holzbalken.Balkenhoehe) - 1))
 
 
         Dim posX As Integer = QuerschnittsStart.X

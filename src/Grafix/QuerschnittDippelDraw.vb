@@ -71,7 +71,7 @@ Public Class QuerschnittDippelDraw
 
         ' The whole strip, slab plus log height, is filled grey first, so the gaps between the
         ' logs read as concrete.
-        grafik.DrawRectangle(PenBlack, posX, posY, zeichenFaktor * (1000), zeichenFaktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))
+        grafik.DrawRectangle(PenBlack, posX, posY, CSng(zeichenFaktor * (1000)), CSng(zeichenFaktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)))
         grafik.FillRectangle(BrushBeton2, posX + 1, posY + 1, CInt(zeichenFaktor * (1000)) - 1, CInt(zeichenFaktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)) - 1)
 
         'MASZLINIEN

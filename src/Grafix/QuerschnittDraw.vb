@@ -71,7 +71,7 @@ Public Class QuerschnittDraw
         '----------------------------------------------------------------------------------------
 
         'Beton
-        grafik.DrawRectangle(PenBlack, posX, posY, zeichenFaktor * (HBV.BetonPlatte.EffPlattenbreite), zeichenFaktor * (HBV.BetonPlatte.Plattendicke))
+        grafik.DrawRectangle(PenBlack, posX, posY, CSng(zeichenFaktor * (HBV.BetonPlatte.EffPlattenbreite)), CSng(zeichenFaktor * (HBV.BetonPlatte.Plattendicke)))
         ' Filling 1 px inside the outline keeps the black border drawn just before it visible.
         grafik.FillRectangle(BrushBeton2, posX + 1, posY + 1, CInt(zeichenFaktor * (HBV.BetonPlatte.EffPlattenbreite)) - 1, CInt(zeichenFaktor * (HBV.BetonPlatte.Plattendicke)) - 1)
 
@@ -81,7 +81,7 @@ Public Class QuerschnittDraw
 
         'Holzbalken-Querschnitt
         'Schalung
-        grafik.DrawRectangle(PenBlack, posX, posY + CInt(zeichenFaktor * HBV.BetonPlatte.Plattendicke), zeichenFaktor * (HBV.BetonPlatte.EffPlattenbreite), zeichenFaktor * (HBV.Schalungsdicke))
+        grafik.DrawRectangle(PenBlack, posX, CSng(posY + CInt(zeichenFaktor * HBV.BetonPlatte.Plattendicke)), CSng(zeichenFaktor * (HBV.BetonPlatte.EffPlattenbreite)), CSng(zeichenFaktor * (HBV.Schalungsdicke)))
         grafik.FillRectangle(BrushSchalung, posX + 1, posY + 1 + CInt(zeichenFaktor * HBV.BetonPlatte.Plattendicke), CInt(zeichenFaktor * (HBV.BetonPlatte.EffPlattenbreite)) - 1, CInt(zeichenFaktor * (HBV.Schalungsdicke)) - 1)
 
         'Holzbalken 
@@ -92,7 +92,7 @@ Public Class QuerschnittDraw
         ' A zero formwork thickness gets no dimension line.
         If HBV.Schalungsdicke <> 0 Then MaszLinie.show(grafik, schr1, posX, posY - zeichenFaktor * HBV.Schalungsdicke, posX, posY, HBV.Schalungsdicke.ToString, MaszLinie.Place.Links, 30, Color.Black)
 
-        grafik.DrawRectangle(PenBlack, posX, posY, zeichenFaktor * (HBV.Holzbalken.Balkenbreite), zeichenFaktor * (HBV.Holzbalken.Balkenhoehe))
+        grafik.DrawRectangle(PenBlack, posX, posY, CSng(zeichenFaktor * (HBV.Holzbalken.Balkenbreite)), CSng(zeichenFaktor * (HBV.Holzbalken.Balkenhoehe)))
         grafik.FillRectangle(BrushBalken, posX + 1, posY + 1, CInt(zeichenFaktor * (HBV.Holzbalken.Balkenbreite)) - 1, CInt(zeichenFaktor * (HBV.Holzbalken.Balkenhoehe)) - 1)
         MaszLinie.show(grafik, schr1, posX, posY + zeichenFaktor * HBV.Holzbalken.Balkenhoehe, posX + zeichenFaktor * HBV.Holzbalken.Balkenbreite, posY + zeichenFaktor * HBV.Holzbalken.Balkenhoehe, HBV.Holzbalken.Balkenbreite.ToString, MaszLinie.Place.Unten, 5, Color.Black)
 

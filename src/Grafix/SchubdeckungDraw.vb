@@ -130,7 +130,7 @@ Public Class SchubdeckungDraw
         ' Size holds integers, so the scaled dimensions are rounded to whole pixels here.
         totalsize.Width = (scale * Hbv.Stuetzweite)
         totalsize.Height = (scale * Hbv.Holzbalken.Balkenhoehe)
-        .DrawLine(MasslinienPen, Zeichenpunkt.X - 5, Zeichenpunkt.Y, Zeichenpunkt.X + scale * Hbv.Stuetzweite + 5, Zeichenpunkt.Y)
+        .DrawLine(MasslinienPen, Zeichenpunkt.X - 5, Zeichenpunkt.Y, CSng(Zeichenpunkt.X + scale * Hbv.Stuetzweite + 5), Zeichenpunkt.Y)
 
         'Erst die Balken
         Dim StuetzenKoord As New Point

@@ -86,7 +86,7 @@ Public Class StahlbetonDraw
         'Zeichnet Längsstäbe
         Dim i_Nagel As Integer
         For i_Nagel = 0 To AnzPlattenStaebe_laengs
-            gs.FillEllipse(CustomBrush, Length_Start, Strich_Pos, Massstab_Gesamt * Hbv.BetonPlatte.Stabdurchmesser_laengs, Massstab_Gesamt * Hbv.BetonPlatte.Stabdurchmesser_laengs)
+            gs.FillEllipse(CustomBrush, Length_Start, Strich_Pos, CSng(Massstab_Gesamt * Hbv.BetonPlatte.Stabdurchmesser_laengs), CSng(Massstab_Gesamt * Hbv.BetonPlatte.Stabdurchmesser_laengs))
             Length_Start = Length_Start + CSng(Massstab_Gesamt * Hbv.BetonPlatte.Stababstand_laengs)
         Next
 

@@ -31,7 +31,7 @@ Public Class StbQuerschnittDraw
 
         'sChrift für maszlinien
 
-        Dim MaszLinie1 As New HBV.Grafix.MaszLinie
+        Dim MaszLinie1 As New MaszLinie
 
         ' A zero Stuetzweite is written back into the model as 1.
         If HBV.Stuetzweite = 0 Then HBV.Stuetzweite = 1
@@ -52,13 +52,13 @@ Public Class StbQuerschnittDraw
         x = Rand.X
         y = Rand.Y
 
-        g.DrawRectangle(penRahmenWeiss, x, y, faktor * HBV.BetonPlatte.EffPlattenbreite, faktor * HBV.BetonPlatte.Plattendicke)
+        g.DrawRectangle(penRahmenWeiss, x, y, CSng(faktor * HBV.BetonPlatte.EffPlattenbreite), CSng(faktor * HBV.BetonPlatte.Plattendicke))
         ' Inset by 1 px so the outline stays visible.
         g.FillRectangle(brMuldenblech, x + 1, y + 1, CInt(faktor * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(faktor * HBV.BetonPlatte.Plattendicke) - 1)
 
         MaszLinie.show(g, ban, x + faktor * HBV.BetonPlatte.EffPlattenbreite, y, x + faktor * HBV.BetonPlatte.EffPlattenbreite, y + faktor * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString, MaszLinie.Place.Rechts, 10, Color.Black)
         ' The formwork band sits directly under the slab, at full effective width.
-        g.DrawRectangle(penRahmenWeiss, x, y + CInt(faktor * HBV.BetonPlatte.Plattendicke), faktor * HBV.BetonPlatte.EffPlattenbreite, faktor * HBV.Schalungsdicke)
+        g.DrawRectangle(penRahmenWeiss, x, CSng(y + CInt(faktor * HBV.BetonPlatte.Plattendicke)), CSng(faktor * HBV.BetonPlatte.EffPlattenbreite), CSng(faktor * HBV.Schalungsdicke))
         g.FillRectangle(brSchalung, x + 1, y + 1 + CInt(faktor * HBV.BetonPlatte.Plattendicke), CInt(faktor * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(faktor * HBV.Schalungsdicke) - 1)
 
         ' Centres the beam under the slab.
@@ -66,7 +66,7 @@ Public Class StbQuerschnittDraw
         y = y + CInt(faktor * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke))
         ' Skips the formwork dimension when there is no formwork.
         If Not HBV.Schalungsdicke = 0 Then MaszLinie.show(g, ban, x, y - faktor * HBV.Schalungsdicke, x, y, HBV.Schalungsdicke.ToString, MaszLinie.Place.Links, 30, Color.Black)
-        g.DrawRectangle(penRahmenWeiss, x, y, faktor * HBV.Holzbalken.Balkenbreite, faktor * (HBV.Holzbalken.Balkenhoehe))
+        g.DrawRectangle(penRahmenWeiss, x, y, CSng(faktor * HBV.Holzbalken.Balkenbreite), CSng(faktor * (HBV.Holzbalken.Balkenhoehe)))
         g.FillRectangle(brHolz, x + 1, y + 1, CInt(faktor * HBV.Holzbalken.Balkenbreite) - 1, CInt(faktor * (HBV.Holzbalken.Balkenhoehe)) - 1)
 
     End Sub

@@ -160,8 +160,8 @@ Public Class VB_VerteilungDraw
         VerbinderArray_LiNa.VerbinderNummer = 1
         ' The first connector sits this far from the left support: 80 units, or 180 for
         ' SOLLAVO_VB_165. In symmetric mode it is also the minimum clear distance to midspan.
-        Select Case Hbv.Schubfuge.Verbindertyp
-            Case Enums.Verbindertyp.SchraubenTyp
+        Select Case Hbv.Schubfuge.Verbindertyp.SchraubenTyp
+            Case Enums.Verbindertyp.SOLLAVO_VB_100
                 Mittellinie_Dicke = 80
             Case Enums.Verbindertyp.SOLLAVO_VB_165
                 Mittellinie_Dicke = 180
@@ -293,8 +293,8 @@ Public Class VB_VerteilungDraw
         ' Schrauben 165
         Dim SOLLAVOVerbinder As SOLLAVOVerbinderDraw
 
-        Select Case Hbv.Schubfuge.Verbindertyp
-            Case Enums.Verbindertyp.SchraubenTyp
+        Select Case Hbv.Schubfuge.Verbindertyp.SchraubenTyp
+            Case Enums.Verbindertyp.SOLLAVO_VB_100
                 SOLLAVOVerbinder = New SOLLAVOVerbinderDraw_VB100
             Case Enums.Verbindertyp.SOLLAVO_VB_165
                 SOLLAVOVerbinder = New SOLLAVOVerbinderDraw_VB165

@@ -118,7 +118,7 @@ Namespace Grafix
 
                 ' A screw type gets the VB100 drawing; every other type falls back to VB165.
                 Select Case HBV.Schubfuge.Verbindertyp.SchraubenTyp
-                    Case Enums.Verbindertyp.SchraubenTyp
+                    Case Enums.Verbindertyp.SOLLAVO_VB_100
                         sfsg = New SOLLAVOVerbinderDraw_VB100
                     Case Else
                         sfsg = New SOLLAVOVerbinderDraw_VB165
@@ -182,7 +182,7 @@ Namespace Grafix
                 'Graphik für schubfugenvervinder
                 Dim sfsg As SOLLAVOVerbinderDraw
                 Select Case HBV.Schubfuge.Verbindertyp.SchraubenTyp
-                    Case Enums.Verbindertyp.SchraubenTyp
+                    Case Enums.Verbindertyp.SOLLAVO_VB_100
                         sfsg = New SOLLAVOVerbinderDraw_VB100
                     Case Else
                         sfsg = New SOLLAVOVerbinderDraw_VB165

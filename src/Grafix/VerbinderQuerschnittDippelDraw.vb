@@ -29,7 +29,7 @@ Public Class VerbinderQuerschnittDippelDraw
         Dim penRahmenRot As Pen = New Pen(Color.Black, 3.0F)
 
         Dim ban As New Drawing.Font("Arial", 7)
-        Dim MaszLinie1 As New HBV.Grafix.MaszLinie
+        Dim MaszLinie1 As New MaszLinie
 
         ' A zero Stuetzweite is stored back into the model as 1, not just used locally.
         If HBV.Stuetzweite = 0 Then HBV.Stuetzweite = 1
@@ -53,7 +53,7 @@ Public Class VerbinderQuerschnittDippelDraw
         x = Rand.X
         y = Rand.Y
 
-        g.DrawRectangle(penRahmenWeiss, x, y, faktor * 1000, faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))
+        g.DrawRectangle(penRahmenWeiss, x, y, CSng(faktor * 1000), CSng(faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)))
 
         ' Inset by 1 px so the outline stays visible. The beams drawn later cover the lower part
         ' of this fill.
@@ -97,7 +97,7 @@ Public Class VerbinderQuerschnittDippelDraw
             Next
             Dim poitnVB As SOLLAVOVerbinderDraw
             Select Case HBV.Schubfuge.Verbindertyp.SchraubenTyp
-                Case Enums.Verbindertyp.Blechformteil100x60
+                Case Enums.Verbindertyp.SOLLAVO_VB_100
                     poitnVB = New SOLLAVOVerbinderDraw_VB100
                 Case Else
                     poitnVB = New SOLLAVOVerbinderDraw_VB165
@@ -152,7 +152,7 @@ Public Class VerbinderQuerschnittDippelDraw
             Next
             Dim poitnVB As SOLLAVOVerbinderDraw
             Select Case HBV.Schubfuge.Verbindertyp.SchraubenTyp
-                Case Enums.Verbindertyp.Blechformteil100x60
+                Case Enums.Verbindertyp.SOLLAVO_VB_100
                     poitnVB = New SOLLAVOVerbinderDraw_VB100
                 Case Else
                     poitnVB = New SOLLAVOVerbinderDraw_VB165

@@ -27,7 +27,7 @@ Public Class VerbinderQuerschnittDraw
 
         Dim font As Font = New Font("Arial", 7)
 
-        Dim IndizierungsLinie As BradaVan.Hbv.Grafix.MaszLinie = New MaszLinie()
+        Dim IndizierungsLinie As MaszLinie = New MaszLinie()
 
         Dim x As Single
         Dim y As Single
@@ -90,7 +90,7 @@ Public Class VerbinderQuerschnittDraw
 
         ' Every type other than Typ_100 uses the VB165 drawing.
         Select Case HBV.Schubfuge.Verbindertyp.SchraubenTyp
-            Case Enums.Verbindertyp.Typ_100
+            Case Enums.Verbindertyp.SOLLAVO_VB_100
                 _verbinderDrawAst = New SOLLAVOVerbinderDraw_VB100()
             Case Else
                 _verbinderDrawAst = New SOLLAVOVerbinderDraw_VB165()

@@ -1,4 +1,4 @@
-Namespace Math
+Namespace Mathematik
 ' Zusammenfassung:
 '     Das Modul mit dem Gaussalgorithmen
 Public Class GaussAlgorithmen

@@ -1,6 +1,6 @@
 Imports BradaVan
 Imports BradaVan.Hbv.Enums
-Imports BradaVan.Hbv.Math
+Imports BradaVan.Hbv.Mathematik
 
 Namespace Statik
 Public Class Verbundtraegerschnittgroessen
@@ -198,11 +198,11 @@ Public Class Verbundtraegerschnittgroessen
         Select Case _zp
             Case Zeitpunkt.t0
                 E_Holz = _hbv.Holzbalken.E_Mean_t0
-                E_Beton = _hbv.BetonPlatte(Enums.Zeitpunkt.t0)
+                E_Beton = _hbv.BetonPlatte.E_Modul(Enums.Zeitpunkt.t0)
                 SchwindKruemmung = 0
             Case Zeitpunkt.too
                 E_Holz = _hbv.Holzbalken.E_Mean_too
-                E_Beton = _hbv.BetonPlatte(Enums.Zeitpunkt.too)
+                E_Beton = _hbv.BetonPlatte.E_Modul(Enums.Zeitpunkt.too)
                 ' Shrinkage curvature is applied only at too and, further down, only for
                 ' LastfallNummer 1.
                 SchwindKruemmung = _hbv.BetonPlatte.Schwindmass / 1.35
