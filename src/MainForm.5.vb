@@ -41,7 +41,7 @@ Partial Public Class MainForm
 
         Durchbiegung.Stuetzweite = HbvTraeger.Stuetzweite
 
-        Dim dlgProgress As New Spooler
+        Dim dlgProgress As New DruckSpooler(Sprache.String_Berechnung)
         dlgProgress.Text = Sprache.String_Berechnung
 
         Select Case Norm
@@ -49,7 +49,7 @@ Partial Public Class MainForm
 
                 For i = 0 To Rechenpunkte
 
-                    dlgProgress.ProgressBar.Value = 0
+                    dlgProgress.ProgressBar1.Value = 0
                     dlgProgress.Show()
 
                     ' Each Try swallows its exception for the current point. Arrays not yet
@@ -80,7 +80,7 @@ Partial Public Class MainForm
 
                     ' i / 2 is rounded into the integer progress value. With Rechenpunkte at most
                     ' 200 it stays within 0 to 100.
-                    dlgProgress.ProgressBar.Value = i / 2
+                    dlgProgress.ProgressBar1.Value = i / 2
                     ' Utilization in percent against a limit of x / n. Here x = Spannweite /
                     ' Rechenpunkte * Rechenpunkt is the position of the point, and n is taken from
                     ' the rare limit box. Example: Spannweite 6000, Rechenpunkte 100, Rechenpunkt
@@ -129,7 +129,7 @@ Partial Public Class MainForm
 
             ' Every norm other than SIA_265 uses the inst,rare and net,fin,perm scheme.
             Case Else
-                dlgProgress.ProgressBar.Value = 0
+                dlgProgress.ProgressBar1.Value = 0
                 dlgProgress.Show()
 
                 ' One Try covers the whole loop. If any point fails, w_G_inst is zeroed at every
@@ -164,7 +164,7 @@ Partial Public Class MainForm
                     w_fin_perm(i) = w_G_fin(i) + w_Q_fin_perm(i)
                     w_net_fin_perm(i) = w_fin_perm(i) - Ueberhoehung(i)
 
-                    dlgProgress.ProgressBar.Value = i / 2
+                    dlgProgress.ProgressBar1.Value = i / 2
                     ' In this branch Delta_w_fin_perm holds the inst,rare ratio against the rare
                     ' limit, so panel 1 shows the rare check here as well. The formula works as in
                     ' the SIA_265 branch.

@@ -1,0 +1,14 @@
+''' <summary>
+''' The about box of Hilfe › Info: program name, version with its date and the copyright line, in
+''' the language of the main window.
+''' </summary>
+Public Class InfoCopyrights
+
+    Private Sub InfoCopyrights_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Me.Text = MainForm.Sprache.TabPage_Info
+        Lbl_Programm.Text = MainForm.Sprache.Splash_Programmbezeichnung
+        Lbl_Version.Text = MainForm.Sprache.Splash_Version & " " & MainForm.Version
+        Lbl_Copyright.Text = My.Application.Info.Copyright
+    End Sub
+
+End Class
