@@ -24,7 +24,7 @@ Partial Public Class MainForm
             ' The grid value is in per mille and is stored as a ratio, e.g. "-0.4" gives -0.0004.
             ' Text that is empty or not numeric falls back to -0.0005.
             If IsNumeric(Tbx_Belastung_Endschwindmass.Text) Then
-                HbvTraeger.BetonPlatte.Schwindmass = CDbl(Tbx_Belastung_Endschwindmass.Text) / 1000
+                HbvTraeger.BetonPlatte.Schwindmass = ParseDbl(Tbx_Belastung_Endschwindmass.Text) / 1000
             Else
                 HbvTraeger.BetonPlatte.Schwindmass = -0.0005
             End If

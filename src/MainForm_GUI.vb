@@ -1,4 +1,363 @@
+Imports System.ComponentModel
+Imports System.IO
+Imports DevExpress.XtraPrinting
+
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
+
+#Region "Start"
+
+    ''' <summary>
+    ''' The designer settings in InitializeComponent raise events whose handlers use HbvTraeger and
+    ''' the print lists, so these exist before it runs.
+    ''' </summary>
+    Public Sub New()
+        ExeDir = Application.StartupPath
+        UserData_Dir = ExeDir & "\userdata"
+        _HolzBalken = New Holzbalken(Norm)
+        _Platte = New Betonplatte()
+        HbvTraeger = New HbvTraeger(_HolzBalken, _Platte, 6000)
+        PrintElementeGZT = New ArrayList
+        PrintElementeGGT = New ArrayList
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the settings and data files, sets language and design code, fills the combo boxes the
+    ''' designer leaves empty, applies the System tab and computes the beam with its self-weight.
+    ''' </summary>
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Configs = New DataSet
+        Configs.ReadXml(UserData_Dir & "\config.xml")
+        Dim Defaultdaten As DataRow = Configs.Tables("Defaultdaten").Rows(0)
+
+        ' The texts are those the menu handlers write into config.xml.
+        Select Case Defaultdaten.Item("Norm").ToString
+            Case "Eurocode 5"
+                Norm = Enums.Bemessungsnormen.EC5
+                StbNorm = Enums.StbNormen.EC2
+                HbvTraeger.UeberlagerungsNorm = Enums.Ueberlagerungsnorm.EC0
+            Case "NTC:2008"
+                Norm = Enums.Bemessungsnormen.NTC_2008
+                StbNorm = Enums.StbNormen.NTC_2008
+                HbvTraeger.UeberlagerungsNorm = Enums.Ueberlagerungsnorm.NTC
+            Case "DIN 1052:2008"
+                Norm = Enums.Bemessungsnormen.DIN1052_2004
+                StbNorm = Enums.StbNormen.DIN1045
+                HbvTraeger.UeberlagerungsNorm = Enums.Ueberlagerungsnorm.DIN1055_100
+            Case Else
+                Norm = Enums.Bemessungsnormen.SIA_265
+                StbNorm = Enums.StbNormen.SIA_261
+                HbvTraeger.UeberlagerungsNorm = Enums.Ueberlagerungsnorm.SIA260
+        End Select
+        HbvTraeger.Bemessungsnorm = Norm
+        ' kmod, gamma_M and kdef of the timber beam depend on the design code.
+        _HolzBalken = New Holzbalken(Norm)
+        HbvTraeger.Holzbalken = _HolzBalken
+        HbvTraeger.Holzwichte = ParseDbl(Tbx_System_Holzwichte.Text)
+        Flag_ZeigeVerbinderOptiDlg = CBool(Defaultdaten.Item("VerbinderOptiHinweis"))
+        Flag_ZeigeBrandschutzHinweisDlg = CBool(Defaultdaten.Item("BrandschutzHinweis"))
+
+        SpracheAendern(Defaultdaten.Item("Sprache").ToString)
+
+        Holzwerkstoffe = LadeDaten("holzwerkstoffe.xml", Sprache.EM_ErrorWhileReadingMaterialDatas)
+        Betonwerkstoffe = LadeDaten("betonwerkstoffe.xml", Sprache.EM_ErrorWhileLoadingBetondatas)
+        Lastbeiwerte = LadeDaten("lastbeiwerte.xml", Sprache.EM_ErrorWhileReadingMaterialDatas)
+        OmegaTabellen = LadeDaten("omegatabellen.xml", Sprache.EM_ErrorWhileLoadingOmegaTables)
+        TsdMatrix = LadeDaten("tsdmatrix.xml", Sprache.EM_ErrorWhileReadingMaterialDatas)
+
+        SFSlogo = New Bitmap(Path.Combine(ExeDir, "ressourcen", "sfslogo.jpg"))
+        Dim Logopfad As String = Defaultdaten.Item("logo_path").ToString
+        If Logopfad <> "" Then
+            Try
+                Firmenlogo = New Bitmap(Logopfad)
+            Catch
+                MsgBox(Sprache.EM_MissingCompanyLogo, MsgBoxStyle.Exclamation)
+            End Try
+        End If
+        ' The printouts copy the logo, so a blank one stands in until the user loads one.
+        If Firmenlogo Is Nothing Then Firmenlogo = New Bitmap(1, 1)
+        PictureBox_Firmenlogo.Image = Firmenlogo
+        PrintSystem = New PrintingSystem
+        PlanPlot = New PrintingSystem
+
+        For Each Tabelle As DataTable In Holzwerkstoffe.Tables
+            If Tabelle.TableName = "Benutzerwerkstoffe" Then
+                Cbx_System_Materialnorm.Items.Add(Sprache.String_Benutzerwerkstoffe)
+            Else
+                Cbx_System_Materialnorm.Items.Add(Tabelle.TableName)
+            End If
+        Next
+        For Each Tabelle As DataTable In Betonwerkstoffe.Tables
+            Cbx_System_Beton_Materialnorm.Items.Add(Tabelle.TableName)
+        Next
+        For Each Tabelle As DataTable In Lastbeiwerte.Tables
+            Cbx_Belastung_Normauswahl.Items.Add(Tabelle.TableName)
+        Next
+        ImageCmbDeckentypen.ImageList = ImageList_Deckentypen
+        For i As Integer = 0 To ImageList_Deckentypen.Images.Count - 1
+            ImageCmbDeckentypen.Items.Add(New ImageComboItem With {.ImageIndex = i, .Text = Sprache.String_Deckentyp & " " & (i + 1)})
+        Next
+        ImageCmbAufbauten.ImageList = ImageList_Aufbau
+        For i As Integer = 0 To ImageList_Aufbau.Images.Count - 1
+            ImageCmbAufbauten.Items.Add(New ImageComboItem With {.ImageIndex = i, .Text = Sprache.String_Deckenbelag & " " & (i + 1)})
+        Next
+        Cbx_System_Materialnorm.SelectedIndex = 0
+        Cbx_System_Beton_Materialnorm.SelectedIndex = 0
+        Cbx_Belastung_Normauswahl.SelectedIndex = 0
+        ImageCmbDeckentypen.SelectedIndex = 0
+        ImageCmbAufbauten.SelectedIndex = 0
+        ' The connector type and the number of optimisation zones as HbvTraeger starts them.
+        Cbx_Verbinder_Verbindertyp.SelectedIndex = 0
+        Cbx_Verbinderanordnung_OptiBereiche.SelectedIndex = 2
+
+        FlagInitialized = True
+        Validate_SystemTab(Tbx_System_Balkenbreite, New CancelEventArgs)
+
+        EigengewichtEintragen()
+        AktualisiereLastfaelle()
+        RefreshHBV()
+    End Sub
+
+    Private Function LadeDaten(ByVal Dateiname As String, ByVal Fehlermeldung As String) As DataSet
+        Dim Daten As New DataSet
+        Try
+            Daten.ReadXml(UserData_Dir & "\" & Dateiname)
+        Catch
+            MsgBox(Fehlermeldung, MsgBoxStyle.Exclamation)
+        End Try
+        Return Daten
+    End Function
+
+#End Region
+
+#Region "Belastung"
+
+    ''' <summary>
+    ''' Load-duration class whose text in the current language the grid cell holds. Under SIA 265
+    ''' the grid offers only permanent and variable loads; a variable load, like an empty cell,
+    ''' counts as short-term.
+    ''' </summary>
+    Private Function CastKled(ByVal Zelle As Object, ByVal staendig As String, ByVal lang As String, ByVal mittel As String,
+                              ByVal kurz As String, ByVal sehr_kurz As String, ByVal veraenderlich As String) As Enums.KLED
+        Select Case ParseStr(Zelle)
+            Case staendig
+                Return Enums.KLED.staendig
+            Case lang
+                Return Enums.KLED.lang
+            Case mittel
+                Return Enums.KLED.mittel
+            Case sehr_kurz
+                Return Enums.KLED.sehr_kurz
+            Case Else
+                Return Enums.KLED.kurz
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' Fills the combo columns of the load grid in the current language and shows the load cases
+    ''' of HbvTraeger in it, in the units AktualisiereLastfaelle reads back: kN, kN/m², m.
+    ''' </summary>
+    Private Sub InitDataGridViewBelastung()
+        Lasttyp.Items.Clear()
+        Lasttyp.Items.AddRange(Sprache.String_Gleichlast, Sprache.String_Einzellast, Sprache.String_Blocklast)
+        Kled.Items.Clear()
+        If Norm = Enums.Bemessungsnormen.SIA_265 Then
+            Kled.Items.AddRange(Sprache.String_staendig, Sprache.String_VeraenderlicheLast)
+        Else
+            Kled.Items.AddRange(Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz)
+        End If
+        ' Until the coefficient sources are loaded the category column stays empty.
+        If Cbx_Belastung_Normauswahl.SelectedIndex >= 0 Then Cbx_Belastung_Normauswahl_SelectedIndexChanged(Cbx_Belastung_Normauswahl, EventArgs.Empty)
+
+        DataGridView_Belastung.Rows.Clear()
+        For Each Lf As Lastfall In HbvTraeger.Lastfaelle
+            Dim Zeile As DataGridViewRow = DataGridView_Belastung.Rows(DataGridView_Belastung.Rows.Add())
+            Zeile.Cells(0).Value = Lf.LastfallNummer
+            Zeile.Cells(1).Value = Lf.Bezeichnung
+            Zeile.Cells(2).Value = Lf.BetragInkN.ToString
+            If Lf.Lastart <> Enums.Lastart.Gleichlast Then Zeile.Cells(3).Value = (Lf.Position / 1000).ToString
+            If Lf.Lastart = Enums.Lastart.Blocklast Then Zeile.Cells(4).Value = (Lf.Laenge / 1000).ToString
+            Select Case Lf.KLED
+                Case Enums.KLED.staendig
+                    Zeile.Cells(5).Value = Sprache.String_staendig
+                Case Else
+                    If Norm = Enums.Bemessungsnormen.SIA_265 Then
+                        Zeile.Cells(5).Value = Sprache.String_VeraenderlicheLast
+                    Else
+                        Zeile.Cells(5).Value = Kled.Items(Lf.KLED)
+                    End If
+            End Select
+            For Each Eintrag As String In CType(DataGridView_Belastung.Columns(6).CellTemplate, DataGridViewComboBoxCell).Items
+                If Eintrag.StartsWith(Lf.Lastkategorie.ToString("00") & " ") Then Zeile.Cells(6).Value = Eintrag
+            Next
+            Zeile.Cells(7).Value = Lf.psi0.ToString
+            Zeile.Cells(8).Value = Lf.psi1.ToString
+            Zeile.Cells(9).Value = Lf.psi2.ToString
+            Zeile.Cells(10).Value = Lf.Herkunft
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Puts the self-weight into row 0 of the load grid, the first (assembly) load case: concrete
+    ''' (25 kN/m³), formwork and timber beam per m² of floor. Example: 70 mm slab, no formwork and a
+    ''' 120 x 220 beam of 5 kN/m³ at 1 m spacing give 1.75 + 0.13 = 1.88 kN/m².
+    ''' </summary>
+    Private Sub EigengewichtEintragen()
+        Dim g As Double = 25 * HbvTraeger.BetonPlatte.Plattendicke / 1000 +
+                          HbvTraeger.Schalungswichte * HbvTraeger.Schalungsdicke / 1000 +
+                          HbvTraeger.Holzwichte * HbvTraeger.Holzbalken.Balkenflaeche / 1000 / HbvTraeger.BalkenAchsAbstand
+        If DataGridView_Belastung.Rows.Count = 0 OrElse DataGridView_Belastung.Rows(0).IsNewRow Then DataGridView_Belastung.Rows.Insert(0, 1)
+        With DataGridView_Belastung.Rows(0)
+            .Cells(0).Value = 1
+            .Cells(1).Value = Sprache.String_Gleichlast
+            .Cells(2).Value = g.ToString("0.00")
+            .Cells(5).Value = Sprache.String_staendig
+            .Cells(7).Value = "1"
+            .Cells(8).Value = "1"
+            .Cells(9).Value = "1"
+            .Cells(10).Value = Sprache.String_Eigengewicht
+        End With
+        Flag_EigengewichtGenerated = True
+    End Sub
+
+#End Region
+
+#Region "System"
+
+    ''' <summary>
+    ''' Validating handler of the System tab's number boxes. A value that is not a number or not
+    ''' sensible keeps the focus and says why; a good one goes into HbvTraeger and the sketches are
+    ''' redrawn. Units as on the tab: slab in cm, formwork in mm, beam in cm, lengths in m.
+    ''' </summary>
+    Private Sub Validate_SystemTab(ByVal sender As Object, ByVal e As CancelEventArgs)
+        Dim Eingabe As TextBox = CType(sender, TextBox)
+        Dim Wert As Double
+        Dim Meldung As String = Nothing
+        Try
+            Wert = ParseDbl(Eingabe.Text)
+        Catch ex As FormatException
+            Meldung = Sprache.EM_NotNumeric
+        End Try
+        If Meldung Is Nothing Then
+            If Eingabe Is Tbx_System_Plattendicke And Wert < 5 Then
+                Meldung = Sprache.EM_Plattendicke
+            ElseIf Eingabe Is Tbx_System_Schalungsdicke And (Wert < 0 Or Wert > 50) Then
+                Meldung = Sprache.EM_Schalungsdicke
+            ElseIf (Eingabe Is Tbx_System_Balkenbreite And Wert < 6) Or (Eingabe Is Tbx_System_Balkenhoehe And Wert < 8) Then
+                Meldung = Sprache.EM_Mindestquerschnitte
+            ElseIf Eingabe Is Tbx_System_Innenlager1 Or Eingabe Is Tbx_System_Innenlager2 Then
+                ' A support that is switched off keeps 0.
+                If Eingabe.Enabled And (Wert <= 0 Or Wert >= ParseDbl(Tbx_System_Stuetzweite.Text)) Then Meldung = Sprache.EM_SinnvolleWerte
+            ElseIf Eingabe IsNot Tbx_System_Schalungsdicke And Wert <= 0 Then
+                Meldung = Sprache.EM_SinnvolleWerte
+            End If
+        End If
+        If Meldung IsNot Nothing Then
+            MsgBox(Meldung, MsgBoxStyle.Information)
+            e.Cancel = True
+            Exit Sub
+        End If
+
+        TabPage_System_Leave(sender, e)
+        HbvTraeger.Holzwichte = ParseDbl(Tbx_System_Holzwichte.Text)
+        ' The connector rows are laid out in the beam width, and the row list follows it.
+        HbvTraeger.VerbinderKonfiguration.Balkenbreite = HbvTraeger.Holzbalken.Balkenbreite
+        If Eingabe Is Tbx_System_Balkenbreite Then CheckBox_Verbinder_paarweise_CheckedChanged(CheckBox_Verbinder_paarweise, EventArgs.Empty)
+        PicBox_System.Refresh()
+        PicBox_SystemQuerschnitt.Refresh()
+    End Sub
+
+#End Region
+
+#Region "Stahlbeton"
+
+    ''' <summary>
+    ''' Applies the chosen support reinforcement to every calculation point: As1 over its range,
+    ''' plus As2 over its own when staggered, in mm² (the boxes hold cm² and m), with zs in mm.
+    ''' </summary>
+    Private Sub Btn_Stuetzbewehrung_uebernehmen_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim As1 As Double = ParseDbl(Tbx_Stuetzbewehrung_As1.Text) * 100
+        Dim As1von As Double = ParseDbl(Tbx_Stuetzbewehrung_As1von.Text) * 1000
+        Dim As1bis As Double = ParseDbl(Tbx_Stuetzbewehrung_As1bis.Text) * 1000
+        Dim As2 As Double = ParseDbl(Tbx_Stuetzbewehrung_As2.Text) * 100
+        Dim As2von As Double = ParseDbl(Tbx_Stuetzbewehrung_As2von.Text) * 1000
+        Dim As2bis As Double = ParseDbl(Tbx_Stuetzbewehrung_As2bis.Text) * 1000
+
+        For i As Integer = 0 To Rechenpunkte
+            Dim x As Double = i * HbvTraeger.Delta_X
+            Dim As_i As Double = 0
+            If x >= As1von And x <= As1bis Then As_i += As1
+            If CheckBox_StuetzbewehrungGestaffelt.Checked And x >= As2von And x <= As2bis Then As_i += As2
+            HbvTraeger.BetonPlatte.VorhStuetzBew(i) = CSng(As_i)
+            HbvTraeger.BetonPlatte.VorhZsStuetzbewehrung(i) = ParseSng(Tbx_zs1.Text)
+        Next
+
+        CurveErfAs.Deckungslinie = HbvTraeger.BetonPlatte.VorhStuetzBew
+        CurveErfAs.DeckungslinieEnable = True
+        CurveErfAs.Refresh()
+        Flag_StuetzbewehrungGesetzt = True
+        ' The stiffnesses of the multi-span iteration depend on the reinforcement.
+        Flag_IterationDone = False
+        If Not HbvTraeger.Einfeldtraeger Then
+            PicBox_Schubdeckung.BackColor = Color.Yellow
+            Verbinderanordnung_PicBox_Iteration.Image = ImageList_Smileys.Images(1)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Reinforced-concrete check of the slab at the largest sagging moment of the governing
+    ''' concrete combination (t0 or t∞): the ω method gives the required bottom reinforcement, StbBem
+    ''' whether the compression zone suffices; required and provided bars are shown in cm²/m. The
+    ''' transverse reinforcement needs a fifth of the longitudinal one.
+    ''' </summary>
+    Private Sub RefreshStahlbetonNachweis()
+        Dim Platte As Betonplatte = HbvTraeger.BetonPlatte
+        Dim Kombi As Lastkombination = HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton
+        Dim Med, Ned As Double
+        For Each Zustaende As Zustandsvektor() In {Kombi.Schnittgroessen_t0, Kombi.Schnittgroessen_too}
+            For Each Zustand As Zustandsvektor In Zustaende
+                If Zustand.Moment_Beton > Med Then
+                    Med = Zustand.Moment_Beton
+                    Ned = Zustand.Normalkraft_Beton
+                End If
+            Next
+        Next
+
+        Dim Bemessung As New Stahlbetonbemessung(OmegaTabellen, Betonwerkstoffe, Norm, Platte)
+        Bemessung.OmegaVerfahren(Med, Ned, Platte.zs, Platte.StatischeHoehe)
+        Dim Pruefung As New StbBem(Platte.EffPlattenbreite, Platte.Plattendicke, Platte.fck, Platte.StatischeHoehe)
+        Pruefung.MEd = Med
+        Pruefung.NEd = Ned
+        Pruefung.Berechnen_EC2()
+
+        ' Per metre of slab width: mm² over the effective width b give cm²/m as As * 10 / b.
+        Dim erfAs As Double = Math.Max(0, Bemessung.erfAs) * 10 / Platte.EffPlattenbreite
+        Lbl_Stahlbeton_MaszgLKStb.Text = Kombi.Name
+        Lbl_Stb_Med.Text = (Med / 1000000).ToString("0.00")
+        Lbl_Stb_Ned.Text = (Ned / 1000).ToString("0.00")
+        Lbl_Stb_Zs1.Text = Platte.zs.ToString("0.0")
+        Tbx_Stb_MuehEds.Text = Bemessung.MueEds.ToString("0.000")
+        Tbx_ErfAs.Text = erfAs.ToString("0.00")
+        Tbx_Stb_ErfQuerbewehrung.Text = (0.2 * erfAs).ToString("0.00")
+        Tbx_Stb_vorhLaengsbewehrung.Text = (Math.PI * Platte.Stabdurchmesser_laengs ^ 2 / 4 * 10 / Platte.Stababstand_laengs).ToString("0.00")
+        Tbx_Stb_vorhQuerbewehrung.Text = (Math.PI * Platte.Stabdurchmesser_quer ^ 2 / 4 * 10 / Platte.Stababstand_quer).ToString("0.00")
+        Lbl_Stb_Warnung.Text = Sprache.String_Betonquerschnitt_zu_gering
+        Lbl_Stb_Warnung.Visible = Pruefung.Druckbewehrung_erforderlich
+        StahlbetonNachweisAnzeigen()
+        PictureBox_LegendeStahlbeton.Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' Required against provided reinforcement, longitudinal and transverse.
+    ''' </summary>
+    Private Sub StahlbetonNachweisAnzeigen()
+        Dim OK As Boolean = ParseDbl(Tbx_Stb_vorhLaengsbewehrung.Text) >= ParseDbl(Tbx_ErfAs.Text) And
+                            ParseDbl(Tbx_Stb_vorhQuerbewehrung.Text) >= ParseDbl(Tbx_Stb_ErfQuerbewehrung.Text)
+        Lbl_Stb_NachweisOK.Visible = OK
+        Lbl_StahlbetonSmileyLaengsbewehrung.Image = ImageList_Smileys.Images(If(OK, 0, 1))
+    End Sub
+
+#End Region
 
 End Class
