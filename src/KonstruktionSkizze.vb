@@ -54,7 +54,7 @@ Public Class KonstruktionSkizze
 #Region "Print "
 
    Private Sub Seitenkopf()
-      Dim mydir As String = MainFrm.ExeDir & "\ressourcen\"
+      Dim mydir As String = IO.Path.Combine(MainFrm.ExeDir, "ressourcen") & IO.Path.DirectorySeparatorChar
       Dim bmp As New Bitmap(mydir & "sfslogo.jpg")
 
       '

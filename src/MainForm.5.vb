@@ -81,14 +81,12 @@ Partial Public Class MainForm
                     ' i / 2 is rounded into the integer progress value. With Rechenpunkte at most
                     ' 200 it stays within 0 to 100.
                     dlgProgress.ProgressBar1.Value = i / 2
-                    ' Utilization in percent against a limit of x / n. Here x = Spannweite /
-                    ' Rechenpunkte * Rechenpunkt is the position of the point, and n is taken from
-                    ' the rare limit box. Example: Spannweite 6000, Rechenpunkte 100, Rechenpunkt
-                    ' 50 and n = 300 give 6000 / 100 * 50 / 300 = 10, so a deflection of 8 gives
-                    ' 80. Where Rechenpunkt is 0 the divisor is 0, and the Double result is NaN
-                    ' for zero deflection and infinity otherwise.
-                    w_inst_rare(i) = 100 * w_fin_rare_R(i) / (HbvTraeger.Stuetzweite / Rechenpunkte * HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt / ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
-                    Delta_w_fin_perm(i) = 100 * w_fin_perm(i) / (HbvTraeger.Stuetzweite / Rechenpunkte * HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt / ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
+                    ' Utilization in percent against a limit of l / n. Here l is the span of the
+                    ' field that holds the point (HbvTraeger's default property, read at its
+                    ' Rechenpunkt), and n is taken from the rare limit box. Example: span 6000 and
+                    ' n = 300 give 6000 / 300 = 20, so a deflection of 8 gives 40.
+                    w_inst_rare(i) = 100 * w_fin_rare_R(i) / (HbvTraeger(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
+                    Delta_w_fin_perm(i) = 100 * w_fin_perm(i) / (HbvTraeger(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
 
                 Next
 
@@ -168,10 +166,10 @@ Partial Public Class MainForm
                     ' In this branch Delta_w_fin_perm holds the inst,rare ratio against the rare
                     ' limit, so panel 1 shows the rare check here as well. The formula works as in
                     ' the SIA_265 branch.
-                    Delta_w_fin_perm(i) = 100 * w_inst_rare(i) / (HbvTraeger.Stuetzweite / Rechenpunkte * HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt / ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
+                    Delta_w_fin_perm(i) = 100 * w_inst_rare(i) / (HbvTraeger(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
                     ' Net final deflection, after subtracting the precamber, measured against the
                     ' permanent limit.
-                    w_netfin(i) = 100 * w_net_fin_perm(i) / (HbvTraeger.Stuetzweite / Rechenpunkte * HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt / ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
+                    w_netfin(i) = 100 * w_net_fin_perm(i) / (HbvTraeger(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
 
                 Next
 

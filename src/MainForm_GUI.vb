@@ -107,8 +107,9 @@ Partial Public Class MainForm
         Cbx_Belastung_Normauswahl.SelectedIndex = 0
         ImageCmbDeckentypen.SelectedIndex = 0
         ImageCmbAufbauten.SelectedIndex = 0
-        ' The connector type and the number of optimisation zones as HbvTraeger starts them.
+        ' Connector type, rows and optimisation zones as HbvTraeger starts them.
         Cbx_Verbinder_Verbindertyp.SelectedIndex = 0
+        Cbx_Verbinder_Reihenanzahl.SelectedIndex = 0
         Cbx_Verbinderanordnung_OptiBereiche.SelectedIndex = 2
 
         FlagInitialized = True

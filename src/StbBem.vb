@@ -35,9 +35,11 @@ Public Class StbBem
     Public Sub Berechnen_EC2()
         Dim es1, ec1 As Double
         Dim VZ As Double
-        ' If NEd is 0, VZ is infinite or NaN. Only -Infinity takes the first branch.
+        ' Only a tensile NEd whose eccentricity VZ lies within zs takes the first branch; a
+        ' compressive NEd gives a negative VZ and the compression zone below. If NEd is 0, VZ is
+        ' infinite or NaN and goes below too.
         VZ = MEd / NEd
-        If VZ < h / 2 - (h - d) Then
+        If VZ >= 0 And VZ < h / 2 - (h - d) Then
             'Grundfall 1 - Zugfließen / Zugfestigkeit ausschöpfen
 
             'Grundfall 1 - Zugfestigkeit ausschöpfen
