@@ -36,7 +36,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub MainForm_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub MainForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         Select Case Norm
             ' Item 1 of the first Defaultdaten row holds the standard name. Every standard other

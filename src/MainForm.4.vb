@@ -80,7 +80,7 @@ Partial Public Class MainForm
             HbvTraeger.BetonPlatte.Stababstand_laengs = Parsing.ParseDbl(Tbx_Stb_StababstandLaengs.Text) * 10.0
             Tbx_Stb_DurchmesserLaengsbewehrung.Text = Cbx_Stb_StabdurchmesserLaengs.Text
             HbvTraeger.BetonPlatte.Stabdurchmesser_quer = Cbx_Stb_StabdurchmesserQuer.Text
-            HbvTraeger.BetonPlatte.Stababstand_quer = Parsing.ParseDbl(Tbx_Stb_StababstandLaengs.Text) * 10.0
+            HbvTraeger.BetonPlatte.Stababstand_quer = Parsing.ParseDbl(Tbx_Stb_StababstandQuer.Text) * 10.0
             RefreshStahlbetonNachweis()
         End If
 

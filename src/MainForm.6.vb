@@ -467,13 +467,16 @@ Partial Public Class MainForm
     ''' selection can run it several times.
     ''' </summary>
     Private Sub ComboBox_Betondeckung_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cbx_Stb_Betondeckung.TextChanged, _
-        Cbx_Stb_StabdurchmesserLaengs.TextChanged, Cbx_Stb_Betondeckung.SelectedIndexChanged, Cbx_Stb_StabdurchmesserLaengs.SelectedIndexChanged
+        Cbx_Stb_StabdurchmesserLaengs.TextChanged, Cbx_Stb_Betondeckung.SelectedIndexChanged, Cbx_Stb_StabdurchmesserLaengs.SelectedIndexChanged, _
+        Tbx_Stb_StababstandLaengs.TextChanged, Tbx_Stb_StababstandQuer.TextChanged, Cbx_Stb_StabdurchmesserQuer.SelectedIndexChanged, Cbx_Stb_StabdurchmesserQuer.TextChanged
         If FlagInitialized Then
-            ' CDbl uses the current culture, while the bar spacing goes through Parsing.ParseDbl
-            ' and is multiplied by ten, e.g. 15 becomes 150.
+            ' CDbl uses the current culture, while the bar spacings go through Parsing.ParseDbl
+            ' and are multiplied by ten, e.g. 15 becomes 150.
             HbvTraeger.BetonPlatte.Betondeckung = CDbl(Cbx_Stb_Betondeckung.Text)
             HbvTraeger.BetonPlatte.Stabdurchmesser_laengs = CDbl(Cbx_Stb_StabdurchmesserLaengs.Text)
             HbvTraeger.BetonPlatte.Stababstand_laengs = Parsing.ParseDbl(Tbx_Stb_StababstandLaengs.Text) * 10
+            HbvTraeger.BetonPlatte.Stabdurchmesser_quer = CDbl(Cbx_Stb_StabdurchmesserQuer.Text)
+            HbvTraeger.BetonPlatte.Stababstand_quer = Parsing.ParseDbl(Tbx_Stb_StababstandQuer.Text) * 10
             ' The chosen diameter is mirrored into the longitudinal reinforcement box.
             Tbx_Stb_DurchmesserLaengsbewehrung.Text = Cbx_Stb_StabdurchmesserLaengs.Text
             RefreshStahlbetonNachweis()

@@ -506,8 +506,9 @@ Partial Public Class MainForm
         file.Tables("acoustic").Columns.Add("vorhSchall")
         file.Tables("acoustic").Columns.Add("NachweisErg")
 
-        ' Only the first three columns get values; the remaining ones stay empty.
-        file.Tables("acoustic").Rows.Add(ImageCmbAufbauten.SelectedIndex, ImageCmbDeckentypen.SelectedIndex, Tbx_Schall_Ln_w.Text)
+        ' Build-up, floor type and the impact-sound value under vorhSchall, where opening reads it;
+        ' the other columns stay empty.
+        file.Tables("acoustic").Rows.Add(ImageCmbAufbauten.SelectedIndex, ImageCmbDeckentypen.SelectedIndex, Nothing, Nothing, Tbx_Schall_Ln_w.Text)
 
         'Speichern
         If SaveFileDlg.ShowDialog = DialogResult.OK Then

@@ -268,6 +268,9 @@ Partial Public Class MainForm
 
                 End If
 
+                ' The grid shows the loaded cases, since leaving the load tab rebuilds them from it.
+                InitDataGridViewBelastung()
+
                 'Verbinderanordnung einlesen
                 Cbx_Verbinder_Verbindertyp.SelectedIndex = ds.Tables("fasterners").Rows(0)("verbindertyp")
 

@@ -231,7 +231,11 @@ Partial Public Class MainForm
     ''' sensible keeps the focus and says why; a good one goes into HbvTraeger and the sketches are
     ''' redrawn. Units as on the tab: slab in cm, formwork in mm, beam in cm, lengths in m.
     ''' </summary>
-    Private Sub Validate_SystemTab(ByVal sender As Object, ByVal e As CancelEventArgs)
+    Private Sub Validate_SystemTab(ByVal sender As Object, ByVal e As CancelEventArgs) Handles _
+        Tbx_System_Achsabstand.Validating, Tbx_System_Balkenbreite.Validating, Tbx_System_Balkenhoehe.Validating,
+        Tbx_System_Holzwichte.Validating, Tbx_System_Innenlager1.Validating, Tbx_System_Innenlager2.Validating,
+        Tbx_System_Plattendicke.Validating, Tbx_System_Radius.Validating, Tbx_System_Schalungsdicke.Validating,
+        Tbx_System_Schalungswichte.Validating, Tbx_System_Stuetzweite.Validating
         Dim Eingabe As TextBox = CType(sender, TextBox)
         Dim Wert As Double
         Dim Meldung As String = Nothing
@@ -277,7 +281,7 @@ Partial Public Class MainForm
     ''' Applies the chosen support reinforcement to every calculation point: As1 over its range,
     ''' plus As2 over its own when staggered, in mm² (the boxes hold cm² and m), with zs in mm.
     ''' </summary>
-    Private Sub Btn_Stuetzbewehrung_uebernehmen_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Btn_Stuetzbewehrung_uebernehmen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Btn_Stuetzbewehrung_As_uebernehmen.Click
         Dim As1 As Double = ParseDbl(Tbx_Stuetzbewehrung_As1.Text) * 100
         Dim As1von As Double = ParseDbl(Tbx_Stuetzbewehrung_As1von.Text) * 1000
         Dim As1bis As Double = ParseDbl(Tbx_Stuetzbewehrung_As1bis.Text) * 1000
@@ -345,18 +349,209 @@ Partial Public Class MainForm
         Tbx_Stb_vorhQuerbewehrung.Text = (Math.PI * Platte.Stabdurchmesser_quer ^ 2 / 4 * 10 / Platte.Stababstand_quer).ToString("0.00")
         Lbl_Stb_Warnung.Text = Sprache.String_Betonquerschnitt_zu_gering
         Lbl_Stb_Warnung.Visible = Pruefung.Druckbewehrung_erforderlich
-        StahlbetonNachweisAnzeigen()
+        StahlbetonNachweisAnzeigen(Me, EventArgs.Empty)
         PictureBox_LegendeStahlbeton.Refresh()
     End Sub
 
     ''' <summary>
-    ''' Required against provided reinforcement, longitudinal and transverse.
+    ''' Required against provided reinforcement, longitudinal and transverse, whenever an output of
+    ''' the check changes.
     ''' </summary>
-    Private Sub StahlbetonNachweisAnzeigen()
+    Private Sub StahlbetonNachweisAnzeigen(ByVal sender As Object, ByVal e As EventArgs) Handles Tbx_ErfAs.TextChanged, Lbl_Stb_Zs1.TextChanged
+        If Not FlagInitialized Then Exit Sub
         Dim OK As Boolean = ParseDbl(Tbx_Stb_vorhLaengsbewehrung.Text) >= ParseDbl(Tbx_ErfAs.Text) And
                             ParseDbl(Tbx_Stb_vorhQuerbewehrung.Text) >= ParseDbl(Tbx_Stb_ErfQuerbewehrung.Text)
         Lbl_Stb_NachweisOK.Visible = OK
         Lbl_StahlbetonSmileyLaengsbewehrung.Image = ImageList_Smileys.Images(If(OK, 0, 1))
+    End Sub
+
+#End Region
+
+#Region "Registerkarten"
+
+    Private Sub TabPage_Belastung_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Belastung.Enter
+        If Not Flag_EigengewichtGenerated Then EigengewichtEintragen()
+    End Sub
+
+    ''' <summary>
+    ''' The edited grid becomes the load cases; a missing permanent or variable load is pointed out,
+    ''' and the beam is computed anew.
+    ''' </summary>
+    Private Sub TabPage_Belastung_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Belastung.Leave
+        AktualisiereLastfaelle()
+        If Not HbvTraeger.Lastfaelle.Exists(Function(Lf) Lf.KLED = Enums.KLED.staendig) Then
+            MsgBox(Sprache.EM_KeineStaendigenLasten, MsgBoxStyle.Information)
+        ElseIf Not HbvTraeger.Lastfaelle.Exists(Function(Lf) Lf.KLED <> Enums.KLED.staendig) Then
+            MsgBox(Sprache.EM_KeineVeraenderlichenLasten, MsgBoxStyle.Information)
+        End If
+        RefreshHBV()
+        PicBox_Belastung.Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the rows of the selected cells, numbers the rest anew and updates the load cases.
+    ''' </summary>
+    Private Sub btn_Belastung_ZeileLoeschen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Belastung_ZeileLoeschen.Click
+        Dim Zeilen As New List(Of DataGridViewRow)
+        For Each Zelle As DataGridViewCell In DataGridView_Belastung.SelectedCells
+            If Not Zelle.OwningRow.IsNewRow And Not Zeilen.Contains(Zelle.OwningRow) Then Zeilen.Add(Zelle.OwningRow)
+        Next
+        For Each Zeile As DataGridViewRow In Zeilen
+            If Zeile.Index = 0 Then Flag_EigengewichtGenerated = False
+            DataGridView_Belastung.Rows.Remove(Zeile)
+        Next
+        For Each Zeile As DataGridViewRow In DataGridView_Belastung.Rows
+            If Not Zeile.IsNewRow Then Zeile.Cells(0).Value = Zeile.Index + 1
+        Next
+        AktualisiereLastfaelle()
+        PicBox_Belastung.Refresh()
+    End Sub
+
+    Private Sub TabPage_Tragfaehigkeit_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Tragfaehigkeit.Enter
+        SetTragfaehigkeitsBoxen()
+    End Sub
+
+    Private Sub TabPage_Verbinderanordnung_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Verbinderanordnung.Enter
+        AktualisiereVerbinder()
+        If Flag_ZeigeVerbinderOptiDlg Then
+            Dim Hinweis As New Frm_HinweisVerbinderOpti
+            Hinweis.Lbl_Hinweis.Text = Sprache.HinweisVerbOpti
+            Hinweis.CheckBox_DontShowAgain.Text = Sprache.CheckBox_DontShowAgain
+            Hinweis.ShowDialog()
+            Flag_ZeigeVerbinderOptiDlg = Not Hinweis.CheckBox_DontShowAgain.Checked
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A multi-span beam needs the stiffness iteration after the connectors changed; until it has
+    ''' run, this is pointed out.
+    ''' </summary>
+    Private Sub TabPage_Verbinderanordnung_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Verbinderanordnung.Leave
+        RefreshHBV()
+        If Not HbvTraeger.Einfeldtraeger And Not Flag_IterationDone Then MsgBox(Sprache.Lbl_Biegezug_Hinweis, MsgBoxStyle.Information)
+    End Sub
+
+    Private Sub TabPage_Brandschutz_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Brandschutz.Enter
+        If Flag_ZeigeBrandschutzHinweisDlg Then
+            Dim Hinweis As New Frm_HinweisBrandschutz
+            Hinweis.Lbl_HinweisBrandschutz.Text = Sprache.HinweisBrandschutz
+            Hinweis.CheckBox_DontShowAgain.Text = Sprache.CheckBox_DontShowAgain
+            Hinweis.ShowDialog()
+            Flag_ZeigeBrandschutzHinweisDlg = Not Hinweis.CheckBox_DontShowAgain.Checked
+        End If
+        Btn_BS_Nachweis_fuehren_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the required and the applied support reinforcement of the slab along the span.
+    ''' </summary>
+    Private Sub TabPage_Biegezug_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Biegezug.Enter
+        Tracker_Stuetzbewehrung.TraegerStuetzweite = HbvTraeger.Stuetzweite
+        Tracker_Stuetzbewehrung.Rechenpunkte = Rechenpunkte
+        CurveErfAs.CurveRange = HbvTraeger.Stuetzweite
+        CurveErfAs.UnitFactor = 100
+        CurveErfAs.Curve = HbvTraeger.BetonPlatte.ErfStuetzBew
+        CurveErfAs.Deckungslinie = HbvTraeger.BetonPlatte.VorhStuetzBew
+        CurveErfAs.PicBoxCurve.Refresh()
+    End Sub
+
+    Private Sub TabPage_Biegezug_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Biegezug.Leave
+        If Flag_StuetzbewehrungBerechnet And Not Flag_StuetzbewehrungGesetzt Then MsgBox(Sprache.Btn_Stuetzbewehrung_As_uebernehmen, MsgBoxStyle.Information)
+    End Sub
+
+#End Region
+
+#Region "Biegezugbereich"
+
+    ''' <summary>
+    ''' The "*" buttons take the tracker's position, in m, into their box.
+    ''' </summary>
+    Private Sub Btn_Stuetzbewehrung_PosUebernehmen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles _
+        Btn_Stuetzbewehrung_PosUebernehmen_As1von.Click, Btn_Stuetzbewehrung_PosUebernehmen_As1bis.Click,
+        Btn_Stuetzbewehrung_PosUebernehmen_As2von.Click, Btn_Stuetzbewehrung_PosUebernehmen_As2bis.Click
+        Dim Ziel As TextBox
+        If sender Is Btn_Stuetzbewehrung_PosUebernehmen_As1von Then
+            Ziel = Tbx_Stuetzbewehrung_As1von
+        ElseIf sender Is Btn_Stuetzbewehrung_PosUebernehmen_As1bis Then
+            Ziel = Tbx_Stuetzbewehrung_As1bis
+        ElseIf sender Is Btn_Stuetzbewehrung_PosUebernehmen_As2von Then
+            Ziel = Tbx_Stuetzbewehrung_As2von
+        Else
+            Ziel = Tbx_Stuetzbewehrung_As2bis
+        End If
+        Ziel.Text = Tracker_Stuetzbewehrung.Ort.ToString("0.00")
+    End Sub
+
+    ''' <summary>
+    ''' Required hogging reinforcement of the slab at every point, in mm² over the effective width:
+    ''' the omega method where the governing concrete combination hogs the slab, for that moment
+    ''' and its axial force, the larger of t0 and t-infinity, with the bars zs above the slab's
+    ''' centre line. Elsewhere none is required.
+    ''' </summary>
+    Private Sub ZustandI_Btn_Berechnung_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ZustandI_Btn_Berechnung.Click
+        Dim Platte As Betonplatte = HbvTraeger.BetonPlatte
+        Dim Kombi As Lastkombination = HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton
+        Dim zs As Double = ParseDbl(Tbx_zs1.Text)
+        Dim Bemessung As New Stahlbetonbemessung(OmegaTabellen, Betonwerkstoffe, Norm, Platte)
+        For i As Integer = 0 To Rechenpunkte
+            Platte.ErfStuetzBew(i) = 0
+            For Each Zustand As Zustandsvektor In {Kombi.Schnittgroessen_t0(i), Kombi.Schnittgroessen_too(i)}
+                If Zustand.Moment_Beton < 0 Then
+                    Bemessung.OmegaVerfahren(-Zustand.Moment_Beton, Zustand.Normalkraft_Beton, zs, Platte.Plattendicke / 2 + zs)
+                    Platte.ErfStuetzBew(i) = Math.Max(Platte.ErfStuetzBew(i), Bemessung.erfAs)
+                End If
+            Next
+        Next
+        CurveErfAs.CurveRange = HbvTraeger.Stuetzweite
+        CurveErfAs.UnitFactor = 100
+        CurveErfAs.Curve = Platte.ErfStuetzBew
+        CurveErfAs.CalcTurningPoints()
+        CurveErfAs.PicBoxCurve.Refresh()
+        Flag_StuetzbewehrungBerechnet = True
+    End Sub
+
+    Private Sub Tbx_zs1_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Tbx_zs1.TextChanged
+        If FlagInitialized Then Flag_StuetzbewehrungGesetzt = False
+    End Sub
+
+#End Region
+
+#Region "Schall und Schwingungen"
+
+    Private Sub Tbx_Schall_Ln_w_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Tbx_Schall_Ln_w.TextChanged
+        If FlagInitialized And IsNumeric(Tbx_Schall_Ln_w.Text) Then SchallschutzNachweis()
+    End Sub
+
+    ''' <summary>
+    ''' Vibration check after EN 1995-1-1, 7.3, for the floor width, mass and damping on the tab,
+    ''' each value against its limit box. Limits left empty take the recommended 6 mm, 8 Hz and
+    ''' 1.5 mm/kN; the velocity limit is b^(f1 * damping - 1) with b = 100.
+    ''' </summary>
+    Private Sub Btn_Schwingungsnachweis_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Btn_Schwingungsnachweis.Click
+        HbvTraeger.Deckenbreite_m = ParseDbl(Tbx_Deckenbreite.Text)
+        Dim w As Double = HbvTraeger.VerformungSchwingungWinstQperm
+        Dim f1 As Double = HbvTraeger.Eigenfrequenz_f0
+        Dim w_F As Double = HbvTraeger.EinzellastSteifigkeit_w_F
+        Dim v As Double = HbvTraeger.Einheitsgeschwindigkeitsreaktion(HbvTraeger.Deckenbreite_m, ParseDbl(tbx_Flaechenmasse.Text))
+        If Tbx_Grenz_Schwingung_Durchbiegung.Text = "" Then Tbx_Grenz_Schwingung_Durchbiegung.Text = "6"
+        If Tbx_Grenz_Eigenfrequenz.Text = "" Then Tbx_Grenz_Eigenfrequenz.Text = "8"
+        If Tbx_Grenz_Sondernachweis1.Text = "" Then Tbx_Grenz_Sondernachweis1.Text = "1.5"
+        Tbx_Grenz_Sondernachweis2.Text = (100 ^ (f1 * ParseDbl(ComboBox_Daempfungsmasz.Text) - 1)).ToString("0.000")
+
+        Lbl_Schwingungen_Steifigkeit_Em.Text = (HbvTraeger.EffSteifigkeitSpannrichtung / 1000).ToString("0.00")
+        Tbx_DurchbiegungSchwingung.Text = w.ToString("0.00")
+        Tbx_Eigenfrequenz.Text = f1.ToString("0.00")
+        Tbx_Sondernachweis1.Text = w_F.ToString("0.000")
+        Tbx_Sondernachweis2.Text = v.ToString("0.000")
+
+        Dim Erfuellt() As Boolean = {w <= ParseDbl(Tbx_Grenz_Schwingung_Durchbiegung.Text), f1 >= ParseDbl(Tbx_Grenz_Eigenfrequenz.Text),
+                                     w_F <= ParseDbl(Tbx_Grenz_Sondernachweis1.Text), v <= ParseDbl(Tbx_Grenz_Sondernachweis2.Text)}
+        Dim Smileys() As PictureBox = {PictureBox_SmileySchwingungDurchbiegung, PictureBox_SmileySchwingungEigenfrequenz,
+                                       PictureBox_SmileySchwingungEinzelkraft, PictureBox_SmileySchwingungImpuls}
+        For i As Integer = 0 To 3
+            Smileys(i).Image = ImageList_Smileys.Images(If(Erfuellt(i), 0, 1))
+        Next
+        Lbl_Schwingungen_NachweisOK.Visible = Not Erfuellt.Contains(False)
     End Sub
 
 #End Region

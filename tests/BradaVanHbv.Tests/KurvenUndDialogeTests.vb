@@ -37,19 +37,9 @@ Public Class KurvenUndDialogeTests
         Dim Ordner As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(Ordner)
         Dim Pfad As String = Path.Combine(Ordner, "holzwerkstoffe.xml")
-        Dim Datei As New DataSet("Holzwerkstoffe")
-        For Each Tabelle As String In {"EN338", "Benutzerwerkstoffe"}
-            Datei.Tables.Add(Tabelle)
-            For Each Spalte As String In {"Festigkeitsklasse", "f_m_k", "f_t_0_k", "f_t_90_k", "f_c_0_k", "f_c_90_k", "f_v_k", "E_0_mean", "E_90_mean", "E_0_05", "kcr", "Rho", "Material"}
-                Datei.Tables(Tabelle).Columns.Add(Spalte)
-            Next
-        Next
-        Datei.Tables("EN338").Rows.Add("C24", "24", "14", "0.4", "21", "2.5", "4", "11000", "370", "7400", "0.67", "350", "SW")
-        Datei.Tables("Benutzerwerkstoffe").Rows.Add("Eigen1", "28", "16", "0.4", "24", "2.5", "4", "12000", "400", "9000", "0.67", "400", "SW")
-        Datei.WriteXml(Pfad)
-
-        Dim Sprache As Sprachdaten = Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(Sprachdaten))
-        Sprache.String_Hinweis_EigeneWerkstoffe = "Hinweis"
+        Dim UserData_Dir As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "userdata")
+        File.Copy(Path.Combine(UserData_Dir, "holzwerkstoffe.xml"), Pfad)
+        Dim Sprache As New Sprachdaten("german", UserData_Dir)
         Using Frm As New Frm_UserMaterials(Pfad, "Benutzerwerkstoffe", "Speichern", Sprache)
             Frm.Show()
             Dim Grid As DataGridView = Frm.Controls.Find("DataGridView_Werkstoffe", True)(0)
@@ -64,7 +54,8 @@ Public Class KurvenUndDialogeTests
         Assert.Equal("Eigen2", Neu(0))
         Assert.Equal("30.5", Neu("f_m_k"))
         Assert.Equal("GL", Neu("Material"))
-        Assert.Equal("C24", Gelesen.Tables("EN338").Rows(0)(0))
+        ' The other norms' tables are written back unchanged.
+        Assert.Equal("C14", Gelesen.Tables("EN 338").Rows(0)(0))
         Directory.Delete(Ordner, True)
     End Sub
 

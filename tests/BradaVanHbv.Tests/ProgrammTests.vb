@@ -1,0 +1,230 @@
+Imports System.ComponentModel
+Imports System.Reflection
+Imports System.Windows.Forms
+
+''' <summary>
+''' Das Programm, einmal gestartet wie sein Start es tut: das Hauptfenster als Standardinstanz,
+''' mit den Datendateien neben den Tests.
+''' </summary>
+Public Class Programm
+    Public ReadOnly Fenster As MainForm
+
+    Public Sub New()
+        Fenster = BradaVan.Hbv.My.MyProject.Forms.MainForm
+        Fenster.ExeDir = AppDomain.CurrentDomain.BaseDirectory
+        Fenster.UserData_Dir = Fenster.ExeDir & "\userdata"
+        Fenster.Show()
+        Fenster.Flag_ZeigeVerbinderOptiDlg = False
+        Fenster.Flag_ZeigeBrandschutzHinweisDlg = False
+    End Sub
+
+    ''' <summary>
+    ''' Löst ein Ereignis eines Steuerelements aus, wie WinForms es tut, z.B. "OnLeave".
+    ''' </summary>
+    Public Shared Sub Ausloesen(ByVal Steuerelement As Control, ByVal Ereignis As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Steuerelement, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Führt eine Aktion aus und schließt jedes Meldungsfenster, das sie öffnet, wie ein Benutzer;
+    ''' gibt die Anzahl der Meldungen zurück.
+    ''' </summary>
+    Public Function Quittiert(ByVal Aktion As Action) As Integer
+        Dim Anzahl As Integer = 0
+        Dim Uhr As New Timer With {.Interval = 100}
+        AddHandler Uhr.Tick, Sub()
+                                 For Each Meldung As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     If Meldung IsNot Fenster And Meldung.Modal Then
+                                         Meldung.Close()
+                                         Anzahl += 1
+                                     End If
+                                 Next
+                             End Sub
+        Uhr.Start()
+        Aktion()
+        Uhr.Stop()
+        Return Anzahl
+    End Function
+
+    ''' <summary>
+    ''' Gibt einen Wert in ein Feld des Registers System ein und verlässt es; True, wenn er
+    ''' angenommen wurde.
+    ''' </summary>
+    Public Function Eingeben(ByVal Feld As TextBox, ByVal Text As String) As Boolean
+        Feld.Text = Text
+        Dim e As New CancelEventArgs
+        Quittiert(Sub() Ausloesen(Feld, "OnValidating", e))
+        Return Not e.Cancel
+    End Function
+
+    ''' <summary>
+    ''' Der Ausgangszustand: Einfeldträger 6 m, Balken 12/22, nur das Eigengewicht als Last.
+    ''' </summary>
+    Public Sub Zuruecksetzen()
+        Fenster.CheckBox_System_Innenlager1.Checked = False
+        Eingeben(Fenster.Tbx_System_Innenlager1, "0")
+        Eingeben(Fenster.Tbx_System_Balkenhoehe, "22")
+        Eingeben(Fenster.Tbx_System_Balkenbreite, "12")
+        Lasten()
+    End Sub
+
+    ''' <summary>
+    ''' Trägt nach der Eigengewichtszeile die Lastzeilen ein (Lasttyp, Betrag, Position, Länge,
+    ''' KLED, Kategorie als Index, psi0, psi1, psi2) und verlässt das Register Belastung; gibt die
+    ''' Anzahl der Meldungen zurück.
+    ''' </summary>
+    Public Function Lasten(ParamArray Zeilen()() As Object) As Integer
+        Dim Tabelle As DataGridView = Fenster.DataGridView_Belastung
+        While Tabelle.Rows.Count > 2
+            Tabelle.Rows.RemoveAt(1)
+        End While
+        Dim Kategorien = CType(Tabelle.Columns(6).CellTemplate, DataGridViewComboBoxCell).Items
+        For Each Werte() As Object In Zeilen
+            Dim Zeile As DataGridViewRow = Tabelle.Rows(Tabelle.Rows.Add())
+            Zeile.Cells(0).Value = Zeile.Index + 1
+            For i As Integer = 0 To 8
+                Zeile.Cells(i + 1).Value = If(i = 5, Kategorien(Werte(i)), Werte(i))
+            Next
+        Next
+        Return Quittiert(Sub() Ausloesen(Fenster.TabPage_Belastung, "OnLeave", EventArgs.Empty))
+    End Function
+
+    Public Function Nutzlast(ByVal Betrag As String) As Object()
+        Return {Fenster.Sprache.String_Gleichlast, Betrag, Nothing, Nothing, Fenster.Sprache.String_mittel, 0, "0.7", "0.5", "0.3"}
+    End Function
+End Class
+
+<CollectionDefinition("Programm")>
+Public Class ProgrammSammlung
+    Implements ICollectionFixture(Of Programm)
+End Class
+
+''' <summary>
+''' Das Hauptfenster mit dem Rechenkern, so wie das Programm beide verbindet.
+''' </summary>
+<Collection("Programm")>
+Public Class ProgrammTests
+    Private ReadOnly P As Programm
+    Private ReadOnly F As MainForm
+
+    Public Sub New(ByVal Programm As Programm)
+        P = Programm
+        F = Programm.Fenster
+        P.Zuruecksetzen()
+    End Sub
+
+    <Fact>
+    Public Sub Programm_startet_zum_Hauptfenster_mit_dem_Eigengewicht()
+        Assert.True(F.Visible)
+        Assert.StartsWith(F.Sprache.String_Bemessungsprogramm, F.Text)
+        Assert.Equal(Enums.Bemessungsnormen.EC5, F.HbvTraeger.Bemessungsnorm)
+        Assert.Equal(F.Sprache.String_Eigengewicht, F.DataGridView_Belastung.Rows(0).Cells(10).Value)
+        ' 7 cm Beton, 12/22 Holz mit 5 kN/m³ bei 1 m Achsabstand
+        Assert.Equal(0.07 * 25 + 0.12 * 0.22 * 5, F.HbvTraeger.Lastfaelle(0).Betrag, 2)
+        Assert.True(F.EtaPanel_Verbinder_RandSpannung.Value > 0)
+    End Sub
+
+    <Fact>
+    Public Sub Einfeldtraeger_gibt_die_Schnittgroessen_und_die_Ausnutzung()
+        P.Lasten(P.Nutzlast("2.0"))
+        Dim Q As Lastfall = F.HbvTraeger.Lastfaelle(1)
+        Dim Mitte As Zustandsvektor = Q.CharakteristischeSchnittgroessen_t0(100)
+        ' q = 2 kN/m² auf 1 m Achsabstand, l = 6 m: M = q·l²/8 = 9 kNm, V = q·l/2 = 6 kN
+        Assert.Equal(9000000.0, Mitte.Moment_Holz + Mitte.Moment_Beton + Mitte.Normalkraft_Holz * F.HbvTraeger.Schwerpunktabstand, 0)
+        Assert.Equal(6000.0, Q.CharakteristischeSchnittgroessen_t0(0).Querkraft_Holz, 0)
+        Assert.True(F.HbvTraeger.MaxEtaRand_t0 > 1)
+
+        P.Eingeben(F.Tbx_System_Balkenhoehe, "30")
+        P.Eingeben(F.Tbx_System_Balkenbreite, "20")
+        Programm.Ausloesen(F.TabPage_Verbinderanordnung, "OnEnter", EventArgs.Empty)
+        Assert.True(F.HbvTraeger.MaxEtaRand_t0 < 1)
+        Assert.True(F.HbvTraeger.MaxEtaRand_too < 1)
+    End Sub
+
+    <Theory>
+    <InlineData(Enums.Ueberlagerungsnorm.EC0, 1.35, 1.5 * 0.7, "1.35*(LF1) + 1.5*LF3 + 1.5*0.7*LF2")>
+    <InlineData(Enums.Ueberlagerungsnorm.SIA260, 1.35, 0.7, "1.35*(LF1) + 1.5*LF3 + 1.5*0.7*LF2")>
+    <InlineData(Enums.Ueberlagerungsnorm.NTC, 1.3, 1.5 * 0.7, "1.3*(LF1) + 1.5*LF3 + 1.5*0.7*LF2")>
+    Public Sub Lastkombinationen_waehlen_die_massgebende(ByVal Norm As Enums.Ueberlagerungsnorm, ByVal GammaG As Double, ByVal FaktorBegleit As Double, ByVal Name As String)
+        ' Zwei gleiche Nutzlasten: die kurze (kmod 0.9) führt, die mittlere begleitet mit psi0 = 0.7.
+        P.Lasten(P.Nutzlast("2.0"), {F.Sprache.String_Gleichlast, "2.0", Nothing, Nothing, F.Sprache.String_kurz, 0, "0.6", "0.2", "0"})
+        F.HbvTraeger.UeberlagerungsNorm = Norm
+        F.HbvTraeger.Berechnung()
+        Dim M = Function(Lf As Integer) F.HbvTraeger.Lastfaelle(Lf).CharakteristischeSchnittgroessen_t0(100).Moment_Holz
+        Dim Kombi As Lastkombination = F.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Moment
+        Assert.Equal(Name, Kombi.Name)
+        Assert.Equal(GammaG * M(0) + 1.5 * M(2) + FaktorBegleit * M(1), Kombi.Schnittgroessen_t0(100).Moment_Holz, 0)
+        F.HbvTraeger.UeberlagerungsNorm = Enums.Ueberlagerungsnorm.EC0
+    End Sub
+
+    <Fact>
+    Public Sub Lastzeilen_werden_Lastfaelle_und_Zeilen_loeschen_nummeriert_neu()
+        Assert.Equal(0, P.Lasten(P.Nutzlast("2.0"), {F.Sprache.String_Einzellast, "5", "2", Nothing, F.Sprache.String_kurz, 1, "0.7", "0.5", "0.3"}))
+        Dim Einzel As Lastfall = F.HbvTraeger.Lastfaelle(2)
+        Assert.Equal(Enums.Lastart.Einzellast, Einzel.Lastart)
+        Assert.Equal(Enums.KLED.kurz, Einzel.KLED)
+        Assert.Equal(2, Einzel.Lastkategorie)
+        ' 5 kN bei 2 m auf 6 m: A = 5·4/6
+        Assert.Equal(5000.0 * 4 / 6, Einzel.EinfeldtraegerSchnittgroessen.A, 3)
+
+        F.DataGridView_Belastung.ClearSelection()
+        F.DataGridView_Belastung.Rows(1).Cells(2).Selected = True
+        Programm.Ausloesen(F.btn_Belastung_ZeileLoeschen, "OnClick", EventArgs.Empty)
+        Assert.Equal(2, F.HbvTraeger.Lastfaelle.Count)
+        Assert.Equal(2, F.DataGridView_Belastung.Rows(1).Cells(0).Value)
+        Assert.Equal(Enums.Lastart.Einzellast, F.HbvTraeger.Lastfaelle(1).Lastart)
+        ' Ohne veränderliche Last wird darauf hingewiesen.
+        Assert.Equal(1, P.Lasten())
+    End Sub
+
+    <Fact>
+    Public Sub Register_System_weist_falsche_Werte_ab()
+        Assert.False(P.Eingeben(F.Tbx_System_Plattendicke, "abc"))
+        Assert.False(P.Eingeben(F.Tbx_System_Plattendicke, "3"))
+        Assert.False(P.Eingeben(F.Tbx_System_Balkenbreite, "4"))
+        Assert.Equal(70.0, F.HbvTraeger.BetonPlatte.Plattendicke)
+        Assert.True(P.Eingeben(F.Tbx_System_Plattendicke, "8,5"))
+        Assert.Equal(85.0, F.HbvTraeger.BetonPlatte.Plattendicke)
+        Assert.True(P.Eingeben(F.Tbx_System_Plattendicke, "7"))
+    End Sub
+
+    <Fact>
+    Public Sub Verbinderreihen_passen_in_die_Balkenbreite()
+        F.CheckBox_Verbinder_paarweise.Checked = False
+        Assert.Equal(4, F.Cbx_Verbinder_Reihenanzahl.Items.Count)
+        F.CheckBox_Verbinder_paarweise.Checked = True
+        Assert.Equal(2, F.Cbx_Verbinder_Reihenanzahl.Items.Count)
+        P.Eingeben(F.Tbx_System_Balkenbreite, "20")
+        Assert.Equal(4, F.Cbx_Verbinder_Reihenanzahl.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Schwingungsnachweis_vergleicht_mit_den_Grenzwerten()
+        P.Lasten(P.Nutzlast("2.0"))
+        Programm.Ausloesen(F.Btn_Schwingungsnachweis, "OnClick", EventArgs.Empty)
+        Dim f1 As Double = F.HbvTraeger.Eigenfrequenz_f0
+        Assert.Equal(F.HbvTraeger.VerformungSchwingungWinstQperm.ToString("0.00"), F.Tbx_DurchbiegungSchwingung.Text)
+        ' Das Dämpfungsmaß 0,025 des Registers, mit Komma geschrieben.
+        Assert.Equal((100 ^ (f1 * 0.025 - 1)).ToString("0.000"), F.Tbx_Grenz_Sondernachweis2.Text)
+        ' Der schlanke Balken erfüllt die Durchbiegungsgrenze von 6 mm nicht.
+        Assert.True(F.HbvTraeger.VerformungSchwingungWinstQperm > 6)
+        Assert.False(F.Lbl_Schwingungen_NachweisOK.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Biegezugbewehrung_ueber_dem_Innenlager()
+        P.Lasten(P.Nutzlast("2.0"))
+        F.CheckBox_System_Innenlager1.Checked = True
+        Assert.True(P.Eingeben(F.Tbx_System_Innenlager1, "3"))
+        ' Beim Verlassen der Verbinderanordnung wird gerechnet und auf die Iteration hingewiesen.
+        Assert.Equal(1, P.Quittiert(Sub() Programm.Ausloesen(F.TabPage_Verbinderanordnung, "OnLeave", EventArgs.Empty)))
+        F.Tbx_zs1.Text = "10"
+        Programm.Ausloesen(F.ZustandI_Btn_Berechnung, "OnClick", EventArgs.Empty)
+        Dim erfAs() As Double = F.HbvTraeger.BetonPlatte.ErfStuetzBew
+        Assert.True(F.Flag_StuetzbewehrungBerechnet)
+        Assert.True(erfAs(100) > 0)
+        Assert.Equal(0.0, erfAs(0))
+        Assert.Same(erfAs, F.CurveErfAs.Curve)
+    End Sub
+
+End Class
