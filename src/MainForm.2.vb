@@ -358,19 +358,14 @@ Partial Public Class MainForm
             MsgBox("Config file is missing!", MsgBoxStyle.Exclamation)
         End Try
 
-        ' ShowDialog blocks until the new form closes, so this form stays hidden underneath and is
-        ' only closed afterwards. Each restart nests one more hidden form.
-        Me.Hide()
+        ' The program starts anew and reads the code from config.xml. Its classes read the main
+        ' window through the default instance, so a second MainForm in this process would compute
+        ' with the settings of this one.
         'Hauptform neu laden und anzeigen:
-        Dim HauptForm As New MainForm
-        ' Norm is set before ShowDialog so it is already there when the new form loads.
-        HauptForm.Norm = Norm
-        HauptForm.ShowDialog()
-        Me.Close()
-        Me.Dispose()
+        Application.Restart()
     End Sub
     ''' <summary>
-    ''' Switches the design code to the DIN 1052 setting, saves it and restarts the form. This sub
+    ''' Switches the design code to the DIN 1052 setting, saves it and restarts the program. This sub
     ''' has no Handles clause, so it only runs when attached with AddHandler.
     ''' </summary>
     Private Sub DIN10522008ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -390,18 +385,11 @@ Partial Public Class MainForm
         End Try
 
 
-        Me.Hide()
         'Hauptform neu laden und anzeigen:
-        Dim HauptForm As New MainForm
-
-        HauptForm.Norm = Bemessungsnormen.DIN1052_2004
-
-        HauptForm.ShowDialog()
-        Me.Close()
-        Me.Dispose()
+        Application.Restart()
     End Sub
     ''' <summary>
-    ''' Switches to SIA 265, saves it and restarts the form in the same way.
+    ''' Switches to SIA 265, saves it and restarts the program in the same way.
     ''' </summary>
     Private Sub SIA2652003ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SIA2652003ToolStripMenuItem.Click
 
@@ -418,18 +406,11 @@ Partial Public Class MainForm
             MsgBox("Config file is missing!", MsgBoxStyle.Exclamation)
         End Try
 
-        Me.Hide()
         'Hauptform neu laden und anzeigen:
-        Dim HauptForm As New MainForm
-
-        HauptForm.Norm = Bemessungsnormen.SIA_265
-
-        HauptForm.ShowDialog()
-        Me.Close()
-        Me.Dispose()
+        Application.Restart()
     End Sub
     ''' <summary>
-    ''' Switches to Eurocode 5, saves it and restarts the form.
+    ''' Switches to Eurocode 5, saves it and restarts the program.
     ''' </summary>
     Private Sub Eurocode5ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Eurocode5ToolStripMenuItem.Click
 
@@ -450,17 +431,11 @@ Partial Public Class MainForm
 
         Configs.Dispose()
 
-        Me.Hide()
         'Hauptform neu laden und anzeigen:
-        Dim HauptForm As New MainForm
-
-        HauptForm.Norm = Bemessungsnormen.EC5
-        HauptForm.ShowDialog()
-
-        Me.Dispose()
+        Application.Restart()
     End Sub
     ''' <summary>
-    ''' Switches to NTC 2008, saves it and restarts the form.
+    ''' Switches to NTC 2008, saves it and restarts the program.
     ''' </summary>
     Private Sub NTC2008ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NTC2008ToolStripMenuItem.Click
 
@@ -476,15 +451,8 @@ Partial Public Class MainForm
             MsgBox("Config file is missing!", MsgBoxStyle.Exclamation)
         End Try
 
-        Me.Hide()
         'Hauptform neu laden und anzeigen:
-        Dim HauptForm As New MainForm
-
-        HauptForm.Norm = Bemessungsnormen.NTC_2008
-        HauptForm.ShowDialog()
-
-        Me.Close()
-        Me.Dispose()
+        Application.Restart()
     End Sub
 
     ''' <summary>

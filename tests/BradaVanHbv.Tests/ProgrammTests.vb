@@ -22,21 +22,26 @@ Public Class Programm
     ''' Löst ein Ereignis eines Steuerelements aus, wie WinForms es tut, z.B. "OnLeave".
     ''' </summary>
     Public Shared Sub Ausloesen(ByVal Steuerelement As Control, ByVal Ereignis As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Steuerelement, {e})
+        Steuerelement.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Steuerelement, {e})
     End Sub
 
     ''' <summary>
-    ''' Führt eine Aktion aus und schließt jedes Meldungsfenster, das sie öffnet, wie ein Benutzer;
-    ''' gibt die Anzahl der Meldungen zurück.
+    ''' Führt eine Aktion aus und antwortet auf jedes Fenster, das sie öffnet, wie ein Benutzer: ein
+    ''' Dateidialog speichert oder öffnet den vorgegebenen Namen, eine Meldung wird geschlossen.
+    ''' Gibt die Anzahl der Meldungen zurück.
     ''' </summary>
     Public Function Quittiert(ByVal Aktion As Action) As Integer
         Dim Anzahl As Integer = 0
         Dim Uhr As New Timer With {.Interval = 100}
         AddHandler Uhr.Tick, Sub()
-                                 For Each Meldung As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                     If Meldung IsNot Fenster And Meldung.Modal Then
-                                         Meldung.Close()
+                                 For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     If Dialog Is Fenster Or Not Dialog.Modal Then Continue For
+                                     Dim Annehmen As Button = Knoepfe(Dialog).FirstOrDefault(Function(b) b.Text = "Save" Or b.Text = "Open")
+                                     If Annehmen Is Nothing Then
+                                         Dialog.Close()
                                          Anzahl += 1
+                                     Else
+                                         Annehmen.PerformClick()
                                      End If
                                  Next
                              End Sub
@@ -87,6 +92,10 @@ Public Class Programm
             Next
         Next
         Return Quittiert(Sub() Ausloesen(Fenster.TabPage_Belastung, "OnLeave", EventArgs.Empty))
+    End Function
+
+    Private Shared Function Knoepfe(ByVal Behaelter As Control) As IEnumerable(Of Button)
+        Return Behaelter.Controls.Cast(Of Control).SelectMany(Function(c) If(TypeOf c Is Button, {CType(c, Button)}, Knoepfe(c)))
     End Function
 
     Public Function Nutzlast(ByVal Betrag As String) As Object()
@@ -225,6 +234,53 @@ Public Class ProgrammTests
         Assert.True(erfAs(100) > 0)
         Assert.Equal(0.0, erfAs(0))
         Assert.Same(erfAs, F.CurveErfAs.Curve)
+    End Sub
+
+    <Fact>
+    Public Sub Projektdatei_wird_gespeichert_und_wieder_geoeffnet()
+        Dim Datei As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".hbv")
+        P.Eingeben(F.Tbx_System_Balkenhoehe, "30")
+        P.Lasten(P.Nutzlast("2.5"))
+        F.Tbx_Schall_Ln_w.Text = "55"
+        F.SaveFileDlg.FileName = Datei
+        P.Quittiert(Sub() F.MenuItem_save.PerformClick())
+
+        P.Zuruecksetzen()
+        F.Tbx_Schall_Ln_w.Text = "0"
+        F.TabControl.SelectedIndex = 0
+        F.OpenFileDlg.FileName = Datei
+        P.Quittiert(Sub() F.MenuItem_open.PerformClick())
+        Assert.Equal(300.0, F.HbvTraeger.Holzbalken.Balkenhoehe)
+        Assert.Equal(2, F.HbvTraeger.Lastfaelle.Count)
+        Assert.Equal(2.5F, F.HbvTraeger.Lastfaelle(1).Betrag)
+        Assert.Equal("2.5", F.DataGridView_Belastung.Rows(1).Cells(2).Value)
+        Assert.Equal("55", F.Tbx_Schall_Ln_w.Text)
+        File.Delete(Datei)
+    End Sub
+
+    <Fact>
+    Public Sub Sprachwechsel_zeigt_die_Lasten_in_der_neuen_Sprache()
+        P.Lasten(P.Nutzlast("2.0"))
+        F.EnglishToolStripMenuItem.PerformClick()
+        Assert.Equal("english", F.Sprache.Sprache)
+        Assert.Equal(F.Sprache.String_Gleichlast, F.DataGridView_Belastung.Rows(1).Cells(1).Value)
+        Assert.Equal(F.Sprache.String_mittel, F.DataGridView_Belastung.Rows(1).Cells(5).Value)
+        Assert.Equal(0, P.Lasten(P.Nutzlast("2.0")))
+        Assert.Equal(2, F.HbvTraeger.Lastfaelle.Count)
+        F.DeutschToolStripMenuItem.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Dxf_Export_des_Verbinderquerschnitts()
+        Dim Datei As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".dxf")
+        F.SaveFileDialog_dxf.FileName = Datei
+        P.Quittiert(Sub() Programm.Ausloesen(F.ContextMenuStrip_DXF, "OnItemClicked", New ToolStripItemClickedEventArgs(F.ContextMenuStrip_DXF.Items(0))))
+        Dim Zeilen() As String = File.ReadAllLines(Datei)
+        Assert.Equal("EOF", Zeilen.Last())
+        ' Querschnitt mit den Verbindern auf ihrer eigenen Ebene.
+        Assert.Contains("ENTITIES", Zeilen)
+        Assert.Contains("ScrewLayer", Zeilen)
+        File.Delete(Datei)
     End Sub
 
 End Class
