@@ -1,6 +1,7 @@
 Imports System.ComponentModel
 Imports System.Reflection
 Imports System.Windows.Forms
+Imports PdfSharp.Pdf.IO
 
 ''' <summary>
 ''' Das Programm, einmal gestartet wie sein Start es tut: das Hauptfenster als Standardinstanz,
@@ -282,5 +283,30 @@ Public Class ProgrammTests
         Assert.Contains("ScrewLayer", Zeilen)
         File.Delete(Datei)
     End Sub
+
+    <Fact>
+    Public Sub Drucken_fuellt_mehrere_Seiten_und_laesst_abgewaehlte_Abschnitte_weg()
+        Dim Abschnitte As CheckBox() = {F.CheckBox_SchwingungDrucken, F.CheckBox_StbDrucken, F.CheckBox_BrandschutzDrucken, F.CheckBox_SchallschutzDrucken}
+        Dim Alle As Integer = Drucken()
+        For Each Box As CheckBox In Abschnitte
+            Box.Checked = False
+        Next
+        Dim Ohne As Integer = Drucken()
+        For Each Box As CheckBox In Abschnitte
+            Box.Checked = True
+        Next
+        Assert.True(Ohne > 1)
+        Assert.True(Ohne < Alle)
+    End Sub
+
+    ''' <summary>
+    ''' Klickt "Drucken", schließt die Vorschau und zählt die Seiten des Ausdrucks als PDF.
+    ''' </summary>
+    Private Function Drucken() As Integer
+        P.Quittiert(Sub() Programm.Ausloesen(F.Btn_Ausdruck_Drucken, "OnClick", EventArgs.Empty))
+        Dim Pfad As String = Path.GetTempFileName()
+        F.PrintSystem.ExportToPdf(Pfad)
+        Return PdfReader.Open(Pfad, PdfDocumentOpenMode.Import).PageCount
+    End Function
 
 End Class
