@@ -222,6 +222,22 @@ Partial Public Class MainForm
         Flag_EigengewichtGenerated = True
     End Sub
 
+    ''' <summary>
+    ''' A category chosen in the load grid brings its combination factors psi0 to psi2 from the
+    ''' selected coefficient source, found by its text in the current language.
+    ''' </summary>
+    Private Sub DataGridView_Belastung_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView_Belastung.CellValueChanged
+        If Not FlagInitialized Or e.ColumnIndex <> 6 Or e.RowIndex < 0 Then Exit Sub
+        Dim Kategorie As String = ParseStr(DataGridView_Belastung.Rows(e.RowIndex).Cells(6).Value)
+        For Each Beiwerte As DataRow In Lastbeiwerte.Tables(Cbx_Belastung_Normauswahl.SelectedIndex).Rows
+            If Kategorie = Beiwerte(0).ToString & " - " & Beiwerte(Sprache.Sprache).ToString Then
+                For k As Integer = 0 To 2
+                    DataGridView_Belastung.Rows(e.RowIndex).Cells(7 + k).Value = Beiwerte("psi" & k).ToString
+                Next
+            End If
+        Next
+    End Sub
+
 #End Region
 
 #Region "System"

@@ -183,6 +183,9 @@ Public Class ProgrammTests
         Assert.Equal(2, F.HbvTraeger.Lastfaelle.Count)
         Assert.Equal(2, F.DataGridView_Belastung.Rows(1).Cells(0).Value)
         Assert.Equal(Enums.Lastart.Einzellast, F.HbvTraeger.Lastfaelle(1).Lastart)
+        ' Eine gewählte Kategorie bringt ihre Beiwerte mit: Kategorie C, 0.7 / 0.7 / 0.6.
+        F.DataGridView_Belastung.Rows(1).Cells(6).Value = CType(F.DataGridView_Belastung.Columns(6).CellTemplate, DataGridViewComboBoxCell).Items(2)
+        Assert.Equal("0.6", F.DataGridView_Belastung.Rows(1).Cells(9).Value)
         ' Ohne veränderliche Last wird darauf hingewiesen.
         Assert.Equal(1, P.Lasten())
     End Sub
