@@ -225,7 +225,7 @@ Public Class ProgrammTests
     End Sub
 
     <Fact>
-    Public Sub Biegezugbewehrung_ueber_dem_Innenlager()
+    Public Sub Mehrfeldtraeger_Biegezugbewehrung_und_Steifigkeitsiteration()
         P.Lasten(P.Nutzlast("2.0"))
         F.CheckBox_System_Innenlager1.Checked = True
         Assert.True(P.Eingeben(F.Tbx_System_Innenlager1, "3"))
@@ -233,11 +233,26 @@ Public Class ProgrammTests
         Assert.Equal(1, P.Quittiert(Sub() Programm.Ausloesen(F.TabPage_Verbinderanordnung, "OnLeave", EventArgs.Empty)))
         F.Tbx_zs1.Text = "10"
         Programm.Ausloesen(F.ZustandI_Btn_Berechnung, "OnClick", EventArgs.Empty)
-        Dim erfAs() As Double = F.HbvTraeger.BetonPlatte.ErfStuetzBew
+        Dim Platte As Betonplatte = F.HbvTraeger.BetonPlatte
         Assert.True(F.Flag_StuetzbewehrungBerechnet)
-        Assert.True(erfAs(100) > 0)
-        Assert.Equal(0.0, erfAs(0))
-        Assert.Same(erfAs, F.CurveErfAs.Curve)
+        Assert.True(Platte.ErfStuetzBew(100) > 0)
+        Assert.Equal(0.0, Platte.ErfStuetzBew(0))
+        Assert.Same(Platte.ErfStuetzBew, F.CurveErfAs.Curve)
+
+        ' Gewählt: 20 % mehr als erforderlich, von 2 m bis 4 m.
+        F.Tbx_Stuetzbewehrung_As1.Text = (Platte.ErfStuetzBew(100) * 1.2 / 100).ToString("0.00")
+        F.Tbx_Stuetzbewehrung_As1von.Text = "2"
+        F.Tbx_Stuetzbewehrung_As1bis.Text = "4"
+        Programm.Ausloesen(F.Btn_Stuetzbewehrung_As_uebernehmen, "OnClick", EventArgs.Empty)
+        Assert.Equal(ParseDbl(F.Tbx_Stuetzbewehrung_As1.Text) * 100, Platte.VorhStuetzBew(100), 2)
+        Assert.Equal(0.0F, Platte.VorhStuetzBew(0))
+        Assert.Equal(10.0F, Platte.VorhZsStuetzbewehrung(100))
+        Assert.Same(Platte.VorhStuetzBew, F.CurveErfAs.Deckungslinie)
+
+        Programm.Ausloesen(F.Btn_Verbinderanordnung_Berechnung, "OnClick", EventArgs.Empty)
+        Assert.True(F.Flag_IterationDone)
+        ' Über dem Innenlager reißt die Platte, ihre Biegesteifigkeit sinkt unter die im Feld.
+        Assert.True(Platte.BiegeSteifigkeit_t0(100) < Platte.BiegeSteifigkeit_t0(25))
     End Sub
 
     <Fact>
