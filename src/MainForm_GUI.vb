@@ -51,6 +51,7 @@ Partial Public Class MainForm
                 HbvTraeger.UeberlagerungsNorm = Enums.Ueberlagerungsnorm.SIA260
         End Select
         HbvTraeger.Bemessungsnorm = Norm
+        Lbl_System_Bemessungsnorm.Text = Defaultdaten.Item("Norm").ToString
         ' kmod, gamma_M and kdef of the timber beam depend on the design code.
         _HolzBalken = New Holzbalken(Norm)
         HbvTraeger.Holzbalken = _HolzBalken
@@ -102,8 +103,8 @@ Partial Public Class MainForm
         For i As Integer = 0 To ImageList_Aufbau.Images.Count - 1
             ImageCmbAufbauten.Items.Add(New ImageComboItem With {.ImageIndex = i, .Text = Sprache.String_Deckenbelag & " " & (i + 1)})
         Next
+        ' The concrete code follows the design code when the System tab is applied below.
         Cbx_System_Materialnorm.SelectedIndex = 0
-        Cbx_System_Beton_Materialnorm.SelectedIndex = 0
         Cbx_Belastung_Normauswahl.SelectedIndex = 0
         ImageCmbDeckentypen.SelectedIndex = 0
         ImageCmbAufbauten.SelectedIndex = 0
