@@ -55,7 +55,6 @@ Partial Public Class MainForm
         ' kmod, gamma_M and kdef of the timber beam depend on the design code.
         _HolzBalken = New Holzbalken(Norm)
         HbvTraeger.Holzbalken = _HolzBalken
-        HbvTraeger.Holzwichte = ParseDbl(Tbx_System_Holzwichte.Text)
         Flag_ZeigeVerbinderOptiDlg = CBool(Defaultdaten.Item("VerbinderOptiHinweis"))
         Flag_ZeigeBrandschutzHinweisDlg = CBool(Defaultdaten.Item("BrandschutzHinweis"))
 
@@ -103,7 +102,8 @@ Partial Public Class MainForm
         For i As Integer = 0 To ImageList_Aufbau.Images.Count - 1
             ImageCmbAufbauten.Items.Add(New ImageComboItem With {.ImageIndex = i, .Text = Sprache.String_Deckenbelag & " " & (i + 1)})
         Next
-        ' The concrete code follows the design code when the System tab is applied below.
+        ' The first entries; the concrete code follows the design code when the System tab is
+        ' applied below.
         Cbx_System_Materialnorm.SelectedIndex = 0
         Cbx_Belastung_Normauswahl.SelectedIndex = 0
         ImageCmbDeckentypen.SelectedIndex = 0
@@ -114,6 +114,7 @@ Partial Public Class MainForm
         Cbx_Verbinderanordnung_OptiBereiche.SelectedIndex = 2
 
         FlagInitialized = True
+        ' Applies the System tab, the timber density and the connector rows for the beam width.
         Validate_SystemTab(Tbx_System_Balkenbreite, New CancelEventArgs)
 
         EigengewichtEintragen()
