@@ -151,16 +151,15 @@ Partial Public Class MainForm
             Lbl_Stuetzbereich_HinweisEinfeld.Visible = True
             Lbl_Stuetzbereich_HinweisEinfeld.Enabled = True
         End If
-        ' CSng throws on non-numeric text. The result is in mm, so 5 m becomes 5000.
-        HbvTraeger.Stuetzweite = CSng(Tbx_System_Stuetzweite.Text) * 1000 '[mm]
+        ' The result is in mm, so 5 m becomes 5000.
+        HbvTraeger.Stuetzweite = Parsing.ParseDbl(Tbx_System_Stuetzweite.Text) * 1000 '[mm]
         HbvTraeger.Schalungsdicke = Parsing.ParseDbl(Tbx_System_Schalungsdicke.Text)
-        HbvTraeger.Schalungswichte = Tbx_System_Schalungswichte.Text
+        HbvTraeger.Schalungswichte = Parsing.ParseDbl(Tbx_System_Schalungswichte.Text)
         ' The height and width are entered in cm and stored in mm, so 24 cm becomes 240.
         HbvTraeger.Holzbalken.Balkenhoehe = Parsing.ParseDbl(Tbx_System_Balkenhoehe.Text) * 10 '[mm]
         HbvTraeger.Holzbalken.Balkenbreite = Parsing.ParseDbl(Tbx_System_Balkenbreite.Text) * 10 '[mm]
 
-        ' The text is converted to a number implicitly, so non-numeric input throws here.
-        HbvTraeger.BalkenAchsAbstand = Tbx_System_Achsabstand.Text * 1000 '[mm]
+        HbvTraeger.BalkenAchsAbstand = Parsing.ParseDbl(Tbx_System_Achsabstand.Text) * 1000 '[mm]
 
         HbvTraeger.InnenLager1.Lager_Existiert = CheckBox_System_Innenlager1.Checked
         HbvTraeger.InnenLager2.Lager_Existiert = CheckBox_System_Innenlager2.Checked
@@ -225,8 +224,8 @@ Partial Public Class MainForm
 
         ' The combo box index is zero-based, so the first entry means service class 1.
         HbvTraeger.Holzbalken.Nutzungsklasse = Cbx_System_Nkl.SelectedIndex + 1
-        HbvTraeger.Schalungsdicke = CDbl(Tbx_System_Schalungsdicke.Text)
-        HbvTraeger.Schalungswichte = CDbl(Tbx_System_Schalungswichte.Text)
+        HbvTraeger.Schalungsdicke = Parsing.ParseDbl(Tbx_System_Schalungsdicke.Text)
+        HbvTraeger.Schalungswichte = Parsing.ParseDbl(Tbx_System_Schalungswichte.Text)
         ' Any formwork thickness greater than 0 forces the connector type at index 1.
         If HbvTraeger.Schalungsdicke > 0 Then
             Cbx_Verbinder_Verbindertyp.SelectedIndex = 1
@@ -275,7 +274,7 @@ Partial Public Class MainForm
 
         'Feldliste durch die Lage des Innen- bzw. Stützenlagers bestimmen
 
-        TempFeldliste(0) = CDbl(Tbx_System_Stuetzweite.Text) * 1000
+        TempFeldliste(0) = Parsing.ParseDbl(Tbx_System_Stuetzweite.Text) * 1000
         If HbvTraeger.InnenLager1.Lager_Existiert And HbvTraeger.InnenLager2.Lager_Existiert = False Then
             TempFeldliste(1) = HbvTraeger.InnenLager1.LagerPosition
             TempFeldliste(2) = TempFeldliste(0) - TempFeldliste(1)
@@ -314,7 +313,7 @@ Partial Public Class MainForm
         Dim Plattendicke As Double = Parsing.ParseDbl(Tbx_System_Plattendicke.Text) * 10
         ' After sorting, index 3 holds the largest entry of the field list. The kE factor from the
         ' combo box is divided by 10000 before it is passed to the slab.
-        _Platte = New Betonplatte(Betonsorte, Betonwerkstoffe, StbNorm, Plattendicke, Me.HbvTraeger.BalkenAchsAbstand, TempFeldliste(3), CDbl(Cbx_System_Beton_kEFaktor.Text) / 10000, CheckBox_System_Ortbeton.Checked)
+        _Platte = New Betonplatte(Betonsorte, Betonwerkstoffe, StbNorm, Plattendicke, Me.HbvTraeger.BalkenAchsAbstand, TempFeldliste(3), Parsing.ParseDbl(Cbx_System_Beton_kEFaktor.Text) / 10000, CheckBox_System_Ortbeton.Checked)
 
 
         HbvTraeger.BetonPlatte = _Platte
@@ -329,6 +328,14 @@ Partial Public Class MainForm
         Flag_StuetzbewehrungGesetzt = False
         Flag_IterationDone = False
         Flag_StuetzbewehrungBerechnet = False
+
+        ' The self-weight and the load cases follow the system (the new slab takes the final
+        ' shrinkage from the load tab), and the beam is computed with them.
+        HbvTraeger.Holzwichte = Parsing.ParseDbl(Tbx_System_Holzwichte.Text)
+        HbvTraeger.VerbinderKonfiguration.Balkenbreite = HbvTraeger.Holzbalken.Balkenbreite
+        If Flag_EigengewichtGenerated Then EigengewichtEintragen()
+        AktualisiereLastfaelle()
+        RefreshHBV()
 
     End Sub
 

@@ -215,9 +215,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub Cbx_System_Beton_kEFaktor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cbx_System_Beton_kEFaktor.SelectedIndexChanged
-        ' The text is converted with the current culture and divided by 10000, so "5000" gives
-        ' 0.5.
-        HbvTraeger.BetonPlatte.kEFaktor = Cbx_System_Beton_kEFaktor.Text / 10000D
+        ' The text is divided by 10000, so "5000" gives 0.5.
+        HbvTraeger.BetonPlatte.kEFaktor = Parsing.ParseDbl(Cbx_System_Beton_kEFaktor.Text) / 10000D
     End Sub
 
     Private Sub Cbx_System_Materialnorm_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cbx_System_Materialnorm.SelectedIndexChanged
@@ -356,9 +355,8 @@ Partial Public Class MainForm
                 K_typ = Enums.Beton.C20_25
         End Select
 
-        ' The text is converted with the current culture and multiplied by 1000, so "6.5" becomes
-        ' 6500.
-        c_L(0) = Tbx_System_Stuetzweite.Text * 1000.0
+        ' The text is multiplied by 1000, so "6.5" becomes 6500.
+        c_L(0) = Parsing.ParseDbl(Tbx_System_Stuetzweite.Text) * 1000.0
 
         If HbvTraeger.InnenLager1.Lager_Existiert = True And HbvTraeger.InnenLager2.Lager_Existiert = False Then
             c_L(1) = HbvTraeger.InnenLager1.LagerPosition
@@ -396,7 +394,7 @@ Partial Public Class MainForm
         Array.Sort(c_L)
         ' The entry is multiplied by 10, so 12 becomes 120.
         Dim h As Double = Parsing.ParseDbl(Tbx_System_Plattendicke.Text) * 10D
-        kef = Cbx_System_Beton_kEFaktor.Text / 10000D
+        kef = Parsing.ParseDbl(Cbx_System_Beton_kEFaktor.Text) / 10000D
         ' A new Betonplatte replaces the old one, so reinforcement values set earlier are dropped.
         ' TabPage_Stahlbeton_Enter writes them again from its controls.
         HbvTraeger.BetonPlatte = New Betonplatte(K_typ, Betonwerkstoffe, StbNorm, h, HbvTraeger.BalkenAchsAbstand, c_L(3), kef, True)

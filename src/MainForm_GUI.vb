@@ -114,12 +114,10 @@ Partial Public Class MainForm
         Cbx_Verbinderanordnung_OptiBereiche.SelectedIndex = 2
 
         FlagInitialized = True
-        ' Applies the System tab, the timber density and the connector rows for the beam width.
+        ' Row 0 of the empty grid takes the self-weight.
+        Flag_EigengewichtGenerated = True
+        ' Applies the System tab, the self-weight and the connector rows, and computes the beam.
         Validate_SystemTab(Tbx_System_Balkenbreite, New CancelEventArgs)
-
-        EigengewichtEintragen()
-        AktualisiereLastfaelle()
-        RefreshHBV()
     End Sub
 
     Private Function LadeDaten(ByVal Dateiname As String, ByVal Fehlermeldung As String) As DataSet
@@ -204,15 +202,15 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Puts the self-weight into row 0 of the load grid, the first (assembly) load case: concrete
     ''' (25 kN/m³), formwork and timber beam per m² of floor. Example: 70 mm slab, no formwork and a
-    ''' 120 x 220 beam of 5 kN/m³ at 1 m spacing give 1.75 + 0.13 = 1.88 kN/m².
+    ''' 120 x 220 beam of 5 kN/m³ at 1 m spacing give 1.75 + 0.13 = 1.88 kN/m². Where the user deleted
+    ''' it, it goes in as a new row 0 before the user's rows.
     ''' </summary>
     Private Sub EigengewichtEintragen()
         Dim g As Double = 25 * HbvTraeger.BetonPlatte.Plattendicke / 1000 +
                           HbvTraeger.Schalungswichte * HbvTraeger.Schalungsdicke / 1000 +
                           HbvTraeger.Holzwichte * HbvTraeger.Holzbalken.Balkenflaeche / 1000 / HbvTraeger.BalkenAchsAbstand
-        If DataGridView_Belastung.Rows.Count = 0 OrElse DataGridView_Belastung.Rows(0).IsNewRow Then DataGridView_Belastung.Rows.Insert(0, 1)
+        If Not Flag_EigengewichtGenerated OrElse DataGridView_Belastung.Rows(0).IsNewRow Then DataGridView_Belastung.Rows.Insert(0, 1)
         With DataGridView_Belastung.Rows(0)
-            .Cells(0).Value = 1
             .Cells(1).Value = Sprache.String_Gleichlast
             .Cells(2).Value = g.ToString("0.00")
             .Cells(5).Value = Sprache.String_staendig
@@ -222,6 +220,13 @@ Partial Public Class MainForm
             .Cells(10).Value = Sprache.String_Eigengewicht
         End With
         Flag_EigengewichtGenerated = True
+        LastzeilenNummerieren()
+    End Sub
+
+    Private Sub LastzeilenNummerieren()
+        For Each Zeile As DataGridViewRow In DataGridView_Belastung.Rows
+            If Not Zeile.IsNewRow Then Zeile.Cells(0).Value = Zeile.Index + 1
+        Next
     End Sub
 
     ''' <summary>
@@ -283,9 +288,7 @@ Partial Public Class MainForm
         End If
 
         TabPage_System_Leave(sender, e)
-        HbvTraeger.Holzwichte = ParseDbl(Tbx_System_Holzwichte.Text)
         ' The connector rows are laid out in the beam width, and the row list follows it.
-        HbvTraeger.VerbinderKonfiguration.Balkenbreite = HbvTraeger.Holzbalken.Balkenbreite
         If Eingabe Is Tbx_System_Balkenbreite Then CheckBox_Verbinder_paarweise_CheckedChanged(CheckBox_Verbinder_paarweise, EventArgs.Empty)
         PicBox_System.Refresh()
         PicBox_SystemQuerschnitt.Refresh()
@@ -418,9 +421,7 @@ Partial Public Class MainForm
             If Zeile.Index = 0 Then Flag_EigengewichtGenerated = False
             DataGridView_Belastung.Rows.Remove(Zeile)
         Next
-        For Each Zeile As DataGridViewRow In DataGridView_Belastung.Rows
-            If Not Zeile.IsNewRow Then Zeile.Cells(0).Value = Zeile.Index + 1
-        Next
+        LastzeilenNummerieren()
         AktualisiereLastfaelle()
         PicBox_Belastung.Refresh()
     End Sub

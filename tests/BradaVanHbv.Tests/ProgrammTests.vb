@@ -69,6 +69,7 @@ Public Class Programm
     Public Sub Zuruecksetzen()
         Fenster.CheckBox_System_Innenlager1.Checked = False
         Eingeben(Fenster.Tbx_System_Innenlager1, "0")
+        Eingeben(Fenster.Tbx_System_Stuetzweite, "6")
         Eingeben(Fenster.Tbx_System_Balkenhoehe, "22")
         Eingeben(Fenster.Tbx_System_Balkenbreite, "12")
         Lasten()
@@ -199,6 +200,43 @@ Public Class ProgrammTests
         Assert.True(P.Eingeben(F.Tbx_System_Plattendicke, "8,5"))
         Assert.Equal(85.0, F.HbvTraeger.BetonPlatte.Plattendicke)
         Assert.True(P.Eingeben(F.Tbx_System_Plattendicke, "7"))
+    End Sub
+
+    <Fact>
+    Public Sub Stuetzweite_des_Registers_System_erreicht_die_Tragfaehigkeit()
+        P.Lasten(P.Nutzlast("2.0"))
+        Dim g As Double = ParseDbl(F.DataGridView_Belastung.Rows(0).Cells(2).Value)
+        ' Ohne Umweg über die Belastung: V = (1.35·g + 1.5·q)·l/2 für l = 5 m.
+        Assert.True(P.Eingeben(F.Tbx_System_Stuetzweite, "5"))
+        Programm.Ausloesen(F.TabPage_Tragfaehigkeit, "OnEnter", EventArgs.Empty)
+        Assert.Equal((1.35 * g + 1.5 * 2.0) * 5 / 2 * 1000, F.CurveQuerkraftHolz.Curve(0), 0)
+        ' Komma und Punkt ergeben dieselbe Stützweite.
+        P.Eingeben(F.Tbx_System_Stuetzweite, "4,5")
+        Assert.Equal(4500.0, F.HbvTraeger.Stuetzweite)
+        P.Eingeben(F.Tbx_System_Stuetzweite, "4.5")
+        Assert.Equal(4500.0, F.HbvTraeger.Stuetzweite)
+        Assert.Equal(4500.0F, F.HbvTraeger.Lastfaelle(1).Stuetzweite)
+    End Sub
+
+    <Fact>
+    Public Sub Eigengewicht_und_Schwindmass_folgen_dem_Register_System()
+        F.Tbx_Belastung_Endschwindmass.Text = "-0.8"
+        P.Lasten(P.Nutzlast("2.0"))
+        P.Eingeben(F.Tbx_System_Plattendicke, "8")
+        ' 8 cm Beton, 12/22 Holz mit 5 kN/m³ bei 1 m Achsabstand
+        Assert.Equal((0.08 * 25 + 0.12 * 0.22 * 5).ToString("0.00"), F.DataGridView_Belastung.Rows(0).Cells(2).Value)
+        Assert.Equal(-0.0008, F.HbvTraeger.BetonPlatte.Schwindmass, 9)
+
+        ' Gelöscht, kommt es als neue Zeile 1 vor die Lasten des Benutzers zurück.
+        F.DataGridView_Belastung.ClearSelection()
+        F.DataGridView_Belastung.Rows(0).Cells(2).Selected = True
+        Programm.Ausloesen(F.btn_Belastung_ZeileLoeschen, "OnClick", EventArgs.Empty)
+        Programm.Ausloesen(F.TabPage_Belastung, "OnEnter", EventArgs.Empty)
+        Assert.Equal(F.Sprache.String_Eigengewicht, F.DataGridView_Belastung.Rows(0).Cells(10).Value)
+        Assert.Equal("2.0", F.DataGridView_Belastung.Rows(1).Cells(2).Value)
+        Assert.Equal(2, F.DataGridView_Belastung.Rows(1).Cells(0).Value)
+        F.Tbx_Belastung_Endschwindmass.Text = "-0,50"
+        P.Eingeben(F.Tbx_System_Plattendicke, "7")
     End Sub
 
     <Fact>
