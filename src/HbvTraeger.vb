@@ -779,12 +779,12 @@ Public Class HbvTraeger
             'Verbundschnittgröße bilden, Grenzzustand der Gebrauchstauglichkeit
             Dim dl1vg As New Statik.Verbundtraegerschnittgroessen(Me, dl1, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Gebrauchstauglichkeit)
             ' Index 100 is midspan, and this deflection must be nonzero. The stiffness is
-            ' back-calculated as 5·10·L⁴/(384·w), then divided by 10⁶ and by the axis spacing in
-            ' metres to give a value per metre of width.
+            ' back-calculated from the point load as 10·L³/(48·w), then divided by 10⁶ and by the
+            ' axis spacing in metres to give a value per metre of width.
             Dim wx As Double = dl1vg.Durchbiegung(100)
 
             'in N/mm^2 --> in N/m^2
-            Return (5 * (Me.Stuetzweite ^ 4) * 10) / (384 * wx) / 1000000 / (BalkenAchsAbstand / 1000)
+            Return (10 * Me.Stuetzweite ^ 3) / (48 * wx) / 1000000 / (BalkenAchsAbstand / 1000)
         End Get
     End Property
 

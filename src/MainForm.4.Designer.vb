@@ -669,12 +669,12 @@ Partial Class MainForm
         '
         'Lbl_Tragfaehigkeit_maxLFK_Querkraft
         '
-        Me.Lbl_Tragfaehigkeit_maxLFK_Querkraft.AutoSize = True
+        Me.Lbl_Tragfaehigkeit_maxLFK_Querkraft.AutoSize = False
         Me.Lbl_Tragfaehigkeit_maxLFK_Querkraft.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Lbl_Tragfaehigkeit_maxLFK_Querkraft.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Lbl_Tragfaehigkeit_maxLFK_Querkraft.Location = New System.Drawing.Point(311, 66)
         Me.Lbl_Tragfaehigkeit_maxLFK_Querkraft.Name = "Lbl_Tragfaehigkeit_maxLFK_Querkraft"
-        Me.Lbl_Tragfaehigkeit_maxLFK_Querkraft.Size = New System.Drawing.Size(27, 18)
+        Me.Lbl_Tragfaehigkeit_maxLFK_Querkraft.Size = New System.Drawing.Size(240, 22)
         Me.Lbl_Tragfaehigkeit_maxLFK_Querkraft.TabIndex = 6
         Me.Lbl_Tragfaehigkeit_maxLFK_Querkraft.Text = "      "
         '
@@ -689,12 +689,12 @@ Partial Class MainForm
         '
         'Lbl_Tragfaehigkeit_maxLFK_Moment
         '
-        Me.Lbl_Tragfaehigkeit_maxLFK_Moment.AutoSize = True
+        Me.Lbl_Tragfaehigkeit_maxLFK_Moment.AutoSize = False
         Me.Lbl_Tragfaehigkeit_maxLFK_Moment.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Lbl_Tragfaehigkeit_maxLFK_Moment.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Lbl_Tragfaehigkeit_maxLFK_Moment.Location = New System.Drawing.Point(10, 66)
         Me.Lbl_Tragfaehigkeit_maxLFK_Moment.Name = "Lbl_Tragfaehigkeit_maxLFK_Moment"
-        Me.Lbl_Tragfaehigkeit_maxLFK_Moment.Size = New System.Drawing.Size(27, 18)
+        Me.Lbl_Tragfaehigkeit_maxLFK_Moment.Size = New System.Drawing.Size(240, 22)
         Me.Lbl_Tragfaehigkeit_maxLFK_Moment.TabIndex = 4
         Me.Lbl_Tragfaehigkeit_maxLFK_Moment.Text = "      "
         '

@@ -108,12 +108,13 @@ Partial Public Class MainForm
         Cbx_Belastung_Normauswahl.SelectedIndex = 0
         ImageCmbDeckentypen.SelectedIndex = 0
         ImageCmbAufbauten.SelectedIndex = 0
-        ' Connector type, rows and optimisation zones as HbvTraeger starts them.
+        ' Connector type and rows as HbvTraeger starts them.
         Cbx_Verbinder_Verbindertyp.SelectedIndex = 0
         Cbx_Verbinder_Reihenanzahl.SelectedIndex = 0
-        Cbx_Verbinderanordnung_OptiBereiche.SelectedIndex = 2
 
         FlagInitialized = True
+        ' Four spacing zones; the handler enables their boxes.
+        Cbx_Verbinderanordnung_OptiBereiche.SelectedIndex = 2
         ' Row 0 of the empty grid takes the self-weight.
         Flag_EigengewichtGenerated = True
         ' Applies the System tab, the self-weight and the connector rows, and computes the beam.
@@ -333,9 +334,9 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Reinforced-concrete check of the slab at the largest sagging moment of the governing
-    ''' concrete combination (t0 or t∞): the ω method gives the required bottom reinforcement, StbBem
-    ''' whether the compression zone suffices; required and provided bars are shown in cm²/m. The
-    ''' transverse reinforcement needs a fifth of the longitudinal one.
+    ''' concrete combination (t0 or t∞): the ω method gives the required bottom reinforcement and
+    ''' whether the compression zone suffices (ξ up to 0.45); required and provided bars are shown in
+    ''' cm²/m. The transverse reinforcement needs a fifth of the longitudinal one.
     ''' </summary>
     Private Sub RefreshStahlbetonNachweis()
         Dim Platte As Betonplatte = HbvTraeger.BetonPlatte
@@ -352,10 +353,6 @@ Partial Public Class MainForm
 
         Dim Bemessung As New Stahlbetonbemessung(OmegaTabellen, Betonwerkstoffe, Norm, Platte)
         Bemessung.OmegaVerfahren(Med, Ned, Platte.zs, Platte.StatischeHoehe)
-        Dim Pruefung As New StbBem(Platte.EffPlattenbreite, Platte.Plattendicke, Platte.fck, Platte.StatischeHoehe)
-        Pruefung.MEd = Med
-        Pruefung.NEd = Ned
-        Pruefung.Berechnen_EC2()
 
         ' Per metre of slab width: mm² over the effective width b give cm²/m as As * 10 / b.
         Dim erfAs As Double = Math.Max(0, Bemessung.erfAs) * 10 / Platte.EffPlattenbreite
@@ -368,19 +365,19 @@ Partial Public Class MainForm
         Tbx_Stb_ErfQuerbewehrung.Text = (0.2 * erfAs).ToString("0.00")
         Tbx_Stb_vorhLaengsbewehrung.Text = (Math.PI * Platte.Stabdurchmesser_laengs ^ 2 / 4 * 10 / Platte.Stababstand_laengs).ToString("0.00")
         Tbx_Stb_vorhQuerbewehrung.Text = (Math.PI * Platte.Stabdurchmesser_quer ^ 2 / 4 * 10 / Platte.Stababstand_quer).ToString("0.00")
-        Lbl_Stb_Warnung.Text = Sprache.String_Betonquerschnitt_zu_gering
-        Lbl_Stb_Warnung.Visible = Pruefung.Druckbewehrung_erforderlich
+        ' Past the table's last row ξ keeps that row's value, which lies above the limit too.
+        Lbl_Stb_Warnung.Text = If(Bemessung.Xi > 0.45, Sprache.String_Betonquerschnitt_zu_gering, "")
         StahlbetonNachweisAnzeigen(Me, EventArgs.Empty)
         PictureBox_LegendeStahlbeton.Refresh()
     End Sub
 
     ''' <summary>
     ''' Required against provided reinforcement, longitudinal and transverse, whenever an output of
-    ''' the check changes.
+    ''' the check changes; a section too small for the ω design is not OK.
     ''' </summary>
     Private Sub StahlbetonNachweisAnzeigen(ByVal sender As Object, ByVal e As EventArgs) Handles Tbx_ErfAs.TextChanged, Lbl_Stb_Zs1.TextChanged
         If Not FlagInitialized Then Exit Sub
-        Dim OK As Boolean = ParseDbl(Tbx_Stb_vorhLaengsbewehrung.Text) >= ParseDbl(Tbx_ErfAs.Text) And
+        Dim OK As Boolean = Lbl_Stb_Warnung.Text = "" And ParseDbl(Tbx_Stb_vorhLaengsbewehrung.Text) >= ParseDbl(Tbx_ErfAs.Text) And
                             ParseDbl(Tbx_Stb_vorhQuerbewehrung.Text) >= ParseDbl(Tbx_Stb_ErfQuerbewehrung.Text)
         Lbl_Stb_NachweisOK.Visible = OK
         Lbl_StahlbetonSmileyLaengsbewehrung.Image = ImageList_Smileys.Images(If(OK, 0, 1))
@@ -389,6 +386,29 @@ Partial Public Class MainForm
 #End Region
 
 #Region "Registerkarten"
+
+    ''' <summary>
+    ''' Under Mono a TabPage's Enter and Leave fire again when a modal box closes or the focus moves
+    ''' into the page. A visit of a tab begins when it is selected, and EinmalJeBesuch lets each of
+    ''' its handlers run once per visit: Besuche counts the visits of each tab and remembers the
+    ''' visit in which each handler ran last.
+    ''' </summary>
+    Private Besuche As New Dictionary(Of String, Integer)
+
+    Private Sub TabControl_Selecting(ByVal sender As Object, ByVal e As TabControlCancelEventArgs) Handles TabControl.Selecting
+        Dim Besuch As Integer = 0
+        Besuche.TryGetValue(e.TabPage.Name, Besuch)
+        Besuche(e.TabPage.Name) = Besuch + 1
+    End Sub
+
+    Private Function EinmalJeBesuch(ByVal Seite As TabPage, ByVal Ereignis As String) As Boolean
+        Dim Besuch As Integer = 0
+        Dim Zuletzt As Integer
+        Besuche.TryGetValue(Seite.Name, Besuch)
+        If Besuche.TryGetValue(Seite.Name & "." & Ereignis, Zuletzt) AndAlso Zuletzt = Besuch Then Return False
+        Besuche(Seite.Name & "." & Ereignis) = Besuch
+        Return True
+    End Function
 
     Private Sub TabPage_Belastung_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Belastung.Enter
         If Not Flag_EigengewichtGenerated Then EigengewichtEintragen()
@@ -399,6 +419,7 @@ Partial Public Class MainForm
     ''' and the beam is computed anew.
     ''' </summary>
     Private Sub TabPage_Belastung_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Belastung.Leave
+        If Not EinmalJeBesuch(TabPage_Belastung, "Leave") Then Exit Sub
         AktualisiereLastfaelle()
         If Not HbvTraeger.Lastfaelle.Exists(Function(Lf) Lf.KLED = Enums.KLED.staendig) Then
             MsgBox(Sprache.EM_KeineStaendigenLasten, MsgBoxStyle.Information)
@@ -431,6 +452,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub TabPage_Verbinderanordnung_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Verbinderanordnung.Enter
+        If Not EinmalJeBesuch(TabPage_Verbinderanordnung, "Enter") Then Exit Sub
         AktualisiereVerbinder()
         If Flag_ZeigeVerbinderOptiDlg Then
             Dim Hinweis As New Frm_HinweisVerbinderOpti
@@ -446,11 +468,13 @@ Partial Public Class MainForm
     ''' run, this is pointed out.
     ''' </summary>
     Private Sub TabPage_Verbinderanordnung_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Verbinderanordnung.Leave
+        If Not EinmalJeBesuch(TabPage_Verbinderanordnung, "Leave") Then Exit Sub
         RefreshHBV()
         If Not HbvTraeger.Einfeldtraeger And Not Flag_IterationDone Then MsgBox(Sprache.Lbl_Biegezug_Hinweis, MsgBoxStyle.Information)
     End Sub
 
     Private Sub TabPage_Brandschutz_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Brandschutz.Enter
+        If Not EinmalJeBesuch(TabPage_Brandschutz, "Enter") Then Exit Sub
         If Flag_ZeigeBrandschutzHinweisDlg Then
             Dim Hinweis As New Frm_HinweisBrandschutz
             Hinweis.Lbl_HinweisBrandschutz.Text = Sprache.HinweisBrandschutz
@@ -475,6 +499,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub TabPage_Biegezug_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TabPage_Biegezug.Leave
+        If Not EinmalJeBesuch(TabPage_Biegezug, "Leave") Then Exit Sub
         If Flag_StuetzbewehrungBerechnet And Not Flag_StuetzbewehrungGesetzt Then MsgBox(Sprache.Btn_Stuetzbewehrung_As_uebernehmen, MsgBoxStyle.Information)
     End Sub
 
@@ -550,7 +575,8 @@ Partial Public Class MainForm
         HbvTraeger.Deckenbreite_m = ParseDbl(Tbx_Deckenbreite.Text)
         Dim w As Double = HbvTraeger.VerformungSchwingungWinstQperm
         Dim f1 As Double = HbvTraeger.Eigenfrequenz_f0
-        Dim w_F As Double = HbvTraeger.EinzellastSteifigkeit_w_F
+        ' m/N in mm/kN
+        Dim w_F As Double = HbvTraeger.EinzellastSteifigkeit_w_F * 1000000
         Dim v As Double = HbvTraeger.Einheitsgeschwindigkeitsreaktion(HbvTraeger.Deckenbreite_m, ParseDbl(tbx_Flaechenmasse.Text))
         If Tbx_Grenz_Schwingung_Durchbiegung.Text = "" Then Tbx_Grenz_Schwingung_Durchbiegung.Text = "6"
         If Tbx_Grenz_Eigenfrequenz.Text = "" Then Tbx_Grenz_Eigenfrequenz.Text = "8"

@@ -35,11 +35,9 @@ Public Class StbBem
     Public Sub Berechnen_EC2()
         Dim es1, ec1 As Double
         Dim VZ As Double
-        ' Only a tensile NEd whose eccentricity VZ lies within zs takes the first branch; a
-        ' compressive NEd gives a negative VZ and the compression zone below. If NEd is 0, VZ is
-        ' infinite or NaN and goes below too.
+        ' If NEd is 0, VZ is infinite or NaN. Only -Infinity takes the first branch.
         VZ = MEd / NEd
-        If VZ >= 0 And VZ < h / 2 - (h - d) Then
+        If VZ < h / 2 - (h - d) Then
             'Grundfall 1 - Zugfließen / Zugfestigkeit ausschöpfen
 
             'Grundfall 1 - Zugfestigkeit ausschöpfen

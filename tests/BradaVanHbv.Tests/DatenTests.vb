@@ -45,6 +45,13 @@ Public Class DatenTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Die Zeilen der Omega-Tabelle als Zahlen: mue_Eds, omega, ...
+    ''' </summary>
+    Public Function Omegatabelle() As List(Of Double())
+        Return LadeDaten("omegatabellen.xml").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r.ItemArray.Select(Function(v) ParseDbl(v)).ToArray()).ToList()
+    End Function
+
     <Fact>
     Public Sub OmegaVerfahren_interpoliert_zwischen_zwei_Tabellenzeilen()
         Dim Platte As New Betonplatte(Enums.Beton.C20_25, LadeDaten("betonwerkstoffe.xml"), Enums.StbNormen.EC2, 200, 1000, 6000, 1.0, True)

@@ -27,6 +27,16 @@ Public Class Programm
     End Sub
 
     ''' <summary>
+    ''' Wählt ein Register wie ein Klick auf seinen Reiter, womit ein neuer Besuch beginnt, und löst
+    ''' sein "OnEnter" oder "OnLeave" aus.
+    ''' </summary>
+    Public Sub Besuchen(ByVal Seite As TabPage, ByVal Ereignis As String)
+        Dim Tabs As TabControl = Fenster.TabControl
+        Ausloesen(Tabs, "OnSelecting", New TabControlCancelEventArgs(Seite, Tabs.TabPages.IndexOf(Seite), False, TabControlAction.Selecting))
+        Ausloesen(Seite, Ereignis, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
     ''' Führt eine Aktion aus und antwortet auf jedes Fenster, das sie öffnet, wie ein Benutzer: ein
     ''' Dateidialog speichert oder öffnet den vorgegebenen Namen, eine Meldung wird geschlossen.
     ''' Gibt die Anzahl der Meldungen zurück.
@@ -93,7 +103,7 @@ Public Class Programm
                 Zeile.Cells(i + 1).Value = If(i = 5, Kategorien(Werte(i)), Werte(i))
             Next
         Next
-        Return Quittiert(Sub() Ausloesen(Fenster.TabPage_Belastung, "OnLeave", EventArgs.Empty))
+        Return Quittiert(Sub() Besuchen(Fenster.TabPage_Belastung, "OnLeave"))
     End Function
 
     Private Shared Function Knoepfe(ByVal Behaelter As Control) As IEnumerable(Of Button)
@@ -133,6 +143,9 @@ Public Class ProgrammTests
         ' 7 cm Beton, 12/22 Holz mit 5 kN/m³ bei 1 m Achsabstand
         Assert.Equal(0.07 * 25 + 0.12 * 0.22 * 5, F.HbvTraeger.Lastfaelle(0).Betrag, 2)
         Assert.True(F.EtaPanel_Verbinder_RandSpannung.Value > 0)
+        ' Vier Abstandsbereiche: die Felder V bis X sind gesperrt.
+        Assert.True(F.NumUp04.Enabled)
+        Assert.False(F.NumUp05.Enabled)
     End Sub
 
     <Fact>
@@ -147,7 +160,7 @@ Public Class ProgrammTests
 
         P.Eingeben(F.Tbx_System_Balkenhoehe, "30")
         P.Eingeben(F.Tbx_System_Balkenbreite, "20")
-        Programm.Ausloesen(F.TabPage_Verbinderanordnung, "OnEnter", EventArgs.Empty)
+        P.Besuchen(F.TabPage_Verbinderanordnung, "OnEnter")
         Assert.True(F.HbvTraeger.MaxEtaRand_t0 < 1)
         Assert.True(F.HbvTraeger.MaxEtaRand_too < 1)
     End Sub
@@ -210,6 +223,8 @@ Public Class ProgrammTests
         Assert.True(P.Eingeben(F.Tbx_System_Stuetzweite, "5"))
         Programm.Ausloesen(F.TabPage_Tragfaehigkeit, "OnEnter", EventArgs.Empty)
         Assert.Equal((1.35 * g + 1.5 * 2.0) * 5 / 2 * 1000, F.CurveQuerkraftHolz.Curve(0), 0)
+        ' Die maßgebende Kombination steht im Register.
+        Assert.Equal("1.35*(LF1) + 1.5*LF2", F.Lbl_Tragfaehigkeit_maxLFK_Querkraft.Text)
         ' Komma und Punkt ergeben dieselbe Stützweite.
         P.Eingeben(F.Tbx_System_Stuetzweite, "4,5")
         Assert.Equal(4500.0, F.HbvTraeger.Stuetzweite)
@@ -252,9 +267,25 @@ Public Class ProgrammTests
     <Fact>
     Public Sub Schwingungsnachweis_vergleicht_mit_den_Grenzwerten()
         P.Lasten(P.Nutzlast("2.0"))
+        P.Besuchen(F.TabPage_Gebrauchstauglichkeit, "OnEnter")
         Programm.Ausloesen(F.Btn_Schwingungsnachweis, "OnClick", EventArgs.Empty)
-        Dim f1 As Double = F.HbvTraeger.Eigenfrequenz_f0
-        Assert.Equal(F.HbvTraeger.VerformungSchwingungWinstQperm.ToString("0.00"), F.Tbx_DurchbiegungSchwingung.Text)
+        ' EI je m Breite aus der Durchbiegung unter 10 N in Feldmitte: F·l³/(48·w), l = 6 m.
+        Dim Last As New Einzellast(1, 10, 3000, False, Enums.KLED.kurz, 0, 1, 1, 1, "", 6000, 1000)
+        Dim w10N As Double = New Statik.Verbundtraegerschnittgroessen(F.HbvTraeger, Last, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Gebrauchstauglichkeit).Durchbiegung(100)
+        Dim EI As Double = 10 * 6000.0 ^ 3 / (48 * w10N) / 1000000
+        Assert.Equal((EI / 1000).ToString("0.00"), F.Lbl_Schwingungen_Steifigkeit_Em.Text)
+        ' w/F in mm/kN, quer die Platte mit 30 GPa · 0.07³/12.
+        Dim EIb As Double = 30000000000.0 * 0.07 ^ 3 / 12
+        Dim d As Double = 6 / 1.1 * (EI / EIb) ^ 0.25
+        Assert.Equal(6 ^ 3 / (48 * EI * d) * 1000000, ParseDbl(F.Tbx_Sondernachweis1.Text), 3)
+        Dim w As Double = F.HbvTraeger.VerformungSchwingungWinstQperm
+        Dim f1 As Double = 5 / Math.Sqrt(0.08 * w)
+        Assert.Equal(w.ToString("0.00"), F.Tbx_DurchbiegungSchwingung.Text)
+        Assert.Equal(f1.ToString("0.00"), F.Tbx_Eigenfrequenz.Text)
+        ' v = 4·(0.4 + 0.6·n40)/(m·b·l + 200) für b = 4 m
+        Dim m As Double = ParseDbl(F.tbx_Flaechenmasse.Text)
+        Dim n40 As Double = (((40 / f1) ^ 2 - 1) * (4 / 6) ^ 4 * EI / EIb) ^ 0.25
+        Assert.Equal(4 * (0.4 + 0.6 * n40) / (m * 4 * 6 + 200), ParseDbl(F.Tbx_Sondernachweis2.Text), 3)
         ' Das Dämpfungsmaß 0,025 des Registers, mit Komma geschrieben.
         Assert.Equal((100 ^ (f1 * 0.025 - 1)).ToString("0.000"), F.Tbx_Grenz_Sondernachweis2.Text)
         ' Der schlanke Balken erfüllt die Durchbiegungsgrenze von 6 mm nicht.
@@ -263,12 +294,61 @@ Public Class ProgrammTests
     End Sub
 
     <Fact>
+    Public Sub Stahlbetonnachweis_nach_dem_Omega_Verfahren()
+        P.Lasten(P.Nutzlast("2.0"))
+        F.TabControl.SelectedTab = F.TabPage_Stahlbeton
+        Programm.Ausloesen(F.TabPage_Stahlbeton, "OnEnter", EventArgs.Empty)
+        ' 7 cm Platte, c = 20 mm, Ø 6: d = 70 - 20 - 3 = 47 mm, zs = 47 - 35 = 12 mm, b = 1000 mm,
+        ' fcd = 0.85·20/1.5; das Moment um die Bewehrung.
+        Dim Med As Double = ParseDbl(F.Lbl_Stb_Med.Text) * 1000000
+        Dim Ned As Double = ParseDbl(F.Lbl_Stb_Ned.Text) * 1000
+        Dim mue As Double = (Med - Ned * 12) / (1000 * 47 ^ 2 * 0.85 * 20 / 1.5)
+        Assert.Equal(mue, ParseDbl(F.Tbx_Stb_MuehEds.Text), 2)
+        Dim Zeilen = New DatenTests().Omegatabelle()
+        Dim i As Integer = Zeilen.FindIndex(Function(z) z(0) > mue)
+        Dim omega As Double = Zeilen(i - 1)(1) + (Zeilen(i)(1) - Zeilen(i - 1)(1)) * (mue - Zeilen(i - 1)(0)) / (Zeilen(i)(0) - Zeilen(i - 1)(0))
+        ' As = (ω·b·d·fcd + Ned)/fyd, in cm²/m
+        Assert.Equal((omega * 1000 * 47 * 0.85 * 20 / 1.5 + Ned) / 435 / 100, ParseDbl(F.Tbx_ErfAs.Text), 1)
+        Assert.True(F.Lbl_Stb_NachweisOK.Visible)
+
+        ' c = 35 mm und Ø 10 lassen d = 30 mm: der Querschnitt ist zu klein, ohne Meldungsfenster.
+        Assert.Equal(0, P.Quittiert(Sub()
+                                        F.Cbx_Stb_Betondeckung.Text = "35"
+                                        F.Cbx_Stb_StabdurchmesserLaengs.Text = "10"
+                                    End Sub))
+        Assert.True(ParseDbl(F.Tbx_Stb_MuehEds.Text) > 0.37)
+        Assert.Equal(F.Sprache.String_Betonquerschnitt_zu_gering, F.Lbl_Stb_Warnung.Text)
+        Assert.False(F.Lbl_Stb_NachweisOK.Visible)
+        F.Cbx_Stb_Betondeckung.Text = "20"
+        F.Cbx_Stb_StabdurchmesserLaengs.Text = "6"
+        F.TabControl.SelectedIndex = 0
+    End Sub
+
+    <Fact>
+    Public Sub Hinweise_und_Meldungen_einmal_je_Besuch()
+        ' Unter Mono kommt Enter wieder, wenn der Fokus in das Register geht.
+        F.Flag_ZeigeBrandschutzHinweisDlg = True
+        Dim Brandschutz As Action = Sub()
+                                        P.Besuchen(F.TabPage_Brandschutz, "OnEnter")
+                                        Programm.Ausloesen(F.TabPage_Brandschutz, "OnEnter", EventArgs.Empty)
+                                    End Sub
+        Assert.Equal(1, P.Quittiert(Brandschutz))
+        Assert.Equal(1, P.Quittiert(Brandschutz))
+        F.Flag_ZeigeBrandschutzHinweisDlg = False
+        ' Nur das Eigengewicht: die Meldung einmal, auch wenn Leave wiederkommt.
+        Assert.Equal(1, P.Quittiert(Sub()
+                                        P.Lasten()
+                                        Programm.Ausloesen(F.TabPage_Belastung, "OnLeave", EventArgs.Empty)
+                                    End Sub))
+    End Sub
+
+    <Fact>
     Public Sub Mehrfeldtraeger_Biegezugbewehrung_und_Steifigkeitsiteration()
         P.Lasten(P.Nutzlast("2.0"))
         F.CheckBox_System_Innenlager1.Checked = True
         Assert.True(P.Eingeben(F.Tbx_System_Innenlager1, "3"))
         ' Beim Verlassen der Verbinderanordnung wird gerechnet und auf die Iteration hingewiesen.
-        Assert.Equal(1, P.Quittiert(Sub() Programm.Ausloesen(F.TabPage_Verbinderanordnung, "OnLeave", EventArgs.Empty)))
+        Assert.Equal(1, P.Quittiert(Sub() P.Besuchen(F.TabPage_Verbinderanordnung, "OnLeave")))
         F.Tbx_zs1.Text = "10"
         Programm.Ausloesen(F.ZustandI_Btn_Berechnung, "OnClick", EventArgs.Empty)
         Dim Platte As Betonplatte = F.HbvTraeger.BetonPlatte
