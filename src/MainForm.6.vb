@@ -463,8 +463,9 @@ Partial Public Class MainForm
 
 #Region " ComboBox_Betondeckung_SelectedIndexChanged "
     ''' <summary>
-    ''' This handler runs on both TextChanged and SelectedIndexChanged of two boxes, so a single
-    ''' selection can run it several times.
+    ''' This handler runs on eight events: TextChanged and SelectedIndexChanged of the three combo
+    ''' boxes and TextChanged of the two spacing boxes, so a single selection can run it several
+    ''' times.
     ''' </summary>
     Private Sub ComboBox_Betondeckung_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cbx_Stb_Betondeckung.TextChanged, _
         Cbx_Stb_StabdurchmesserLaengs.TextChanged, Cbx_Stb_Betondeckung.SelectedIndexChanged, Cbx_Stb_StabdurchmesserLaengs.SelectedIndexChanged, _

@@ -116,7 +116,7 @@ Namespace Grafix
                 'Graphik für schubfugenvervinder
                 Dim sfsg As SOLLAVOVerbinderDraw
 
-                ' A screw type gets the VB100 drawing; every other type falls back to VB165.
+                ' SOLLAVO_VB_100 gets the VB100 drawing; every other type falls back to VB165.
                 Select Case HBV.Schubfuge.Verbindertyp.SchraubenTyp
                     Case Enums.Verbindertyp.SOLLAVO_VB_100
                         sfsg = New SOLLAVOVerbinderDraw_VB100

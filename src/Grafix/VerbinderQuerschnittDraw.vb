@@ -88,7 +88,7 @@ Public Class VerbinderQuerschnittDraw
         Dim _verbinderDrawAst As SOLLAVOVerbinderDraw = New SOLLAVOVerbinderDraw_VB100()
 
 
-        ' Every type other than Typ_100 uses the VB165 drawing.
+        ' Every type other than SOLLAVO_VB_100 uses the VB165 drawing.
         Select Case HBV.Schubfuge.Verbindertyp.SchraubenTyp
             Case Enums.Verbindertyp.SOLLAVO_VB_100
                 _verbinderDrawAst = New SOLLAVOVerbinderDraw_VB100()

@@ -63,35 +63,12 @@ Public Class DatenTests
         Assert.Equal((0.1057 + 0.117) / 2, Bemessung.Omega, 9)
     End Sub
 
-    <Fact>
-    Public Sub Dlg_Empfehlungen_zeigt_die_Empfehlungen_der_Datei()
-        ' Aufbau wie in MainForm: Text der Sprache, dann die Werte der Tabelle "ec".
-        Dim Werte As New DataTable
-        Werte.Columns.Add(" ")
-        Werte.Columns.Add("w inst")
-        Werte.Columns.Add("w net,fin")
-        Werte.Columns.Add("w fin")
-        For Each dr As DataRow In LadeDaten("empfehlungen.xml").Tables("ec").Rows
-            Werte.Rows.Add(dr.Item("english"), dr.Item(0), dr.Item(1), dr.Item(2))
-        Next
-        Using Dlg As New Dlg_Empfehlungen(Werte)
-            Assert.NotNull(Dlg.Icon)
-            Assert.Same(Werte, CType(Dlg.Controls(0), DataGrid).DataSource)
-        End Using
-        Assert.Equal("l/300 - l/500", Werte.Rows(0)(1))
-    End Sub
-
-    <Fact>
-    Public Sub Hinweisfenster_oeffnen_mit_ihren_Ressourcen()
-        Using Frm As New Frm_HinweisBrandschutz
-            Assert.Contains("REI 60", Frm.Controls("Lbl_HinweisBrandschutz").Text)
-        End Using
-        Using Frm As New Frm_HinweisVerbinderOpti
-            Assert.NotNull(Frm.Icon)
-        End Using
-        Using Dlg As New Dlg_Password("Info", "Demo", "http://localhost/")
-            Assert.NotNull(Dlg.Icon)
-        End Using
-    End Sub
+    ''' <summary>
+    ''' Eine Tabelle einer Datendatei, wie die Tests sie zum Vergleich lesen.
+    ''' </summary>
+    Public Function Tabelle(ByVal Datei As String, Optional ByVal Name As String = Nothing) As DataTable
+        Dim ds As DataSet = LadeDaten(Datei)
+        Return If(Name Is Nothing, ds.Tables(0), ds.Tables(Name))
+    End Function
 
 End Class

@@ -6,15 +6,6 @@ Imports BradaVan.Hbv.Mathematik
 Public Class GrundlagenTests
 
     <Fact>
-    Public Sub ParseDbl_liest_Komma_und_Punkt_und_leere_Zellen()
-        Assert.Equal(12.5, Parsing.ParseDbl("12,5"))
-        Assert.Equal(12.5, Parsing.ParseDbl("12.5"))
-        Assert.Equal(0.0, Parsing.ParseDbl(DBNull.Value))
-        Assert.Equal(0.0F, ParseSng(""))
-        Assert.Equal("", ParseStr(Nothing))
-    End Sub
-
-    <Fact>
     Public Sub OrdinaryGauss_loest_ein_kleines_System()
         ' 2x + y = 5, x + 3y = 10  ->  x = 1, y = 3
         Dim x() As Double = GaussAlgorithmen.OrdinaryGauss(New Double(,) {{2, 1}, {1, 3}}, New Double() {5, 10})

@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports System.Data
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports PdfSharp.Pdf.IO
@@ -38,10 +39,10 @@ Public Class Programm
 
     ''' <summary>
     ''' Führt eine Aktion aus und antwortet auf jedes Fenster, das sie öffnet, wie ein Benutzer: ein
-    ''' Dateidialog speichert oder öffnet den vorgegebenen Namen, eine Meldung wird geschlossen.
-    ''' Gibt die Anzahl der Meldungen zurück.
+    ''' Dateidialog speichert oder öffnet den vorgegebenen Namen, eine Meldung wird geschlossen,
+    ''' nachdem Ansehen sie gesehen hat. Gibt die Anzahl der Meldungen zurück.
     ''' </summary>
-    Public Function Quittiert(ByVal Aktion As Action) As Integer
+    Public Function Quittiert(ByVal Aktion As Action, Optional ByVal Ansehen As Action(Of Form) = Nothing) As Integer
         Dim Anzahl As Integer = 0
         Dim Uhr As New Timer With {.Interval = 100}
         AddHandler Uhr.Tick, Sub()
@@ -49,6 +50,7 @@ Public Class Programm
                                      If Dialog Is Fenster Or Not Dialog.Modal Then Continue For
                                      Dim Annehmen As Button = Knoepfe(Dialog).FirstOrDefault(Function(b) b.Text = "Save" Or b.Text = "Open")
                                      If Annehmen Is Nothing Then
+                                         If Ansehen IsNot Nothing Then Ansehen(Dialog)
                                          Dialog.Close()
                                          Anzahl += 1
                                      Else
@@ -343,6 +345,62 @@ Public Class ProgrammTests
     End Sub
 
     <Fact>
+    Public Sub Durchbiegungsnachweis_gegen_l_durch_300()
+        P.Lasten(P.Nutzlast("2.0"))
+        P.Besuchen(F.TabPage_Gebrauchstauglichkeit, "OnEnter")
+        Dim w = Function(Lf As Integer) F.HbvTraeger.Lastfaelle(Lf).CharakteristischeSchnittgroessen_t0(100).Verformung
+        ' w,inst,rare = w,G,inst + w,Q,inst in Feldmitte gegen l/300 = 20 mm
+        Assert.Equal(Math.Round(100 * (w(0) + w(1)) / 20), F.EtaPanel_Durchbiegungsnachweis1.Value)
+        ' w,Q von Hand: 5·q·l⁴/(384·EI) mit der mittleren Biegesteifigkeit des Verbundträgers
+        Dim EI As Double = F.HbvTraeger.EffSteifigkeitSpannrichtung * 1000000.0
+        Assert.InRange(w(1) / (5 * 2 * 6000.0 ^ 4 / (384 * EI)), 0.97, 1.03)
+    End Sub
+
+    <Fact>
+    Public Sub Brandschutznachweis_R60_nutzt_mehr_aus_als_R30()
+        P.Lasten(P.Nutzlast("2.0"))
+        F.Cbx_BS_Dauer.SelectedIndex = 0
+        P.Besuchen(F.TabPage_Brandschutz, "OnEnter")
+        Dim Rand As Double = F.EtaPanel_BS_Randspannung.Value
+        Dim Schub As Double = F.EtaPanel_BS_Schubspannung.Value
+        Assert.True(Rand > 0)
+        F.Cbx_BS_Dauer.SelectedIndex = 1
+        Assert.True(F.EtaPanel_BS_Randspannung.Value > Rand)
+        Assert.True(F.EtaPanel_BS_Schubspannung.Value > Schub)
+        F.Cbx_BS_Dauer.SelectedIndex = 0
+    End Sub
+
+    <Fact>
+    Public Sub Trittschall_aus_der_Matrix_uebernehmen()
+        F.ImageCmbDeckentypen.SelectedIndex = 2
+        F.ImageCmbAufbauten.SelectedIndex = 1
+        Programm.Ausloesen(F.Btn_SS_Uebernehmen, "OnClick", EventArgs.Empty)
+        ' Zeile = Aufbau, Spalte = Deckentyp
+        Assert.Equal(CStr(New DatenTests().Tabelle("tsdmatrix.xml").Rows(1)(2)), F.Tbx_Schall_Ln_w.Text)
+        F.Tbx_Schall_Ln_w.Text = "0"
+    End Sub
+
+    <Fact>
+    Public Sub Empfehlungen_zur_Durchbiegung_nach_der_Bemessungsnorm()
+        Dim Tabelle As DataTable = Nothing
+        Assert.Equal(1, P.Quittiert(Sub() Programm.Ausloesen(F.Btn_EmpfehlungDurchbiegung, "OnClick", EventArgs.Empty),
+                                    Sub(Dlg) Tabelle = CType(Dlg.Controls(0), DataGrid).DataSource))
+        ' Eurocode 5: die Tabelle "ec" mit den Texten der Sprache
+        Dim ec As DataRow = New DatenTests().Tabelle("empfehlungen.xml", "ec").Rows(0)
+        Assert.Equal(ec("german"), Tabelle.Rows(0)(0))
+        Assert.Equal(ec(0), Tabelle.Rows(0)(1))
+        Assert.Equal("w inst", Tabelle.Columns(1).ColumnName)
+    End Sub
+
+    <Fact>
+    Public Sub Info_zeigt_Programmname_und_Version()
+        Dim Texte As New List(Of String)
+        P.Quittiert(Sub() F.MenuItem_Info.PerformClick(), Sub(Dlg) Texte.AddRange(Dlg.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+        Assert.Contains(F.Sprache.Splash_Programmbezeichnung, Texte)
+        Assert.Contains(F.Sprache.Splash_Version & " " & F.Version, Texte)
+    End Sub
+
+    <Fact>
     Public Sub Mehrfeldtraeger_Biegezugbewehrung_und_Steifigkeitsiteration()
         P.Lasten(P.Nutzlast("2.0"))
         F.CheckBox_System_Innenlager1.Checked = True
@@ -410,6 +468,7 @@ Public Class ProgrammTests
     <Fact>
     Public Sub Dxf_Export_des_Verbinderquerschnitts()
         Dim Datei As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".dxf")
+        P.Eingeben(F.Tbx_System_Balkenbreite, "20")
         F.SaveFileDialog_dxf.FileName = Datei
         P.Quittiert(Sub() Programm.Ausloesen(F.ContextMenuStrip_DXF, "OnItemClicked", New ToolStripItemClickedEventArgs(F.ContextMenuStrip_DXF.Items(0))))
         Dim Zeilen() As String = File.ReadAllLines(Datei)
@@ -417,6 +476,9 @@ Public Class ProgrammTests
         ' Querschnitt mit den Verbindern auf ihrer eigenen Ebene.
         Assert.Contains("ENTITIES", Zeilen)
         Assert.Contains("ScrewLayer", Zeilen)
+        ' Der Balken, 200 mm breit, mittig unter der 1000 mm breiten Platte: x von 400 bis 600.
+        Assert.Contains("400.00000", Zeilen)
+        Assert.Contains("600.00000", Zeilen)
         File.Delete(Datei)
     End Sub
 
