@@ -237,6 +237,8 @@ Public Class Ausdruck
          Zeile(dt, .Sprache.String_Bewehrung_Querrichtung, .Tbx_Stb_vorhQuerbewehrung.Text, .Tbx_Stb_ErfQuerbewehrung.Text, "cm²/m",
                If(ParseDbl(.Tbx_Stb_vorhQuerbewehrung.Text) >= ParseDbl(.Tbx_Stb_ErfQuerbewehrung.Text), "OK", "!!!"))
          Tabelle(dt, 85, 15, 15, 15, 15)
+         ' Visible of a label on a hidden tab reads False, so the check's own flag tells.
+         If .Flag_StbWarnung Then Text(.Lbl_Stb_Warnung.Text)
       End With
    End Sub
 

@@ -510,6 +510,16 @@ Partial Public Class MainForm
         Projekt = Sprache.String_Projekt & Tbx_Ausdruck_Projekt.Text
         Pos = Tbx_Ausdruck_Position.Text
 
+        ' The report reads the boxes of the check tabs and the print drawings; they are brought up
+        ' to date with the current input as the tabs do when shown. Entering the serviceability
+        ' tab clears the vibration check, which is run again.
+        Btn_BS_Nachweis_fuehren_Click(sender, e)
+        TabPage_Tragfaehigkeit_Enter(sender, e)
+        TabPage_Gebrauchstauglichkeit_Enter(sender, e)
+        Btn_Schwingungsnachweis_Click(sender, e)
+        TabPage_Stahlbeton_Enter(sender, e)
+        DruckgrafikenZeichnen(PicBox_System, PicBox_SystemQuerschnitt, PicBox_Belastung, PicBox_Verbinderanordnung, PicBox_Schubdeckung,
+                              PictureBox_BS_ideellerRestquerschnitt, PictureBox_LegendeStahlbeton)
         Dim dlgausdruck As New Ausdruck(Me)
         dlgausdruck.PrintToPaper()
     End Sub

@@ -461,6 +461,19 @@ Partial Public Class MainForm
     End Sub
 #End Region
 
+#Region " DruckgrafikenZeichnen "
+    ''' <summary>
+    ''' The print copies come from the Paint handlers above, which run only while their tab is
+    ''' shown; the report and the construction sketch have those they take drawn from the current
+    ''' beam first.
+    ''' </summary>
+    Private Sub DruckgrafikenZeichnen(ByVal ParamArray Boxen() As PictureBox)
+        For Each Box As PictureBox In Boxen
+            Box.DrawToBitmap(New Bitmap(Box.Width, Box.Height), Box.ClientRectangle)
+        Next
+    End Sub
+#End Region
+
 #Region " ComboBox_Betondeckung_SelectedIndexChanged "
     ''' <summary>
     ''' This handler runs on both TextChanged and SelectedIndexChanged of two boxes, so a single

@@ -44,7 +44,8 @@ Partial Public Class MainForm
         Pos = Me.Tbx_Ausdruck_Position.Text
 
         ' Normstring, Projekt and Pos are public fields set above before the form is handed to the
-        ' sketch.
+        ' sketch; the print drawings it takes are drawn here from the current beam.
+        DruckgrafikenZeichnen(PictureBox_Verbinder_Queschnitt, PicBox_Verbinderanordnung)
         Dim CrossSkizze As New KonstruktionSkizze(Me)
 
         CrossSkizze.PrintToPaper()

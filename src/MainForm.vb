@@ -90,6 +90,7 @@ Partial Public Class MainForm
     Public Flag_Mehrfeldtraeger As Boolean
     Public Flag_StuetzbewehrungGesetzt As Boolean
     Public Flag_StuetzbewehrungBerechnet As Boolean
+    Public Flag_StbWarnung As Boolean 'Zeigt der Stahlbetonnachweis Lbl_Stb_Warnung? Der Ausdruck druckt sie dann.
     Public Flag_LF_Aktualisierung_unterdruecken As Boolean
     Public Flag_ZeigeVerbinderOptiDlg As Boolean 'Wird der Dialog Verbinderoptimierung automatisch angezeigt?
     Public Flag_ZeigeBrandschutzHinweisDlg As Boolean 'Wird der Brandschutzhinweis bei LSW<REI60 gescreent?

@@ -369,7 +369,8 @@ Partial Public Class MainForm
         Tbx_Stb_vorhLaengsbewehrung.Text = (Math.PI * Platte.Stabdurchmesser_laengs ^ 2 / 4 * 10 / Platte.Stababstand_laengs).ToString("0.00")
         Tbx_Stb_vorhQuerbewehrung.Text = (Math.PI * Platte.Stabdurchmesser_quer ^ 2 / 4 * 10 / Platte.Stababstand_quer).ToString("0.00")
         Lbl_Stb_Warnung.Text = Sprache.String_Betonquerschnitt_zu_gering
-        Lbl_Stb_Warnung.Visible = Pruefung.Druckbewehrung_erforderlich
+        Flag_StbWarnung = Pruefung.Druckbewehrung_erforderlich
+        Lbl_Stb_Warnung.Visible = Flag_StbWarnung
         StahlbetonNachweisAnzeigen(Me, EventArgs.Empty)
         PictureBox_LegendeStahlbeton.Refresh()
     End Sub

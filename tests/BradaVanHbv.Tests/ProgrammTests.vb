@@ -355,6 +355,27 @@ Public Class ProgrammTests
         Assert.True(Ohne < Alle)
     End Sub
 
+    <Fact>
+    Public Sub Drucken_gleich_nach_dem_Start_rechnet_die_Gebrauchstauglichkeit()
+        ' Wie nach dem Start: das Register Gebrauchstauglichkeit wurde nie gezeigt.
+        F.EtaPanel_Durchbiegungsnachweis1.Value = 0
+        Drucken()
+        Dim Gedruckt As Double = F.EtaPanel_Durchbiegungsnachweis1.Value
+        Programm.Ausloesen(F.TabPage_Gebrauchstauglichkeit, "OnEnter", EventArgs.Empty)
+        Assert.True(Gedruckt > 0)
+        Assert.Equal(F.EtaPanel_Durchbiegungsnachweis1.Value, Gedruckt)
+    End Sub
+
+    <Fact>
+    Public Sub Konstruktionsskizze_zeichnet_den_Querschnitt_ohne_das_Register_Verbinderanordnung()
+        ' Wie vor dem ersten Zeigen des Registers: seine Paint-Handler liefen nie.
+        F.print_Querschnitt_mitVB = Nothing
+        F.plot_VB_Anordnung = Nothing
+        P.Quittiert(Sub() Programm.Ausloesen(F.Btn_Export_Dxf, "OnClick", EventArgs.Empty))
+        Assert.NotNull(F.print_Querschnitt_mitVB)
+        Assert.NotNull(F.plot_VB_Anordnung)
+    End Sub
+
     ''' <summary>
     ''' Klickt "Drucken", schließt die Vorschau und zählt die Seiten des Ausdrucks als PDF.
     ''' </summary>
