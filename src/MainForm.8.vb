@@ -18,10 +18,6 @@ Partial Public Class MainForm
 
         ' Opening is allowed only while the first tab is shown.
         If TabControl.SelectedTab.Name = TabControl.TabPages(0).Name Then
-            'FlagInitialized = False wird verwendet um Berechnungsroutinen zu sperren
-
-            FlagInitialized = False
-
             'Dieses Flag ist noetig, um die Berechnung des Querschnittswertes richtig hinzubiegen
             Flag_FileOpen = True
 
@@ -34,18 +30,18 @@ Partial Public Class MainForm
                 Dim culturecurrent As New CultureInfo("")
                 culturecurrent.NumberFormat.NumberDecimalSeparator = "."
 
+                Dim dateiNorm As String = ""
                 Try
                     ds.ReadXml(OpenFileDlg.FileName)
 
+                    'Bauart ueberpruefen
+                    dateiNorm = ds.Tables("metadata").Rows(0)("timberconstructioncode").ToString
                 Catch
-
+                    ' A file that is no project changes nothing: the calculations are locked only
+                    ' once a file is accepted below, so the current project goes on computing.
                     MsgBox(Sprache.EM_LoadingFileFailed)
-
+                    Exit Sub
                 End Try
-
-
-                'Bauart ueberpruefen
-                Dim dateiNorm As String = ds.Tables("metadata").Rows(0)("timberconstructioncode").ToString
 
                 ' A file from a different timber design code is refused before any control is
                 ' changed, so the current project stays on screen.
@@ -54,6 +50,8 @@ Partial Public Class MainForm
                     Exit Sub
                 End If
 
+                'FlagInitialized = False wird verwendet um Berechnungsroutinen zu sperren
+                FlagInitialized = False
 
                 'Versionumbewachung
                 If Version.ToString <> ds.Tables("metadata").Rows(0)("version").ToString Then

@@ -376,6 +376,24 @@ Public Class ProgrammTests
         Assert.NotNull(F.plot_VB_Anordnung)
     End Sub
 
+    <Fact>
+    Public Sub Falsche_Datei_oeffnen_laesst_das_Projekt_rechnen()
+        Dim Datei As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".hbv")
+        F.SaveFileDlg.FileName = Datei
+        P.Quittiert(Sub() F.MenuItem_save.PerformClick())
+        ' Keine Projektdatei, und ein Projekt einer anderen Bemessungsnorm.
+        For Each Inhalt As String In {"keine Projektdatei", File.ReadAllText(Datei).Replace(">EC5<", ">SIA_265<")}
+            File.WriteAllText(Datei, Inhalt)
+            F.OpenFileDlg.FileName = Datei
+            Assert.Equal(1, P.Quittiert(Sub() F.MenuItem_open.PerformClick()))
+            Dim Eta As Double = F.HbvTraeger.MaxEtaRand_t0
+            Assert.True(P.Eingeben(F.Tbx_System_Stuetzweite, "8"))
+            Assert.True(F.HbvTraeger.MaxEtaRand_t0 > Eta)
+            P.Eingeben(F.Tbx_System_Stuetzweite, "6")
+        Next
+        File.Delete(Datei)
+    End Sub
+
     ''' <summary>
     ''' Klickt "Drucken", schließt die Vorschau und zählt die Seiten des Ausdrucks als PDF.
     ''' </summary>
