@@ -24,12 +24,18 @@ Public Class Frm_UserMaterials
     End Sub
 
     Private Sub Btn_Speichern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Speichern.Click
-        ' A cell still being edited is taken over first.
-        DataGridView_Werkstoffe.EndEdit()
-        ' The program reads the numbers with "." as decimal separator, so a typed 24,5 is saved as
-        ' 24.5. Column 0 holds the class name and Material its code; they stay as typed.
+        ' A cell still being edited is taken over first, then the grid's pending new row.
         Dim Tabelle As DataTable = Werkstoffe.Tables("Benutzerwerkstoffe")
+        DataGridView_Werkstoffe.EndEdit()
+        BindingContext(Tabelle).EndCurrentEdit()
+        ' The program reads the numbers with "." as decimal separator, so a typed 24,5 is saved as
+        ' 24.5. Column 0 holds the class name and Material its code; they stay as typed. A row
+        ' without a name, such as one the grid adds on a click into its new row, is not saved.
         For Each Zeile As DataRow In Tabelle.Select()
+            If Zeile(0).ToString.Trim = "" Then
+                Zeile.Delete()
+                Continue For
+            End If
             For i As Integer = 1 To Tabelle.Columns.Count - 1
                 If Tabelle.Columns(i).ColumnName <> "Material" Then Zeile(i) = Zeile(i).ToString.Replace(",", ".")
             Next

@@ -394,6 +394,47 @@ Public Class ProgrammTests
         File.Delete(Datei)
     End Sub
 
+    <Fact>
+    Public Sub Benutzerwerkstoff_aus_dem_Dialog_erreicht_den_Nachweis()
+        Dim Datei As String = Path.Combine(F.ExeDir, "userdata", "holzwerkstoffe.xml")
+        Dim Kopie As String = Path.GetTempFileName()
+        File.Copy(Datei, Kopie, True)
+        ' Wie ein Benutzer: in die neue Zeile geklickt, Zelle für Zelle getippt, dann Speichern.
+        Dim Uhr As New Timer With {.Interval = 100}
+        AddHandler Uhr.Tick, Sub()
+                                 Dim Dialog As Frm_UserMaterials = Application.OpenForms.OfType(Of Frm_UserMaterials).FirstOrDefault()
+                                 If Dialog Is Nothing Then Return
+                                 Uhr.Stop()
+                                 Dim Tabelle As DataGridView = Dialog.DataGridView_Werkstoffe
+                                 Tabelle.CurrentCell = Tabelle.Rows(Tabelle.NewRowIndex).Cells(0)
+                                 Dim Werte() As String = {"Eigen C30", "30", "18", "0.4", "24", "2.7", "4.0", "12000", "750", "8000", "0.67", "380", "SW"}
+                                 For i As Integer = 0 To Werte.Length - 1
+                                     Tabelle.CurrentCell = Tabelle.CurrentRow.Cells(i)
+                                     Tabelle.BeginEdit(True)
+                                     Tabelle.EditingControl.Text = Werte(i)
+                                     Tabelle.NotifyCurrentCellDirty(True)
+                                 Next
+                                 Dialog.Btn_Speichern.PerformClick()
+                             End Sub
+        Uhr.Start()
+        Try
+            ' Wie der Menüpunkt, mit "/" im Pfad: ohne MONO_IOMAP schriebe Mono sonst neben die Datei.
+            Call New Frm_UserMaterials(Datei, "", "", F.Sprache).ShowDialog()
+            F.Cbx_System_Materialnorm.SelectedItem = F.Sprache.String_Benutzerwerkstoffe
+            Assert.Equal({"C24 (Beispiel)", "Eigen C30"}, F.Cbx_System_Festigkeitsklasse.Items.Cast(Of String)())
+            F.Cbx_System_Festigkeitsklasse.SelectedIndex = 1
+            Programm.Ausloesen(F.TabPage_System, "OnLeave", EventArgs.Empty)
+            Assert.Equal(30.0, F.HbvTraeger.Holzbalken.Sigma_Bk)
+            Assert.Equal(12000.0, F.HbvTraeger.Holzbalken.E_Mean_t0)
+        Finally
+            Uhr.Stop()
+            File.Copy(Kopie, Datei, True)
+            File.Delete(Kopie)
+            F.Cbx_System_Materialnorm.SelectedIndex = 0
+            Programm.Ausloesen(F.TabPage_System, "OnLeave", EventArgs.Empty)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Klickt "Drucken", schließt die Vorschau und zählt die Seiten des Ausdrucks als PDF.
     ''' </summary>
