@@ -78,6 +78,9 @@ Partial Public Class MainForm
         ' The printouts copy the logo, so a blank one stands in until the user loads one.
         If Firmenlogo Is Nothing Then Firmenlogo = New Bitmap(1, 1)
         PictureBox_Firmenlogo.Image = Firmenlogo
+        ' The default page header, where the user saved one from the Ausgabe tab.
+        Dim Seitenkopf As String = Path.Combine(ExeDir, "userdata", "companyheader.rtf")
+        If File.Exists(Seitenkopf) Then RichTextBox_Seitenkopf.LoadFile(Seitenkopf)
         PrintSystem = New PrintingSystem
         PlanPlot = New PrintingSystem
 
