@@ -237,6 +237,8 @@ Public Class Ausdruck
          Zeile(dt, .Sprache.String_Bewehrung_Querrichtung, .Tbx_Stb_vorhQuerbewehrung.Text, .Tbx_Stb_ErfQuerbewehrung.Text, "cm²/m",
                If(ParseDbl(.Tbx_Stb_vorhQuerbewehrung.Text) >= ParseDbl(.Tbx_Stb_ErfQuerbewehrung.Text), "OK", "!!!"))
          Tabelle(dt, 85, 15, 15, 15, 15)
+         ' The slab check leaves the warning empty while the section suffices.
+         If .Lbl_Stb_Warnung.Text <> "" Then Text(.Lbl_Stb_Warnung.Text)
       End With
    End Sub
 

@@ -24,7 +24,6 @@ Partial Class InfoCopyrights
     Private Sub InitializeComponent()
         Me.Lbl_Programm = New System.Windows.Forms.Label()
         Me.Lbl_Version = New System.Windows.Forms.Label()
-        Me.Lbl_Copyright = New System.Windows.Forms.Label()
         Me.Btn_OK = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
@@ -47,15 +46,6 @@ Partial Class InfoCopyrights
         Me.Lbl_Version.TabIndex = 1
         Me.Lbl_Version.Text = "Version"
         '
-        'Lbl_Copyright
-        '
-        Me.Lbl_Copyright.AutoSize = True
-        Me.Lbl_Copyright.Location = New System.Drawing.Point(12, 75)
-        Me.Lbl_Copyright.Name = "Lbl_Copyright"
-        Me.Lbl_Copyright.Size = New System.Drawing.Size(10, 13)
-        Me.Lbl_Copyright.TabIndex = 2
-        Me.Lbl_Copyright.Text = "©"
-        '
         'Btn_OK
         '
         Me.Btn_OK.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -73,7 +63,6 @@ Partial Class InfoCopyrights
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(384, 154)
         Me.Controls.Add(Me.Btn_OK)
-        Me.Controls.Add(Me.Lbl_Copyright)
         Me.Controls.Add(Me.Lbl_Version)
         Me.Controls.Add(Me.Lbl_Programm)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -89,7 +78,6 @@ Partial Class InfoCopyrights
     End Sub
     Friend WithEvents Lbl_Programm As System.Windows.Forms.Label
     Friend WithEvents Lbl_Version As System.Windows.Forms.Label
-    Friend WithEvents Lbl_Copyright As System.Windows.Forms.Label
     Friend WithEvents Btn_OK As System.Windows.Forms.Button
 
 End Class

@@ -1,6 +1,6 @@
 ''' <summary>
-''' The about box of Hilfe › Info: program name, version with its date and the copyright line, in
-''' the language of the main window.
+''' The about box of Hilfe › Info: program name and version with its date, in the language of the
+''' main window.
 ''' </summary>
 Public Class InfoCopyrights
 
@@ -8,7 +8,6 @@ Public Class InfoCopyrights
         Me.Text = MainForm.Sprache.TabPage_Info
         Lbl_Programm.Text = MainForm.Sprache.Splash_Programmbezeichnung
         Lbl_Version.Text = MainForm.Sprache.Splash_Version & " " & MainForm.Version
-        Lbl_Copyright.Text = My.Application.Info.Copyright
     End Sub
 
 End Class

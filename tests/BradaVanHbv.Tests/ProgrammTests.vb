@@ -4,6 +4,9 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports PdfSharp.Pdf.IO
 
+' libgdiplus is not safe for two test classes drawing at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Das Programm, einmal gestartet wie sein Start es tut: das Hauptfenster als Standardinstanz,
 ''' mit den Datendateien neben den Tests.
@@ -495,6 +498,86 @@ Public Class ProgrammTests
         Next
         Assert.True(Ohne > 1)
         Assert.True(Ohne < Alle)
+    End Sub
+
+    <Fact>
+    Public Sub Drucken_gleich_nach_dem_Start_rechnet_die_Gebrauchstauglichkeit()
+        ' Wie nach dem Start: das Register Gebrauchstauglichkeit wurde nie gezeigt.
+        F.EtaPanel_Durchbiegungsnachweis1.Value = 0
+        Drucken()
+        Dim Gedruckt As Double = F.EtaPanel_Durchbiegungsnachweis1.Value
+        Programm.Ausloesen(F.TabPage_Gebrauchstauglichkeit, "OnEnter", EventArgs.Empty)
+        Assert.True(Gedruckt > 0)
+        Assert.Equal(F.EtaPanel_Durchbiegungsnachweis1.Value, Gedruckt)
+    End Sub
+
+    <Fact>
+    Public Sub Konstruktionsskizze_zeichnet_den_Querschnitt_ohne_das_Register_Verbinderanordnung()
+        ' Wie vor dem ersten Zeigen des Registers: seine Paint-Handler liefen nie.
+        F.print_Querschnitt_mitVB = Nothing
+        F.plot_VB_Anordnung = Nothing
+        P.Quittiert(Sub() Programm.Ausloesen(F.Btn_Export_Dxf, "OnClick", EventArgs.Empty))
+        Assert.NotNull(F.print_Querschnitt_mitVB)
+        Assert.NotNull(F.plot_VB_Anordnung)
+    End Sub
+
+    <Fact>
+    Public Sub Falsche_Datei_oeffnen_laesst_das_Projekt_rechnen()
+        Dim Datei As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".hbv")
+        F.SaveFileDlg.FileName = Datei
+        P.Quittiert(Sub() F.MenuItem_save.PerformClick())
+        ' Keine Projektdatei, und ein Projekt einer anderen Bemessungsnorm.
+        For Each Inhalt As String In {"keine Projektdatei", File.ReadAllText(Datei).Replace(">EC5<", ">SIA_265<")}
+            File.WriteAllText(Datei, Inhalt)
+            F.OpenFileDlg.FileName = Datei
+            Assert.Equal(1, P.Quittiert(Sub() F.MenuItem_open.PerformClick()))
+            Dim Eta As Double = F.HbvTraeger.MaxEtaRand_t0
+            Assert.True(P.Eingeben(F.Tbx_System_Stuetzweite, "8"))
+            Assert.True(F.HbvTraeger.MaxEtaRand_t0 > Eta)
+            P.Eingeben(F.Tbx_System_Stuetzweite, "6")
+        Next
+        File.Delete(Datei)
+    End Sub
+
+    <Fact>
+    Public Sub Benutzerwerkstoff_aus_dem_Dialog_erreicht_den_Nachweis()
+        Dim Datei As String = Path.Combine(F.ExeDir, "userdata", "holzwerkstoffe.xml")
+        Dim Kopie As String = Path.GetTempFileName()
+        File.Copy(Datei, Kopie, True)
+        ' Wie ein Benutzer: in die neue Zeile geklickt, Zelle für Zelle getippt, dann Speichern.
+        Dim Uhr As New Timer With {.Interval = 100}
+        AddHandler Uhr.Tick, Sub()
+                                 Dim Dialog As Frm_UserMaterials = Application.OpenForms.OfType(Of Frm_UserMaterials).FirstOrDefault()
+                                 If Dialog Is Nothing Then Return
+                                 Uhr.Stop()
+                                 Dim Tabelle As DataGridView = Dialog.DataGridView_Werkstoffe
+                                 Tabelle.CurrentCell = Tabelle.Rows(Tabelle.NewRowIndex).Cells(0)
+                                 Dim Werte() As String = {"Eigen C30", "30", "18", "0.4", "24", "2.7", "4.0", "12000", "750", "8000", "0.67", "380", "SW"}
+                                 For i As Integer = 0 To Werte.Length - 1
+                                     Tabelle.CurrentCell = Tabelle.CurrentRow.Cells(i)
+                                     Tabelle.BeginEdit(True)
+                                     Tabelle.EditingControl.Text = Werte(i)
+                                     Tabelle.NotifyCurrentCellDirty(True)
+                                 Next
+                                 Dialog.Btn_Speichern.PerformClick()
+                             End Sub
+        Uhr.Start()
+        Try
+            ' Wie der Menüpunkt, mit "/" im Pfad: ohne MONO_IOMAP schriebe Mono sonst neben die Datei.
+            Call New Frm_UserMaterials(Datei, "", "", F.Sprache).ShowDialog()
+            F.Cbx_System_Materialnorm.SelectedItem = F.Sprache.String_Benutzerwerkstoffe
+            Assert.Equal({"C24 (Beispiel)", "Eigen C30"}, F.Cbx_System_Festigkeitsklasse.Items.Cast(Of String)())
+            F.Cbx_System_Festigkeitsklasse.SelectedIndex = 1
+            Programm.Ausloesen(F.TabPage_System, "OnLeave", EventArgs.Empty)
+            Assert.Equal(30.0, F.HbvTraeger.Holzbalken.Sigma_Bk)
+            Assert.Equal(12000.0, F.HbvTraeger.Holzbalken.E_Mean_t0)
+        Finally
+            Uhr.Stop()
+            File.Copy(Kopie, Datei, True)
+            File.Delete(Kopie)
+            F.Cbx_System_Materialnorm.SelectedIndex = 0
+            Programm.Ausloesen(F.TabPage_System, "OnLeave", EventArgs.Empty)
+        End Try
     End Sub
 
     ''' <summary>
