@@ -400,7 +400,7 @@ Public Class ProgrammTests
         Dim Texte As New List(Of String)
         P.Quittiert(Sub() F.MenuItem_Info.PerformClick(), Sub(Dlg) Texte.AddRange(Dlg.Controls.Cast(Of Control).Select(Function(c) c.Text)))
         Assert.Contains(F.Sprache.Splash_Programmbezeichnung, Texte)
-        Assert.Contains(F.Sprache.Splash_Version & " " & F.Version, Texte)
+        Assert.Contains(F.Sprache.Splash_Version & " " & MainForm.Version, Texte)
     End Sub
 
     <Fact>
