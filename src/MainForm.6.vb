@@ -469,7 +469,9 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub DruckgrafikenZeichnen(ByVal ParamArray Boxen() As PictureBox)
         For Each Box As PictureBox In Boxen
-            Box.DrawToBitmap(New Bitmap(Box.Width, Box.Height), Box.ClientRectangle)
+            Using Bild As New Bitmap(Box.Width, Box.Height)
+                Box.DrawToBitmap(Bild, Box.ClientRectangle)
+            End Using
         Next
     End Sub
 #End Region

@@ -393,23 +393,18 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Under Mono a TabPage's Enter and Leave fire again when a modal box closes or the focus moves
     ''' into the page. A visit of a tab begins when it is selected, and EinmalJeBesuch lets each of
-    ''' its handlers run once per visit: Besuche counts the visits of each tab and remembers the
-    ''' visit in which each handler ran last.
+    ''' its handlers run once per visit: Erledigt holds the handlers that ran since their tab was
+    ''' selected last.
     ''' </summary>
-    Private Besuche As New Dictionary(Of String, Integer)
+    Private Erledigt As New List(Of String)
 
     Private Sub TabControl_Selecting(ByVal sender As Object, ByVal e As TabControlCancelEventArgs) Handles TabControl.Selecting
-        Dim Besuch As Integer = 0
-        Besuche.TryGetValue(e.TabPage.Name, Besuch)
-        Besuche(e.TabPage.Name) = Besuch + 1
+        Erledigt.RemoveAll(Function(Schritt) Schritt.StartsWith(e.TabPage.Name & "."))
     End Sub
 
     Private Function EinmalJeBesuch(ByVal Seite As TabPage, ByVal Ereignis As String) As Boolean
-        Dim Besuch As Integer = 0
-        Dim Zuletzt As Integer
-        Besuche.TryGetValue(Seite.Name, Besuch)
-        If Besuche.TryGetValue(Seite.Name & "." & Ereignis, Zuletzt) AndAlso Zuletzt = Besuch Then Return False
-        Besuche(Seite.Name & "." & Ereignis) = Besuch
+        If Erledigt.Contains(Seite.Name & "." & Ereignis) Then Return False
+        Erledigt.Add(Seite.Name & "." & Ereignis)
         Return True
     End Function
 
