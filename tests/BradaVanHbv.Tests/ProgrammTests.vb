@@ -1,5 +1,6 @@
 Imports System.ComponentModel
 Imports System.Data
+Imports System.Drawing
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports PdfSharp.Pdf.IO
@@ -42,10 +43,10 @@ Public Class Programm
 
     ''' <summary>
     ''' Führt eine Aktion aus und antwortet auf jedes Fenster, das sie öffnet, wie ein Benutzer: ein
-    ''' Dateidialog speichert oder öffnet den vorgegebenen Namen, eine Meldung wird geschlossen,
-    ''' nachdem Ansehen sie gesehen hat. Gibt die Anzahl der Meldungen zurück.
+    ''' Dateidialog speichert oder öffnet den vorgegebenen Namen oder die eingetippte Datei, eine
+    ''' Meldung wird geschlossen, nachdem Ansehen sie gesehen hat. Gibt die Anzahl der Meldungen zurück.
     ''' </summary>
-    Public Function Quittiert(ByVal Aktion As Action, Optional ByVal Ansehen As Action(Of Form) = Nothing) As Integer
+    Public Function Quittiert(ByVal Aktion As Action, Optional ByVal Ansehen As Action(Of Form) = Nothing, Optional ByVal Datei As String = Nothing) As Integer
         Dim Anzahl As Integer = 0
         Dim Uhr As New Timer With {.Interval = 100}
         AddHandler Uhr.Tick, Sub()
@@ -57,6 +58,7 @@ Public Class Programm
                                          Dialog.Close()
                                          Anzahl += 1
                                      Else
+                                         If Datei IsNot Nothing Then Annehmen.Parent.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Datei
                                          Annehmen.PerformClick()
                                      End If
                                  Next
@@ -109,6 +111,30 @@ Public Class Programm
             Next
         Next
         Return Quittiert(Sub() Besuchen(Fenster.TabPage_Belastung, "OnLeave"))
+    End Function
+
+    ''' <summary>
+    ''' Der Text einer Meldung, wie Monos Meldungsfenster ihn hält.
+    ''' </summary>
+    Public Shared Function Meldungstext(ByVal Meldung As Form) As String
+        Return Meldung.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Meldung)
+    End Function
+
+    ''' <summary>
+    ''' Führt eine Aktion aus, die config.xml schreibt, gibt die geschriebene Zeile "Defaultdaten"
+    ''' zurück und stellt die Datei wieder her, wie sie war.
+    ''' </summary>
+    Public Function Konfiguration(ByVal Aktion As Action) As DataRow
+        Dim Datei As String = Fenster.UserData_Dir & "\config.xml"
+        Dim Vorher() As Byte = If(File.Exists(Datei), File.ReadAllBytes(Datei), Nothing)
+        Try
+            Aktion()
+            Dim Daten As New DataSet
+            Daten.ReadXml(New StringReader(File.ReadAllText(Datei)))
+            Return Daten.Tables("Defaultdaten").Rows(0)
+        Finally
+            If Vorher Is Nothing Then File.Delete(Datei) Else File.WriteAllBytes(Datei, Vorher)
+        End Try
     End Function
 
     Private Shared Function Knoepfe(ByVal Behaelter As Control) As IEnumerable(Of Button)
@@ -579,6 +605,174 @@ Public Class ProgrammTests
             Programm.Ausloesen(F.TabPage_System, "OnLeave", EventArgs.Empty)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Beenden_schreibt_Sprache_Norm_und_Hinweise_in_die_Konfiguration()
+        F.EnglishToolStripMenuItem.PerformClick()
+        F.Flag_ZeigeVerbinderOptiDlg = True
+        ' Wie Datei › Beenden, ohne das gemeinsame Fenster zu schließen.
+        Dim Zeile As DataRow = P.Konfiguration(Sub() Programm.Ausloesen(F, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False)))
+        F.Flag_ZeigeVerbinderOptiDlg = False
+        F.DeutschToolStripMenuItem.PerformClick()
+        Assert.Equal("english", Zeile("Sprache"))
+        Assert.Equal("Eurocode 5", Zeile("Norm"))
+        Assert.Equal("True", Zeile("VerbinderOptiHinweis"))
+        Assert.Equal("False", Zeile("BrandschutzHinweis"))
+    End Sub
+
+    <Fact>
+    Public Sub Fehlende_Dokumente_geben_die_Meldung_des_Programms()
+        For Each Dokument As ToolStripMenuItem In {F.MenuItem_Doks, F.ToolStripMenuItem_Zulassung, F.ETA130699VBToolStripMenuItem}
+            Dim Text As String = Nothing
+            Assert.Equal(1, P.Quittiert(Sub() Dokument.PerformClick(), Sub(Dlg) Text = Programm.Meldungstext(Dlg)))
+            Assert.Equal(F.Sprache.EM_LoadingFileFailed, Text)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Dippelbaum_rechnet_mit_dem_Querschnitt_aus_seinem_Radius()
+        F.RadioBtn_System_Dippelbaum.Checked = True
+        Assert.True(P.Eingeben(F.Tbx_System_Radius, "5"))
+        ' 12/22 mit r = 50 mm: Rechteck b·(h − r), darüber (b − 2r)·r und der Halbkreis π·r²/2
+        Assert.Equal(120 * 170 + 20 * 50 + Math.PI * 50 ^ 2 / 2, F.HbvTraeger.Holzbalken.Balkenflaeche, 6)
+        F.RadioBtn_System_Rechteckquerschnitt.Checked = True
+        Assert.True(P.Eingeben(F.Tbx_System_Radius, "8"))
+        Assert.Equal(120.0 * 220, F.HbvTraeger.Holzbalken.Balkenflaeche)
+    End Sub
+
+    <Fact>
+    Public Sub Zeichnungen_der_Register_folgen_dem_Traeger()
+        Dim Bilder As PictureBox() = {F.PicBox_System, F.PicBox_SystemQuerschnitt, F.PicBox_Belastung, F.PicBox_Verbinderanordnung, F.PicBox_Schubdeckung}
+        P.Lasten(P.Nutzlast("2.0"))
+        Dim Vorher As List(Of String) = Bilder.Select(AddressOf Zeichnen).ToList()
+        P.Eingeben(F.Tbx_System_Stuetzweite, "5")
+        P.Eingeben(F.Tbx_System_Balkenhoehe, "30")
+        P.Lasten(P.Nutzlast("4.0"))
+        For i As Integer = 0 To Bilder.Length - 1
+            Assert.True(Vorher(i) <> Zeichnen(Bilder(i)), Bilder(i).Name)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Andere_Quelle_der_Kombinationsbeiwerte()
+        F.Cbx_Belastung_Normauswahl.SelectedIndex = 1
+        Dim Quelle As DataTable = New DatenTests().Tabelle("lastbeiwerte.xml", F.Cbx_Belastung_Normauswahl.Text)
+        Dim Kategorien = CType(F.DataGridView_Belastung.Columns(6).CellTemplate, DataGridViewComboBoxCell).Items
+        Assert.Equal(Quelle.Rows.Count, Kategorien.Count)
+        ' SIA 260, Schnee: 0.6 / 0.5 / 0 (Eurocode 0 an dieser Stelle: 0.7 / 0.5 / 0.2)
+        P.Lasten(P.Nutzlast("2.0"))
+        F.DataGridView_Belastung.Rows(1).Cells(6).Value = Kategorien(8)
+        Dim Schnee As DataRow = Quelle.Rows(8)
+        Assert.Equal(Schnee(0) & " - " & Schnee("german"), Kategorien(8))
+        Assert.Equal({Schnee("psi0"), Schnee("psi1"), Schnee("psi2")}, {7, 8, 9}.Select(Function(k) F.DataGridView_Belastung.Rows(1).Cells(k).Value))
+        F.Cbx_Belastung_Normauswahl.SelectedIndex = 0
+    End Sub
+
+    <Fact>
+    Public Sub Abstandsbereiche_und_Kser_Anteil_wirken_auf_den_Traeger()
+        P.Lasten(P.Nutzlast("2.0"))
+        Dim Fuge As Schubfuge = F.HbvTraeger.Schubfuge
+        Dim Rand As Double = Fuge(False)(10)
+        Dim Mitte As Double = Fuge(False)(100)
+        ' Bereich I von 80 auf 160 mm: dort trägt die Fuge die Hälfte, in der Mitte gleich viel.
+        F.NumUp01.Value = 160
+        Assert.Equal(Rand / 2, Fuge(False)(10), 6)
+        Assert.Equal(Mitte, Fuge(False)(100), 6)
+        F.NumUp01.Value = 80
+
+        ' Mit der Hälfte von K_ser wird der Verbund weicher, das Holz trägt mehr Moment.
+        Dim Moment = Function() F.HbvTraeger.Lastfaelle(1).CharakteristischeSchnittgroessen_t0(100).Moment_Holz
+        Dim M As Double = Moment()
+        F.Cbx_Verbinder_Ansatz_Kser.SelectedIndex = 2
+        Assert.True(Moment() > M)
+        F.Cbx_Verbinder_Ansatz_Kser.SelectedIndex = 0
+    End Sub
+
+    <Fact>
+    Public Sub Ausnutzung_an_einer_Stelle_aus_den_Verlaeufen()
+        P.Lasten(P.Nutzlast("2.0"))
+        P.Besuchen(F.TabPage_Tragfaehigkeit, "OnEnter")
+        F.TrackBar_Position.Value = 50
+        Programm.Ausloesen(F.TrackBar_Position, "OnScroll", EventArgs.Empty)
+        Assert.Equal("1.500", F.Tbx_Tragfaehigkeit_Position.Text)
+        ' Von Hand bei x = 1.5 m, Festigkeiten · kmod/1.3: σm/fm,d + σt/ft,d und 1.5·V/(A·kcr)/fv,d
+        Dim Holz As Holzbalken = F.HbvTraeger.Holzbalken
+        Dim A As Double = 120 * 220
+        Dim kmod As Double = F.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Moment.Kmod / 1.3
+        Dim Rand As Double = F.CurveMomentHolz.Curve(50) / (120 * 220 ^ 2 / 6) / (Holz.Sigma_Bk * kmod) + F.CurveNormHolz.Curve(50) / A / (Holz.Sigma_t_0_k * kmod)
+        kmod = F.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Querkraft.Kmod / 1.3
+        Dim Schub As Double = 1.5 * F.CurveQuerkraftHolz.Curve(50) / A / Holz.kcr / (Holz.Sigma_v_k * kmod)
+        Assert.Equal(100 * Rand, F.EtaPanel_Tragfaehigkeit_Randspannung.Value, 0)
+        Assert.Equal(100 * Schub, F.EtaPanel_Tragfaehigkeit_Schubspannung.Value, 0)
+    End Sub
+
+    <Fact>
+    Public Sub Ueberhoehung_mindert_die_Enddurchbiegung()
+        P.Lasten(P.Nutzlast("2.0"))
+        P.Besuchen(F.TabPage_Gebrauchstauglichkeit, "OnEnter")
+        F.ComboBox_Durchbiegungsanteile.SelectedIndex = 6
+        Dim w As Double = F.Durchbiegung.Durchbiegung(100)
+        Dim Ueberhoehen = Sub(wc As String)
+                              F.Tbx_Gebrauchstauglichkeit_wc.Text = wc
+                              Programm.Ausloesen(F.Tbx_Gebrauchstauglichkeit_wc, "OnLeave", EventArgs.Empty)
+                          End Sub
+        Ueberhoehen("10")
+        Assert.Equal("w,net,fin,perm", F.Durchbiegung.caption)
+        Assert.Equal(w - 10, F.Durchbiegung.Durchbiegung(100), 4)
+        Ueberhoehen("0")
+    End Sub
+
+    <Fact>
+    Public Sub Drucklisten_bringen_Seiten_in_den_Ausdruck_und_leeren_sich()
+        P.Lasten(P.Nutzlast("2.0"))
+        P.Besuchen(F.TabPage_Tragfaehigkeit, "OnEnter")
+        Programm.Ausloesen(F.Btn_Tragfaehigkeit_InDruckliste, "OnClick", EventArgs.Empty)
+        P.Besuchen(F.TabPage_Gebrauchstauglichkeit, "OnEnter")
+        Programm.Ausloesen(F.Btn_ErgebnisseGebrauchstauglichkeitUebernehmen, "OnClick", EventArgs.Empty)
+        Assert.Equal(1, F.ListViewPrintGZT.Items.Count)
+        Assert.Equal(1, F.ListViewPrintGGT.Items.Count)
+        Dim Mit As Integer = Drucken()
+        Programm.Ausloesen(F.Btn_RemovePrintElementsGZT, "OnClick", EventArgs.Empty)
+        Programm.Ausloesen(F.Btn_RemovePrintElementsGGT, "OnClick", EventArgs.Empty)
+        Assert.Equal(0, F.ListViewPrintGZT.Items.Count + F.ListViewPrintGGT.Items.Count + F.PrintElementeGZT.Count + F.PrintElementeGGT.Count)
+        Assert.True(Drucken() < Mit)
+    End Sub
+
+    <Fact>
+    Public Sub Firmenlogo_und_Seitenkopf_werden_geladen()
+        Dim Logo As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".bmp")
+        Call New Bitmap(40, 20).Save(Logo)
+        Dim Bild As Bitmap = F.Firmenlogo
+        Dim Zeile As DataRow = P.Konfiguration(Sub() P.Quittiert(Sub() Programm.Ausloesen(F.Btn_Ausgabe_LogoLaden, "OnClick", EventArgs.Empty), Datei:=Logo))
+        Assert.Equal(Logo, Zeile("logo_path"))
+        Assert.Equal(New Size(40, 20), F.PictureBox_Firmenlogo.Image.Size)
+        F.PictureBox_Firmenlogo.Image = Bild
+        F.Firmenlogo = Bild
+        F.Configs.Tables(0).Rows(0)("logo_path") = ""
+
+        Dim Kopf As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".rtf")
+        Dim Rtf As String = F.RichTextBox_Seitenkopf.Rtf
+        F.RichTextBox_Seitenkopf.Text = "Planungsbüro Muster"
+        ' Vor dem Speichern ein Hinweis.
+        Assert.Equal(1, P.Quittiert(Sub() Programm.Ausloesen(F.Btn_Ausdruck_SeitenkopfSpeichern, "OnClick", EventArgs.Empty), Datei:=Kopf))
+        F.RichTextBox_Seitenkopf.Clear()
+        P.Quittiert(Sub() Programm.Ausloesen(F.Btn_Ausdruck_SeitenkopfLaden, "OnClick", EventArgs.Empty), Datei:=Kopf)
+        Assert.Equal("Planungsbüro Muster", F.RichTextBox_Seitenkopf.Text.TrimEnd())
+        F.RichTextBox_Seitenkopf.Rtf = Rtf
+        File.Delete(Kopf)
+        File.Delete(Logo)
+    End Sub
+
+    ''' <summary>
+    ''' Zeichnet ein Bild eines Registers, wie sein Paint es tut, und gibt es als PNG-Text zurück.
+    ''' </summary>
+    Private Shared Function Zeichnen(ByVal Bild As PictureBox) As String
+        Using Leinwand As New Bitmap(Bild.Width, Bild.Height), Strom As New MemoryStream
+            Programm.Ausloesen(Bild, "OnPaint", New PaintEventArgs(Graphics.FromImage(Leinwand), Bild.ClientRectangle))
+            Leinwand.Save(Strom, Imaging.ImageFormat.Png)
+            Return Convert.ToBase64String(Strom.ToArray())
+        End Using
+    End Function
 
     ''' <summary>
     ''' Klickt "Drucken", schließt die Vorschau und zählt die Seiten des Ausdrucks als PDF.
