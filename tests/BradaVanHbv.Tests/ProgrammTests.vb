@@ -102,15 +102,21 @@ Public Class Programm
         While Tabelle.Rows.Count > 2
             Tabelle.Rows.RemoveAt(1)
         End While
-        Dim Kategorien = CType(Tabelle.Columns(6).CellTemplate, DataGridViewComboBoxCell).Items
         For Each Werte() As Object In Zeilen
             Dim Zeile As DataGridViewRow = Tabelle.Rows(Tabelle.Rows.Add())
             Zeile.Cells(0).Value = Zeile.Index + 1
             For i As Integer = 0 To 8
-                Zeile.Cells(i + 1).Value = If(i = 5, Kategorien(Werte(i)), Werte(i))
+                Zeile.Cells(i + 1).Value = If(i = 5, Kategorien()(Werte(i)), Werte(i))
             Next
         Next
         Return Quittiert(Sub() Besuchen(Fenster.TabPage_Belastung, "OnLeave"))
+    End Function
+
+    ''' <summary>
+    ''' Die Lastkategorien, die neue Zeilen der Lasttabelle anbieten.
+    ''' </summary>
+    Public Function Kategorien() As DataGridViewComboBoxCell.ObjectCollection
+        Return CType(Fenster.DataGridView_Belastung.Columns(6).CellTemplate, DataGridViewComboBoxCell).Items
     End Function
 
     ''' <summary>
@@ -229,7 +235,7 @@ Public Class ProgrammTests
         Assert.Equal(2, F.DataGridView_Belastung.Rows(1).Cells(0).Value)
         Assert.Equal(Enums.Lastart.Einzellast, F.HbvTraeger.Lastfaelle(1).Lastart)
         ' Eine gewählte Kategorie bringt ihre Beiwerte mit: Kategorie C, 0.7 / 0.7 / 0.6.
-        F.DataGridView_Belastung.Rows(1).Cells(6).Value = CType(F.DataGridView_Belastung.Columns(6).CellTemplate, DataGridViewComboBoxCell).Items(2)
+        F.DataGridView_Belastung.Rows(1).Cells(6).Value = P.Kategorien()(2)
         Assert.Equal("0.6", F.DataGridView_Belastung.Rows(1).Cells(9).Value)
         ' Ohne veränderliche Last wird darauf hingewiesen.
         Assert.Equal(1, P.Lasten())
@@ -657,7 +663,7 @@ Public Class ProgrammTests
     Public Sub Andere_Quelle_der_Kombinationsbeiwerte()
         F.Cbx_Belastung_Normauswahl.SelectedIndex = 1
         Dim Quelle As DataTable = New DatenTests().Tabelle("lastbeiwerte.xml", F.Cbx_Belastung_Normauswahl.Text)
-        Dim Kategorien = CType(F.DataGridView_Belastung.Columns(6).CellTemplate, DataGridViewComboBoxCell).Items
+        Dim Kategorien = P.Kategorien()
         Assert.Equal(Quelle.Rows.Count, Kategorien.Count)
         ' SIA 260, Schnee: 0.6 / 0.5 / 0 (Eurocode 0 an dieser Stelle: 0.7 / 0.5 / 0.2)
         P.Lasten(P.Nutzlast("2.0"))
@@ -764,11 +770,12 @@ Public Class ProgrammTests
     End Sub
 
     ''' <summary>
-    ''' Zeichnet ein Bild eines Registers, wie sein Paint es tut, und gibt es als PNG-Text zurück.
+    ''' Zeichnet ein Bild eines Registers durch sein Paint, wie der Ausdruck es tut, und gibt es als
+    ''' PNG-Text zurück.
     ''' </summary>
     Private Shared Function Zeichnen(ByVal Bild As PictureBox) As String
         Using Leinwand As New Bitmap(Bild.Width, Bild.Height), Strom As New MemoryStream
-            Programm.Ausloesen(Bild, "OnPaint", New PaintEventArgs(Graphics.FromImage(Leinwand), Bild.ClientRectangle))
+            Bild.DrawToBitmap(Leinwand, Bild.ClientRectangle)
             Leinwand.Save(Strom, Imaging.ImageFormat.Png)
             Return Convert.ToBase64String(Strom.ToArray())
         End Using
