@@ -122,13 +122,22 @@ Public Class DippelBaum
         End Get
     End Property
     ''' <summary>
-    ''' Sum of A·z about the bottom edge, so this equals Flaeche_Gesamt · Schwerpunkt_z (2000 in the
-    ''' example above).
+    ''' First moment about the neutral axis of the area on one side of it (500 in the example above).
     ''' </summary>
     Public ReadOnly Property Smax As Double
         Get
             Dim S_max As Double
-            S_max = (Flaeche_Halbkreis_z * Schwerpunkt_Halbkreis_z + Flaeche_Unterrechteck_z * Schwerpunkt_Unterrechteck_z + Flaeche_Zwischenrechteck_z * Schwerpunkt_Zwischenrechteck_z)
+            Dim z_S As Double = Schwerpunkt_z
+            If z_S <= _hoehe_Unterechteck Then
+                S_max = _breite_Unterechteck * z_S ^ 2 / 2.0
+            Else
+                ' Neutral axis lies in the upper band: first moment of the part above it, a = height of the axis within the band.
+                Dim a As Double = z_S - _hoehe_Unterechteck
+                Dim r As Double = _radius
+                S_max = _breite_Zwischenrechteck * (r - a) ^ 2 / 2.0 _
+                        + 2.0 / 3.0 * (r ^ 2 - a ^ 2) ^ 1.5 _
+                        - a * (Math.PI * r ^ 2 / 2.0 - a * Math.Sqrt(r ^ 2 - a ^ 2) - r ^ 2 * Math.Asin(a / r))
+            End If
 
             Return S_max
         End Get
