@@ -240,6 +240,8 @@ Public Class Betonplatte
         _fyk = 500
         _Schwindmass = -0.0005
         _keFaktor = 1.0
+        _alpha_Betonart = 0.85
+        _gamma_m = 1.5
 
         ' With these values EffPlattenbreite = 1000, A = 70000, Iy = 1000 * 70^3 / 12 = 28,583,333
         ' and EI = 28800 * Iy, about 8.23e11.
