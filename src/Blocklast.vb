@@ -7,8 +7,8 @@ Public Class Blocklast
 
     Sub New(ByVal Nummer As Integer,
             ByVal Betrag As Single,
-            ByVal Position As Integer,
-            ByVal Laenge As Integer,
+            ByVal Position As Single,
+            ByVal Laenge As Single,
             ByVal Montage As Boolean,
             ByVal Kled As Enums.KLED,
             ByVal Kategorie As Integer,
