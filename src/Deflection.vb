@@ -30,7 +30,7 @@ Public Class Deflection
       ReDim x(MaxIndex)
       For i As Integer = 0 To MaxIndex
         f(i) = Value(i)
-        x(i) = i * (l / MaxIndex)
+        x(i) = If(MaxIndex > 0, i * (l / MaxIndex), 0)
       Next
     End Set
   End Property
@@ -77,7 +77,6 @@ Public Class Deflection
     Dim bmp As New Bitmap(TargetPicSize.Width, TargetPicSize.Height)
     Dim g As Graphics = Graphics.FromImage(bmp)
 
-    Me.bmp = New Bitmap(Me.Width, Me.Height)
     g.Clear(Color.White)
     g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality ' Nicht-Pixelige Kanten
     Captionlabel.Text = caption
@@ -175,6 +174,11 @@ Public Class Deflection
       g.DrawString(s, FontStd, BrushPolCol, rectf, drawFormat)
     End If
 
+    g.Dispose()
+    BrushBlack.Dispose() : BrushBlue.Dispose() : BrushPolCol.Dispose() : DeflectionBrush.Dispose()
+    PenBlack.Dispose() : PenBlue.Dispose() : DeflectionPen.Dispose()
+    FontStd.Dispose() : drawFormat.Dispose()
+
     Return bmp
 
   End Function
@@ -184,6 +188,7 @@ Public Class Deflection
     ' zero width or height.
     Try
       ' A new bitmap is made on every paint, and Grafik returns this one.
+      If bmp IsNot Nothing Then bmp.Dispose()
       bmp = New Bitmap(Me.Width, Me.Height)
       Captionlabel.Text = caption
 
@@ -269,6 +274,11 @@ Public Class Deflection
         ' The bitmap reaches the screen only inside the positive-peak branch.
         e.Graphics.DrawImage(bmp, 0, 0)
       End If
+
+      g.Dispose()
+      BrushBlack.Dispose() : BrushBlue.Dispose() : BrushPolCol.Dispose() : DeflectionBrush.Dispose()
+      PenBlack.Dispose() : PenBlue.Dispose() : DeflectionPen.Dispose()
+      FontStd.Dispose() : drawFormat.Dispose()
 
     Catch ex As Exception
       ' Its OK
