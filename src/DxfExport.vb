@@ -14,7 +14,7 @@ Public Class DxfExport
     Public Sub ExportVerbinderQuerschnitt(ByVal HBV As HbvTraeger, ByVal fileName As String)
         Try
             'Open New File
-            Dim sw As StreamWriter = New StreamWriter(fileName, False, System.Text.Encoding.ASCII)
+            Using sw As StreamWriter = New StreamWriter(fileName, False, System.Text.Encoding.ASCII)
             Dim dw As DxfWriter = New DxfWriter(sw)
 
             Dim myDxfAttributes As DxfAttributes
@@ -193,12 +193,13 @@ Public Class DxfExport
             For n As Integer = 0 To HBV.VerbinderKonfiguration.Verbinderreihen - 2
                 'First Bohrung----
                 dw.DxfDimBottom(ddx, ddy, 20, myDimAttributes)
-                dw.DxfDimBottom(ddx + 20, ddy, dist + 20, myDimAttributes)
+                dw.DxfDimBottom(ddx + 20, ddy, dist, myDimAttributes)
 
                 myDxfMText.Ipx = ddx + 10
                 myDxfMText.Text = "20"
                 dw.DxfMText(myDxfMText, myDimAttributes)
 
+                myDxfMText.Ipx = ddx + (20 + 0.5 * dist)
                 myDxfMText.Text = String.Format("{0}", CInt(dist))
                 dw.DxfMText(myDxfMText, myDimAttributes)
 
@@ -269,8 +270,10 @@ Public Class DxfExport
             dw.DxfString(0, "EOF")
             sw.Flush()
             sw.Close()
+            End Using
 
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub
