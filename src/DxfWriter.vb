@@ -235,7 +235,7 @@ Public Class DxfWriter
         Me.DxfCoord2D(10, data.Ipx, data.Ipy)
         Me.DxfReal(40, data.Height)
         Me.DxfString(1, data.Text)
-        Me.DxfReal(50, data.Angle * 0.017453292519943295) ' převod úhlu z °
+        Me.DxfReal(50, data.Angle) ' úhel ve °
         Me.DxfReal(41, data.XScaleFactor)
         Me.DxfString(7, data.Style)
         Me.DxfCoord2D(11, data.Apx, data.Apy)
@@ -330,7 +330,7 @@ Public Class DxfWriter
         Me.DxfInt(75, 0)
         Me.DxfInt(76, 1)
         If pattern <> "SOLID" Then
-            Me.DxfReal(52, angle / 2261.946710584651)
+            Me.DxfReal(52, angle)
             Me.DxfReal(41, scale)
             Me.DxfInt(77, 0)
             ' One pattern definition line follows, drawn at 45°.
@@ -446,7 +446,7 @@ Public Class DxfWriter
         Me.DxfString(2, name)
         Me.DxfInt(70, flags)
         Me.DxfInt(62, color)
-        Me.DxfString(6, CStr(attrib.LineType.Length = 0))
+        Me.DxfString(6, attrib.LineType)
         Select Case name
             Case "defpoints"
                 ' Group 290 at 0 keeps the defpoints layer from plotting.
