@@ -6,7 +6,7 @@ Public Class Einzellast
 
     Sub New(ByVal Nummer As Integer,
             ByVal Betrag As Single,
-            ByVal Position As Integer,
+            ByVal Position As Single,
             ByVal Montage As Boolean,
             ByVal Kled As Enums.KLED,
             ByVal Kategorie As Integer,
