@@ -59,5 +59,9 @@ Public Class EtaPanel
 
         ' Centre alignment treats x as the text midpoint, so half the width centres it.
         gr.DrawString(strPercent, schriftart, schriftfarbe, CInt(Me.PictureBox1.Width / 2), 3, sf)
+        pinsel.Dispose()
+        sf.Dispose()
+        stift.Dispose()
+        schriftfarbe.Dispose()
     End Sub
 End Class
