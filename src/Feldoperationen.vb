@@ -35,7 +35,7 @@ Public Class Feldoperationen
         Next
         Feldmaximum = Hilfsfeld(0)
         For i As Integer = 1 To Anzahl
-            If Math.Abs(Hilfsfeld(i)) > Feldmaximum Then
+            If Hilfsfeld(i) > Feldmaximum Then
                 Feldmaximum = Hilfsfeld(i)
             End If
         Next
@@ -48,7 +48,7 @@ Public Class Feldoperationen
         Next
         Feldmaximum = Hilfsfeld(0)
         For i As Integer = 1 To Anzahl
-            If Math.Abs(Hilfsfeld(i)) > Feldmaximum Then
+            If Hilfsfeld(i) > Feldmaximum Then
                 Feldmaximum = Hilfsfeld(i)
             End If
         Next
