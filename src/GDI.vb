@@ -85,6 +85,7 @@ Public Class MaszLinie
         End If
         e.DrawString(text, fnt, PinselMasz, _
                 New RectangleF(XS, YS + size.Height, size.Width, 3 * size.Height), sf)
+        StifteMasz.Dispose() : PinselMasz.Dispose() : sf.Dispose()
 
     End Sub
     Private Shared Sub DrawHorOver(e As Graphics, ByVal fnt As Font,
@@ -114,6 +115,7 @@ Public Class MaszLinie
 
         e.DrawString(text, fnt, PinselMasz, _
  New RectangleF(XS, YS - 2 * size.Height, XE - XS, 2 * size.Height), sf)
+        StifteMasz.Dispose() : PinselMasz.Dispose() : sf.Dispose()
 
     End Sub
     Private Shared Sub DrawVertLeft(e As Graphics, ByVal fnt As Font, _
@@ -146,6 +148,7 @@ Public Class MaszLinie
         ' mid-span.
         e.DrawString(text, fnt, PinselMasz, _
  New RectangleF(XS - 3 * size.Width, YS, 2 * size.Width, size.Height), sf)
+        StifteMasz.Dispose() : PinselMasz.Dispose() : sf.Dispose()
 
     End Sub
     Private Shared Sub DrawVertRight(e As Graphics, ByVal fnt As Font,
@@ -171,6 +174,7 @@ Public Class MaszLinie
         ' line.
         e.DrawString(text, fnt, PinselMasz, _
 New RectangleF(xS - size.Width, yS, 2 * size.Width, size.Height), sf)
+        StifteMasz.Dispose() : PinselMasz.Dispose() : sf.Dispose()
 
     End Sub
     Private Shared Sub DrawHorMiddle(e As Graphics, ByVal fnt As Font, _
@@ -194,6 +198,7 @@ New RectangleF(xS - size.Width, yS, 2 * size.Width, size.Height), sf)
         e.DrawLine(StifteMasz, xE - 3, yE, xE + 3, yE - 3)
         e.DrawString(text, fnt, PinselMasz, _
 CInt((xE - xS) / 2 - 3 * lnge + xS), yS - 22)
+        StifteMasz.Dispose() : PinselMasz.Dispose() : sf.Dispose()
     End Sub
     Private Shared Sub DrawVb(e As Graphics, ByVal fnt As Font, _
                                 ByVal StartX As Double, ByVal StartY As Double,
@@ -218,6 +223,7 @@ CInt((xE - xS) / 2 - 3 * lnge + xS), yS - 22)
         ' start point.
         e.DrawString(text, fnt, PinselMasz, _
  CInt((xE - xS) / 2 - 3 * lnge + xS), yS + 20)
+        StifteMasz.Dispose() : PinselMasz.Dispose() : sf.Dispose()
 
     End Sub
 
@@ -388,6 +394,7 @@ Public Class StaticSystemDraw
             Array.Clear(LagerDreieck, 0, LagerDreieck.Length)
             ' A fresh path keeps the second triangle from being appended to the first
             ' support's figure.
+            ArrayPolygonGreenBar.Dispose()
             ArrayPolygonGreenBar = New GraphicsPath
 
             LagerDreieck(0).X = PolySx + CInt(Skalierung * HBV.InnenLager2.LagerPosition)
@@ -421,9 +428,18 @@ Public Class StaticSystemDraw
             PolyTry = 0
             ' The propping note is drawn at the top-left corner of the picture, because
             ' PolyTrX and PolyTry are reset to 0 just before.
-            e.DrawString(String_Abspriessung, New Font("Arial", 10, FontStyle.Bold), Brushes.Red, PolyTrX, PolyTry + 5)
+            Using fontAbspriessung As New Font("Arial", 10, FontStyle.Bold)
+                e.DrawString(String_Abspriessung, fontAbspriessung, Brushes.Red, PolyTrX, PolyTry + 5)
+            End Using
 
         End If
+
+        Brush_Beton.Dispose() : Brush_Schalung.Dispose() : Brush_placeholder.Dispose()
+        Pen_Quer.Dispose() : Pen_Biegung.Dispose() : Pen_Schub.Dispose()
+        Pen_LagerEinfeldtrCp.Dispose() : Pen_LagerEinfeldtrBp.Dispose()
+        Hatch_F_Biegung.Dispose() : Hatch_F_Schub.Dispose() : fontSys.Dispose()
+        ArrayPolygonDeckplatte.Dispose() : ArrayPolygonTrager.Dispose()
+        ArrayPolygonDeckplatteU.Dispose() : ArrayPolygonDeckplatteL.Dispose() : ArrayPolygonGreenBar.Dispose()
 
     End Sub
 
