@@ -101,6 +101,10 @@ Public Class BewehrungDraw
         For n As Integer = 0 To 200
             G.DrawLine(Pens.Black, CSng(n * HBV.Stuetzweite / 200), CSng(HBV.BetonPlatte.Plattendicke / 2), CSng(n * HBV.Stuetzweite / 200), CSng((HBV.BetonPlatte.Plattendicke / 2) + 10))
         Next
+        path_Lager1.Dispose()
+        path_Lager2.Dispose()
+        path_Lager3.Dispose()
+        path_Lager4.Dispose()
     End Sub
 End Class
 End Namespace
