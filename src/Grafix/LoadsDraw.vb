@@ -355,6 +355,20 @@ Public Class LoadsDraw
             End Try
         End If
 
+        textSF.Dispose()
+        ZeichenFlaechenLinks.Dispose()
+        ZeichenFlaechenRechts.Dispose()
+        ZeichenFlaechenMitte1.Dispose()
+        ZeichenFlaechenMitte2.Dispose()
+        schr1.Dispose()
+        penBlau.Dispose()
+        PenRot.Dispose()
+        PenBlack.Dispose()
+        brushBlockLast.Dispose()
+        brushLast.Dispose()
+        BrushBeton2.Dispose()
+        BrushBeton.Dispose()
+        BrushBalken.Dispose()
 
         Exit Sub
 
