@@ -309,6 +309,10 @@ Public Class QuerschnittBSDraw
                     .DrawLine(skizzenLinie, L, H, L + CInt(horizontalskala * 200), H)
                 End If
 
+                holzBrush.Dispose() : restHolzBrush.Dispose() : plattenBrush.Dispose() : schalung.Dispose() : brandBrush.Dispose()
+                blackPen.Dispose() : skizzenLinie.Dispose()
+                fontNorm.Dispose() : txtFormat.Dispose()
+
             End With
         End If
     End Sub
