@@ -39,6 +39,7 @@ Public Class QuerschnittDraw
         Dim PenBlack2 As Pen = New Pen(Color.Black, 3)
         Dim schr1 As Font = New Font("Arial", 7)
         Dim m As New MaszLinie
+        Try
 
 
         Dim QuerschnittstartX As Integer 'Koordinaten des Reckechts flache Prfoile (breit>hoch)
@@ -101,6 +102,15 @@ Public Class QuerschnittDraw
         MaszLinie.show(grafik, schr1, posX, posY, posX, posY + zeichenFaktor * HBV.Holzbalken.Balkenhoehe, HBV.Holzbalken.Balkenhoehe.ToString, MaszLinie.Place.Rechts, 30, Color.Black)
 
         Exit Sub
+        Finally
+            BrushBalken.Dispose()
+            BrushBeton.Dispose()
+            BrushBeton2.Dispose()
+            BrushSchalung.Dispose()
+            PenBlack.Dispose()
+            PenBlack2.Dispose()
+            schr1.Dispose()
+        End Try
     End Sub
 
 End Class
