@@ -166,6 +166,8 @@ Public Class SOLLAVOVerbinderDraw_VB165
 
         ' reset:
         _gfx.ResetTransform()
+        pen.Dispose()
+        sb.Dispose()
     End Sub
 End Class
 End Namespace
