@@ -148,6 +148,8 @@ Public Class SOLLAVOVerbinderDraw_VB100
 
     'Reset the transformations
     Graphics.ResetTransform()
+    bf.Dispose()
+    bf1.Dispose()
   End Sub
 
 End Class
