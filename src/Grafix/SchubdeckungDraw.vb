@@ -160,7 +160,7 @@ Public Class SchubdeckungDraw
         'Drücken der Beton-Zonen an der Oberseite der Platte
         Dim BetonpunktPosition As Integer = Zeichenpunkt.Y
 
-        For ibv As Integer = 0 To 200
+        For ibv As Integer = 0 To 199
           StuetzenKoord.X = ZeichenpunktPosition + CInt(Stuetzabstand * ibv)
           StuetzenKoord.Y = Zeichenpunkt.Y - (scale * (0.5 * Hbv.Schalungsdicke + Hbv.BetonPlatte.Plattendicke))
           ' Slab state 2 is filled red over the full slab depth. Other states get no fill here.
@@ -181,18 +181,19 @@ Public Class SchubdeckungDraw
 
         ' Regions advance by the rounded strip width, so rounding error grows towards the right
         ' end. roemis holds only ten numerals, so no branch labels more than ten regions.
+        Dim RoemischFont As New Font("Arial", 12, FontStyle.Bold)
         Select Case Hbv.OptBereiche
           Case 1
             ' The label Stuetzabstand / scale equals span / OptBereiche in model units, rounded to
             ' a whole number.
             MaszLinie.show(Graphics, Schriftfont, ZeichenpunktPosition, BetonpunktPosition, ZeichenpunktPosition + CInt(Stuetzabstand), BetonpunktPosition, (Stuetzabstand / scale).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-            .DrawString(roemis(0), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, StuetzenKoord)
+            .DrawString(roemis(0), RoemischFont, Brushes.Black, StuetzenKoord)
             ZeichenpunktPosition += CInt(Stuetzabstand)
             StuetzenKoord.X += CInt(Stuetzabstand)
           Case 2
             For k As Integer = 0 To 1
               MaszLinie.show(Graphics, Schriftfont, ZeichenpunktPosition, BetonpunktPosition, ZeichenpunktPosition + CInt(Stuetzabstand), BetonpunktPosition, (Stuetzabstand / scale).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-              .DrawString(roemis(k), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, StuetzenKoord)
+              .DrawString(roemis(k), RoemischFont, Brushes.Black, StuetzenKoord)
               ZeichenpunktPosition += CInt(Stuetzabstand)
               StuetzenKoord.X += CInt(Stuetzabstand)
             Next
@@ -202,33 +203,33 @@ Public Class SchubdeckungDraw
           Case 4
             Stuetzabstand = scale * Hbv.Stuetzweite / 10
             MaszLinie.show(Graphics, Schriftfont, ZeichenpunktPosition, BetonpunktPosition, ZeichenpunktPosition + 2 * CInt(Stuetzabstand), BetonpunktPosition, (2 * Hbv.Stuetzweite / 10).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-            .DrawString(roemis(0), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, StuetzenKoord)
+            .DrawString(roemis(0), RoemischFont, Brushes.Black, StuetzenKoord)
             ZeichenpunktPosition += 2 * CInt(Stuetzabstand)
             StuetzenKoord.X += 2 * CInt(Stuetzabstand)
 
             MaszLinie.show(Graphics, Schriftfont, ZeichenpunktPosition, BetonpunktPosition, ZeichenpunktPosition + 3 * CInt(Stuetzabstand), BetonpunktPosition, (3 * Hbv.Stuetzweite / 10).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-            .DrawString(roemis(1), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, StuetzenKoord)
+            .DrawString(roemis(1), RoemischFont, Brushes.Black, StuetzenKoord)
             ZeichenpunktPosition += 3 * CInt(Stuetzabstand)
             StuetzenKoord.X += 3 * CInt(Stuetzabstand)
 
             MaszLinie.show(Graphics, Schriftfont, ZeichenpunktPosition, BetonpunktPosition, ZeichenpunktPosition + 3 * CInt(Stuetzabstand), BetonpunktPosition, (3 * Hbv.Stuetzweite / 10).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-            .DrawString(roemis(2), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, StuetzenKoord)
+            .DrawString(roemis(2), RoemischFont, Brushes.Black, StuetzenKoord)
             ZeichenpunktPosition += 3 * CInt(Stuetzabstand)
             StuetzenKoord.X += 3 * CInt(Stuetzabstand)
 
             MaszLinie.show(Graphics, Schriftfont, ZeichenpunktPosition, BetonpunktPosition, ZeichenpunktPosition + 2 * CInt(Stuetzabstand), BetonpunktPosition, (2 * Hbv.Stuetzweite / 10).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-            .DrawString(roemis(3), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, StuetzenKoord)
+            .DrawString(roemis(3), RoemischFont, Brushes.Black, StuetzenKoord)
           Case 5
             For k As Integer = 0 To 4
               MaszLinie.show(Graphics, Schriftfont, ZeichenpunktPosition, BetonpunktPosition, ZeichenpunktPosition + CInt(Stuetzabstand), BetonpunktPosition, (Stuetzabstand / scale).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-              .DrawString(roemis(k), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, StuetzenKoord)
+              .DrawString(roemis(k), RoemischFont, Brushes.Black, StuetzenKoord)
               ZeichenpunktPosition += CInt(Stuetzabstand)
               StuetzenKoord.X += CInt(Stuetzabstand)
             Next
           Case Else
             For k As Integer = 0 To 9
               MaszLinie.show(Graphics, Schriftfont, ZeichenpunktPosition, BetonpunktPosition, ZeichenpunktPosition + CInt(Stuetzabstand), BetonpunktPosition, (Stuetzabstand / scale).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-              .DrawString(roemis(k), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, StuetzenKoord)
+              .DrawString(roemis(k), RoemischFont, Brushes.Black, StuetzenKoord)
               ZeichenpunktPosition += CInt(Stuetzabstand)
               StuetzenKoord.X += CInt(Stuetzabstand)
             Next
@@ -392,9 +393,27 @@ Public Class SchubdeckungDraw
         For optreich As Integer = 0 To 9
           stringlayoutposition.X = ZeichenpunktPosition + (optreich * Stuetzabstand)
           stringlayoutposition.Y = punktnach_roof3(optreich * laufbereich + CInt(0.5 * (laufbereich))).Y - .MeasureString("Test", Schriftfont).Height - 2
-          .DrawString(sfuge(optreich * laufbereich + CInt(0.5 * (laufbereich))).ToString("0.0"), Schriftfont, New SolidBrush(Color.Green), stringlayoutposition, sf_oben)
+          .DrawString(sfuge(optreich * laufbereich + CInt(0.5 * (laufbereich))).ToString("0.0"), Schriftfont, Brushes.Green, stringlayoutposition, sf_oben)
         Next
 
+        sf_oben.Dispose()
+        BetonBrush.Dispose()
+        ss_betondruck.Dispose()
+        BetonBrushReduziert.Dispose()
+        unterzug_druck.Dispose()
+        SchalungsBrush.Dispose()
+        BalkenBrush.Dispose()
+        MasslinienPen.Dispose()
+        BalkenSchraffurBrush.Dispose()
+        SchalungsPen.Dispose()
+        Schriftfont.Dispose()
+        RoemischFont.Dispose()
+        pen_roof1.Dispose()
+        pen_roof2.Dispose()
+        pen_roof3.Dispose()
+        Aufrisslinie.Dispose()
+        workbrush_roof1.Dispose()
+        workbrush_roof2.Dispose()
       End With
     Catch ex As Exception
 
