@@ -114,6 +114,11 @@ Public Class StahlbetonDraw
         ' Plattenarmierung in y-Richtung
         gs.FillRectangle(CustomBrush, CSng(TargetPicSize.Width / 2 - Massstab_Gesamt * Hbv.BetonPlatte.EffPlattenbreite / 2), CSng(TargetPicSize.Height / 2 + Massstab_Gesamt * (Hbv.BetonPlatte.Plattendicke / 2 - Hbv.BetonPlatte.Betondeckung - Hbv.BetonPlatte.Stabdurchmesser_laengs - Hbv.BetonPlatte.Stabdurchmesser_quer)), CSng(Massstab_Gesamt * Hbv.BetonPlatte.EffPlattenbreite), CSng(Massstab_Gesamt * Hbv.BetonPlatte.Stabdurchmesser_quer))
 
+        CustomBrush_Beton.Dispose()
+        CustomBrush.Dispose()
+        CustomPen.Dispose()
+        mittellinie_punkt_PEN.Dispose()
+        Font.Dispose()
     End Sub
 End Class
 End Namespace
