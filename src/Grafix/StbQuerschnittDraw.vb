@@ -69,6 +69,14 @@ Public Class StbQuerschnittDraw
         g.DrawRectangle(penRahmenWeiss, x, y, CSng(faktor * HBV.Holzbalken.Balkenbreite), CSng(faktor * (HBV.Holzbalken.Balkenhoehe)))
         g.FillRectangle(brHolz, x + 1, y + 1, CInt(faktor * HBV.Holzbalken.Balkenbreite) - 1, CInt(faktor * (HBV.Holzbalken.Balkenhoehe)) - 1)
 
+        brHolz.Dispose()
+        brBeton.Dispose()
+        brMuldenblech.Dispose()
+        brSchalung.Dispose()
+        penRahmenWeiss.Dispose()
+        penRahmenRot.Dispose()
+        ban.Dispose()
+
     End Sub
 End Class
 End Namespace
