@@ -98,7 +98,7 @@ Public Class VB_VerteilungDraw
         Schwerlinie_y = CInt(y + Lambda * (Hbv.BetonPlatte.Plattendicke + Hbv.Schalungsdicke / 2))
         ' y moves to the top of the timber beam, below slab and formwork.
         y = CInt(y + Lambda * (Hbv.BetonPlatte.Plattendicke + Hbv.Schalungsdicke))
-        gs.DrawLine(PenDashDot, NullLinie_x, Schwerlinie_y, CInt(Lambda * Hbv.Stuetzweite + 3), Schwerlinie_y)
+        gs.DrawLine(PenDashDot, NullLinie_x, Schwerlinie_y, CInt(NullLinie_x + Lambda * Hbv.Stuetzweite + 3), Schwerlinie_y)
 
 
         ' Holzbalken: richtig skaliert
@@ -470,6 +470,14 @@ Public Class VB_VerteilungDraw
             MassText = (CType(AbstandEffektiv(CInt(i_Mass + 1)), Double) - CType(AbstandEffektiv(CInt(i_Mass)), Double)).ToString("0")
             MassLinie.show(gs, Font, NullLinie_x + Lambda * CType(AbstandEffektiv(i_Mass), Double), y, NullLinie_x + Lambda * CType(AbstandEffektiv(CInt(i_Mass + 1)), Double), y, CStr(MassText), MaszLinie.Place.Unten, Lambda * 300, Color.Black)
         Next
+
+        ButlyWoodBrush.Dispose()
+        BrushGray.Dispose()
+        BrushBlack.Dispose()
+        PenBlack.Dispose()
+        PenDashDot.Dispose()
+        Font.Dispose()
+        stringFormat.Dispose()
 
     End Sub
 
