@@ -30,6 +30,8 @@ Namespace Grafix
             Dim AusbruchInnerhalbBrush As Brush = New SolidBrush(Color.Black)       'Brush für den Abbrand
             Dim AusbruchAußerhalbBrush As Brush = New SolidBrush(Color.Gray)       'Brush für den Abbrand außerhalb des Fokus
             Dim brush4 As Brush = New SolidBrush(Color.SaddleBrown)                     'Brush eingesetzten Verstärkungen/Stäbe
+            Dim MaskeBrush As Brush = New SolidBrush(Color.WhiteSmoke)                  'Brush für die Abdeckflächen
+            Dim AbbrandBrush As Brush = New SolidBrush(Color.Red)                       'Brush für den Abbrand am Balken
 
             Dim pen1 As Pen = New Pen(Color.Black)                                  'Pen für kontouren
             Dim pen2 As Pen = New Pen(Color.Black, 3)                                'Pen für Bewehrung
@@ -69,9 +71,6 @@ Namespace Grafix
 
 
             MaszLinie.show(g, Feeden, px, py, px + sf * 1000, py, "b = 1000 mm", MaszLinie.Place.Oben, 20, Color.Black)               'Bemaßung
-
-            ' Slab thickness dimension on the right edge of the strip.
-            MaszLinie.show(g, Feeden, px + sf * 1000, py, px + sf * 1000, py + sf * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString, MaszLinie.Place.Rechts, 20, Color.Black)
 
             Dim lyMH As Integer                                                     'Laufvariable
             Dim lstMHPt As New ArrayList                                            'Positionsliste Massivholzbalken
@@ -137,21 +136,20 @@ Namespace Grafix
 
                 'obere und untere Linie abdecken
 
-                g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, 0, StartPt.X, TargetPicSize.Height))        'Linke vertikale Linie
+                g.FillRectangle(MaskeBrush, New RectangleF(0, 0, StartPt.X, TargetPicSize.Height))        'Linke vertikale Linie
                 ' These masks cover the overhanging beams and the edges of the outline, so the
                 ' outline is drawn again afterwards. The right mask starts 1 px past the strip to
                 ' keep its border line.
-                g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(StartPt.X + (sf * 1000) + 1, 0, TargetPicSize.Width - (StartPt.X + (sf * 1000)), TargetPicSize.Height))       'Rechte Linie
-                g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, StartPt.Y + (sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, (TargetPicSize.Height - StartPt.Y) + (sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))       'untere Linie
+                g.FillRectangle(MaskeBrush, New RectangleF(StartPt.X + (sf * 1000) + 1, 0, TargetPicSize.Width - (StartPt.X + (sf * 1000)), TargetPicSize.Height))       'Rechte Linie
+                g.FillRectangle(MaskeBrush, New RectangleF(0, StartPt.Y + (sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, (TargetPicSize.Height - StartPt.Y) + (sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))       'untere Linie
 
                 'balken drüberzeichnen
                 g.DrawRectangle(pen1, New Rectangle(StartPt.X, StartPt.Y, CInt((sf * 1000)), CInt((sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))) 'Balken
 
             Else                                                                                                                        'Fall ohne Dippelbaum, Schubfugen und Verbinder erhöhen sich
 
-                ' This writes into the caller's HBV object, so after this call RadiusDippelbaum
-                ' equals Balkenbreite for every later reader.
-                HBV.Holzbalken.RadiusDippelbaum = HBV.Holzbalken.Balkenbreite
+                ' A local radius of half the beam width is used for drawing.
+                Dim rDippel As Double = HBV.Holzbalken.Balkenbreite / 2
 
                 px = px - CInt((sf * 0.5 * (Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite) * HBV.Holzbalken.Balkenbreite - 1000)))   'Abfragemaß für Dippelbalken
 
@@ -161,13 +159,13 @@ Namespace Grafix
                     'Halbkreise
                     'Äußere Halbkreise oben und unten nachgezeichnet
 
-                    g.FillEllipse(OberseiteBS, New RectangleF(px, py + sf * HBV.BetonPlatte.Plattendicke, 2 * sf * HBV.Holzbalken.RadiusDippelbaum, 2 * sf * HBV.Holzbalken.RadiusDippelbaum))
+                    g.FillEllipse(OberseiteBS, New RectangleF(px, py + sf * HBV.BetonPlatte.Plattendicke, 2 * sf * rDippel, 2 * sf * rDippel))
 
-                    g.FillEllipse(OberseiteBS, New RectangleF(px + sf * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum), py + sf * HBV.BetonPlatte.Plattendicke, 2 * sf * HBV.Holzbalken.RadiusDippelbaum, 2 * sf * HBV.Holzbalken.RadiusDippelbaum))
+                    g.FillEllipse(OberseiteBS, New RectangleF(px + sf * (HBV.Holzbalken.Balkenbreite - 2 * rDippel), py + sf * HBV.BetonPlatte.Plattendicke, 2 * sf * rDippel, 2 * sf * rDippel))
 
-                    g.FillRectangle(OberseiteBS, New RectangleF(px + sf * HBV.Holzbalken.RadiusDippelbaum, py + sf * HBV.BetonPlatte.Plattendicke, sf * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum), sf * HBV.Holzbalken.Balkenhoehe))
+                    g.FillRectangle(OberseiteBS, New RectangleF(px + sf * rDippel, py + sf * HBV.BetonPlatte.Plattendicke, sf * (HBV.Holzbalken.Balkenbreite - 2 * rDippel), sf * HBV.Holzbalken.Balkenhoehe))
 
-                    g.FillRectangle(OberseiteBS, New RectangleF(px, py + sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.RadiusDippelbaum), sf * HBV.Holzbalken.Balkenbreite, sf * (HBV.Holzbalken.Balkenhoehe - HBV.Holzbalken.RadiusDippelbaum)))
+                    g.FillRectangle(OberseiteBS, New RectangleF(px, py + sf * (HBV.BetonPlatte.Plattendicke + rDippel), sf * HBV.Holzbalken.Balkenbreite, sf * (HBV.Holzbalken.Balkenhoehe - rDippel)))
 
 
 
@@ -198,14 +196,17 @@ Namespace Grafix
 
                 'obere und untere Linie abdecken
 
-                g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, 0, StartPt.X, TargetPicSize.Height))        'Linke vertikale Linie
-                g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(StartPt.X + (sf * 1000) + 1, 0, TargetPicSize.Width - (StartPt.X + (sf * 1000)), TargetPicSize.Height))       'Rechte Linie
-                g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, StartPt.Y + (sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, (TargetPicSize.Height - StartPt.Y) + (sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))       'untere Linie
+                g.FillRectangle(MaskeBrush, New RectangleF(0, 0, StartPt.X, TargetPicSize.Height))        'Linke vertikale Linie
+                g.FillRectangle(MaskeBrush, New RectangleF(StartPt.X + (sf * 1000) + 1, 0, TargetPicSize.Width - (StartPt.X + (sf * 1000)), TargetPicSize.Height))       'Rechte Linie
+                g.FillRectangle(MaskeBrush, New RectangleF(0, StartPt.Y + (sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, (TargetPicSize.Height - StartPt.Y) + (sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))       'untere Linie
 
                 'balken drüberzeichnen
                 g.DrawRectangle(pen1, New Rectangle(StartPt.X, StartPt.Y, CInt((sf * 1000)), CInt((sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))) 'Balken
 
             End If
+
+            ' Slab thickness dimension on the right edge of the strip.
+            MaszLinie.show(g, Feeden, StartPt.X + sf * 1000, StartPt.Y, StartPt.X + sf * 1000, StartPt.Y + sf * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString, MaszLinie.Place.Rechts, 20, Color.Black)
 
             '''''''''''''''''''''''''''''''''''''Rückführung '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
@@ -214,7 +215,7 @@ Namespace Grafix
             Dim brandschutz As New Brandschutz(HBV)
             ' The char band spans the full strip width at the beam underside, Abbrandtiefe mm
             ' high. It is drawn after the masks so they do not hide it.
-            g.FillRectangle(New SolidBrush(Color.Red), New RectangleF(StartPt.X, StartPt.Y + CInt(sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe - brandschutz.Abbrandtiefe)), CInt((sf * 1000)), CInt((sf * brandschutz.Abbrandtiefe)))) ' Abbrand an Balken
+            g.FillRectangle(AbbrandBrush, New RectangleF(StartPt.X, StartPt.Y + CInt(sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe - brandschutz.Abbrandtiefe)), CInt((sf * 1000)), CInt((sf * brandschutz.Abbrandtiefe)))) ' Abbrand an Balken
             g.DrawRectangle(Pens.Black, New Rectangle(StartPt.X, StartPt.Y + CInt(sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe - brandschutz.Abbrandtiefe)), CInt((sf * 1000)), CInt((sf * brandschutz.Abbrandtiefe))))
 
 
@@ -315,6 +316,16 @@ Namespace Grafix
                 px = px + 2 * CInt((HBV.Holzbalken.Balkenbreite / 2 * sf))
                 g.DrawLine(pen2, px, py, px + CInt((200 * sf)), py)    'gerade bewehrung Rechts
             End If
+
+            OberseiteBS.Dispose()
+            AusbruchInnerhalbBrush.Dispose()
+            AusbruchAußerhalbBrush.Dispose()
+            brush4.Dispose()
+            MaskeBrush.Dispose()
+            AbbrandBrush.Dispose()
+            pen1.Dispose()
+            pen2.Dispose()
+            Feeden.Dispose()
 
         End Sub
 
