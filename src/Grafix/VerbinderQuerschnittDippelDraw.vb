@@ -7,8 +7,7 @@ Imports System.Drawing
 Namespace Grafix
 ''' <summary>
 ''' Draws a one-metre strip of timber beams under the slab, with connectors, dimension lines and an
-''' optional cross. The method writes back into HBV: Stuetzweite, and RadiusDippelbaum in the square
-''' branch.
+''' optional cross. The method writes back into HBV: Stuetzweite.
 ''' </summary>
 Public Class VerbinderQuerschnittDippelDraw
 
@@ -123,26 +122,26 @@ Public Class VerbinderQuerschnittDippelDraw
             End If
 
             'Rahmen um grafik
-            g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, 0, Rand.X, TargetPicSize.Height))
+            g.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, 0, Rand.X, TargetPicSize.Height))
             ' These WhiteSmoke fills hide beam parts that overrun the strip, so they must come
             ' after the beams and connectors.
-            g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(Rand.X + faktor * 1000 + 1, 0, TargetPicSize.Width - (Rand.X + faktor * 1000), TargetPicSize.Height))
-            g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, Rand.Y + faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe), TargetPicSize.Width, TargetPicSize.Height - Rand.Y + faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)))
+            g.FillRectangle(Brushes.WhiteSmoke, New RectangleF(Rand.X + faktor * 1000 + 1, 0, TargetPicSize.Width - (Rand.X + faktor * 1000), TargetPicSize.Height))
+            g.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, Rand.Y + faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe), TargetPicSize.Width, TargetPicSize.Height - Rand.Y + faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)))
        
             ' The frame is redrawn because the masking fills paint over its edges.
             g.DrawRectangle(penRahmenWeiss, New Rectangle(Rand.X, Rand.Y, faktor * 1000, faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)))
         Else
-            ' The radius is written back into the model.
-            HBV.Holzbalken.RadiusDippelbaum = HBV.Holzbalken.Balkenbreite
+            ' A local radius of half the beam width is used for drawing.
+            Dim rDippel As Double = HBV.Holzbalken.Balkenbreite / 2
             x = x - CInt(0.5 * faktor * (Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite) * HBV.Holzbalken.Balkenbreite - 1000))
             Dim k As Integer
             For k = 1 To Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite)
 
                 'Methode4 - ecken rund
-                g.FillEllipse(brHolz, New RectangleF(x, y + faktor * HBV.BetonPlatte.Plattendicke, faktor * (2 * HBV.Holzbalken.RadiusDippelbaum), faktor * (2 * HBV.Holzbalken.RadiusDippelbaum))) 'links oben
-                g.FillEllipse(brHolz, New RectangleF(x + faktor * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum), y + faktor * HBV.BetonPlatte.Plattendicke, faktor * (2 * HBV.Holzbalken.RadiusDippelbaum), faktor * (2 * HBV.Holzbalken.RadiusDippelbaum))) 'rechts oben - funkontioniert fur alle d<=h
-                g.FillRectangle(brHolz, New RectangleF(x + faktor * (HBV.Holzbalken.RadiusDippelbaum), y + faktor * HBV.BetonPlatte.Plattendicke, faktor * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum), faktor * HBV.Holzbalken.Balkenhoehe)) 'oben oben
-                g.FillRectangle(brHolz, New RectangleF(x, y + faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.RadiusDippelbaum), faktor * (HBV.Holzbalken.Balkenbreite), faktor * (HBV.Holzbalken.Balkenhoehe - HBV.Holzbalken.RadiusDippelbaum))) 'unten
+                g.FillEllipse(brHolz, New RectangleF(x, y + faktor * HBV.BetonPlatte.Plattendicke, faktor * (2 * rDippel), faktor * (2 * rDippel))) 'links oben
+                g.FillEllipse(brHolz, New RectangleF(x + faktor * (HBV.Holzbalken.Balkenbreite - 2 * rDippel), y + faktor * HBV.BetonPlatte.Plattendicke, faktor * (2 * rDippel), faktor * (2 * rDippel))) 'rechts oben - funkontioniert fur alle d<=h
+                g.FillRectangle(brHolz, New RectangleF(x + faktor * (rDippel), y + faktor * HBV.BetonPlatte.Plattendicke, faktor * (HBV.Holzbalken.Balkenbreite - 2 * rDippel), faktor * HBV.Holzbalken.Balkenhoehe)) 'oben oben
+                g.FillRectangle(brHolz, New RectangleF(x, y + faktor * (HBV.BetonPlatte.Plattendicke + rDippel), faktor * (HBV.Holzbalken.Balkenbreite), faktor * (HBV.Holzbalken.Balkenhoehe - rDippel))) 'unten
 
                 pos1.X = x + CInt(0.5 * faktor * (HBV.Holzbalken.Balkenbreite))
                 pos1.Y = y + CInt(faktor * HBV.BetonPlatte.Plattendicke)
@@ -171,9 +170,9 @@ Public Class VerbinderQuerschnittDippelDraw
             Next
 
             'Rahmen um grafik
-            g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, 0, Rand.X, TargetPicSize.Height))
-            g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(Rand.X + faktor * 1000 + 1, 0, TargetPicSize.Width - (Rand.X + faktor * 1000), TargetPicSize.Height))
-            g.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, Rand.Y + faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe), TargetPicSize.Width, TargetPicSize.Height - Rand.Y + faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)))
+            g.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, 0, Rand.X, TargetPicSize.Height))
+            g.FillRectangle(Brushes.WhiteSmoke, New RectangleF(Rand.X + faktor * 1000 + 1, 0, TargetPicSize.Width - (Rand.X + faktor * 1000), TargetPicSize.Height))
+            g.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, Rand.Y + faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe), TargetPicSize.Width, TargetPicSize.Height - Rand.Y + faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)))
             g.DrawRectangle(penRahmenWeiss, New Rectangle(Rand.X, Rand.Y, faktor * 1000, faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)))
         End If
 
@@ -258,6 +257,14 @@ Public Class VerbinderQuerschnittDippelDraw
             x = x + 2 * CInt(HBV.Holzbalken.Balkenbreite / 2 * faktor)
             g.DrawLine(penRahmenRot, x, y, x + CInt(200 * faktor), y)
         End If
+
+        brHolz.Dispose()
+        brBeton.Dispose()
+        brMuldenblech.Dispose()
+        brSchalung.Dispose()
+        penRahmenWeiss.Dispose()
+        penRahmenRot.Dispose()
+        ban.Dispose()
     End Sub
 
     
