@@ -312,6 +312,14 @@ Public Class VerbinderQuerschnittDraw
             gfx.DrawLine(pen_ausrundung, x, y, x + CInt(200 * scale1), y)
         End If
 
+        sf.Dispose()
+        b_holz.Dispose()
+        b_beton.Dispose()
+        b_verbindungsmittel.Dispose()
+        b_d489.Dispose()
+        pen_grundlinie.Dispose()
+        pen_ausrundung.Dispose()
+        font.Dispose()
     End Sub
 End Class
 End Namespace
