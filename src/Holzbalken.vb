@@ -259,12 +259,12 @@ Public Class Holzbalken
     Public ReadOnly Property E_Mean_too() As Double
         Get
             ' Example with E_Mean_t0 = 11000: Nkl 1 gives 11000 / 1.6 = 6875, and Nkl 2 gives
-            ' 11000 / 3.0 = 3666.7.
+            ' 11000 / 1.8 = 6111.1.
             Select Case _Nkl
                 Case 1
                     Return _Emean_t0 * 1 / 1.6
                 Case 2
-                    Return _Emean_t0 * 1 / 3.0
+                    Return _Emean_t0 * 1 / (1 + kdef_2)
             End Select
         End Get
     End Property
@@ -535,6 +535,19 @@ Public Class Holzbalken
                             Return _KmodMatrix.kmod_Nkl2_kurz
                         Case Enums.KLED.sehr_kurz
                             Return _KmodMatrix.kmod_Nkl2_sehrkurz
+                    End Select
+                Case 3
+                    Select Case KLED
+                        Case Enums.KLED.staendig
+                            Return _KmodMatrix.kmod_Nkl3_staendig
+                        Case Enums.KLED.lang
+                            Return _KmodMatrix.kmod_Nkl3_lang
+                        Case Enums.KLED.mittel
+                            Return _KmodMatrix.kmod_Nkl3_mittel
+                        Case Enums.KLED.kurz
+                            Return _KmodMatrix.kmod_Nkl3_kurz
+                        Case Enums.KLED.sehr_kurz
+                            Return _KmodMatrix.kmod_Nkl3_sehrkurz
                     End Select
             End Select
         End Get
