@@ -34,16 +34,22 @@ Public Class ImageComboBox
                     If item.ImageIndex <> -1 Then
                         'Image und Text zeichnen
                         Me.ImageList.Draw(e.Graphics, e.Bounds.Left, e.Bounds.Top, item.ImageIndex)
-                        e.Graphics.DrawString(item.Text, item.Font, New System.Drawing.SolidBrush(item.ForeColor), e.Bounds.Left + Me.mImageList.ImageSize.Width, e.Bounds.Top)
+                        Using brush As New System.Drawing.SolidBrush(item.ForeColor)
+                            e.Graphics.DrawString(item.Text, item.Font, brush, e.Bounds.Left + Me.mImageList.ImageSize.Width, e.Bounds.Top)
+                        End Using
                     Else
                         'Nur Text zeichnen
-                        e.Graphics.DrawString(item.Text, item.Font, New System.Drawing.SolidBrush(item.ForeColor), e.Bounds.Left + Me.mImageList.ImageSize.Width, e.Bounds.Top)
+                        Using brush As New System.Drawing.SolidBrush(item.ForeColor)
+                            e.Graphics.DrawString(item.Text, item.Font, brush, e.Bounds.Left + Me.mImageList.ImageSize.Width, e.Bounds.Top)
+                        End Using
                     End If
                 End If
             Else
 
                 ' Any other item is drawn as its ToString at the left edge, with no image offset.
-                e.Graphics.DrawString(Me.Items(e.Index).ToString, e.Font, New System.Drawing.SolidBrush(e.ForeColor), e.Bounds.Left, e.Bounds.Top)
+                Using brush As New System.Drawing.SolidBrush(e.ForeColor)
+                    e.Graphics.DrawString(Me.Items(e.Index).ToString, e.Font, brush, e.Bounds.Left, e.Bounds.Top)
+                End Using
 
             End If
 
