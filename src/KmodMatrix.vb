@@ -54,6 +54,19 @@ Public Class KmodMatrix
                         Case Enums.KLED.sehr_kurz
                             Return kmod_Nkl2_sehrkurz
                     End Select
+                Case 3
+                    Select Case Kled
+                        Case Enums.KLED.staendig
+                            Return kmod_Nkl3_staendig
+                        Case Enums.KLED.lang
+                            Return kmod_Nkl3_lang
+                        Case Enums.KLED.mittel
+                            Return kmod_Nkl3_mittel
+                        Case Enums.KLED.kurz
+                            Return kmod_Nkl3_kurz
+                        Case Enums.KLED.sehr_kurz
+                            Return kmod_Nkl3_sehrkurz
+                    End Select
             End Select
         End Get
     End Property
