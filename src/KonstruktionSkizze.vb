@@ -56,6 +56,7 @@ Public Class KonstruktionSkizze
    Private Sub Seitenkopf()
       Dim mydir As String = IO.Path.Combine(MainFrm.ExeDir, "ressourcen") & IO.Path.DirectorySeparatorChar
       Dim bmp As New Bitmap(mydir & "sfslogo.jpg")
+      bmp.Dispose()
 
       '
       '   Write Projektinfo in tbProjekt
@@ -226,13 +227,13 @@ Public Class PrintingBrick
       Offset = Offset + _gr.MeasureString(_hint).Height
 
       _dxgr.DrawBrick(_brick, New RectangleF(0, Offset, 120, 70))
-      Offset = 70
+      Offset = Offset + 70
       '
       '   paint scale hint
       '
       _gr.Font = New Font("Arial Narrow", 10, FontStyle.Regular)
       _gr.DrawString("M 1 : ", New RectangleF(0, Offset, _gr.ClientPageSize.Width, _gr.MeasureString("M 1: ").Height))
-      Offset = _gr.MeasureString("M 1: ").Height
+      Offset = Offset + _gr.MeasureString("M 1: ").Height
 
       _lalo = CType(Offset, Single)
    End Sub
