@@ -43,8 +43,8 @@ Partial Public Class MainForm
         Dim Iteration As IterationCounter = New IterationCounter With {
             .Text = Sprache.String_Iterationen
         }
-        Iteration.Show()
         Iteration.StartPosition = FormStartPosition.CenterScreen
+        Iteration.Show()
         Iteration.TopLevel = True
 
         Dim i As Integer
@@ -197,6 +197,7 @@ Loop_SteifigkeitsIteration:
         UpDate.StartPosition = FormStartPosition.CenterScreen
         UpDate.Lbl_Updatetext.Text = Sprache.Msg_Update
         UpDate.ShowDialog()
+        UpDate.Dispose()
     End Sub
 
     Private Sub Btn_Verbinder_Info25_Click(sender As Object, e As EventArgs) Handles Btn_Verbinder_Info25.Click
