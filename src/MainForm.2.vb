@@ -101,11 +101,11 @@ Partial Public Class MainForm
                                                           HbvTraeger.BalkenAchsAbstand)
 
                                 ' An empty category cell gives 0. Otherwise Lastkategorie gets the
-                                ' first two characters of the cell text.
+                                ' category number read into Kombibeiwerte above.
                                 If DataGridView_Belastung.Rows(i).Cells(6).Value Is Nothing Then
                                     Lastfall.Lastkategorie = 0
                                 Else
-                                    Lastfall.Lastkategorie = DataGridView_Belastung.Rows(i).Cells(6).Value.ToString.Substring(0, 2)
+                                    Lastfall.Lastkategorie = Kombibeiwerte
                                 End If
 
                                 HbvTraeger.Lastfaelle.Add(Lastfall)
@@ -149,7 +149,7 @@ Partial Public Class MainForm
                                 If DataGridView_Belastung.Rows(i).Cells(6).Value Is Nothing Then
                                     Lastfall.Lastkategorie = 0
                                 Else
-                                    Lastfall.Lastkategorie = DataGridView_Belastung.Rows(i).Cells(6).Value.ToString.Substring(0, 2)
+                                    Lastfall.Lastkategorie = Kombibeiwerte
                                 End If
 
                                 HbvTraeger.Lastfaelle.Add(Lastfall)
@@ -189,7 +189,7 @@ Partial Public Class MainForm
                                 If DataGridView_Belastung.Rows(i).Cells(6).Value Is Nothing Then
                                     Lastfall.Lastkategorie = 0
                                 Else
-                                    Lastfall.Lastkategorie = DataGridView_Belastung.Rows(i).Cells(6).Value.ToString.Substring(0, 2)
+                                    Lastfall.Lastkategorie = Kombibeiwerte
                                 End If
 
                                 HbvTraeger.Lastfaelle.Add(Lastfall)
@@ -239,7 +239,7 @@ Partial Public Class MainForm
                                 If DataGridView_Belastung.Rows(i).Cells(6).Value Is Nothing Then
                                     Lastfall.Lastkategorie = 0
                                 Else
-                                    Lastfall.Lastkategorie = DataGridView_Belastung.Rows(i).Cells(6).Value.ToString.Substring(0, 2)
+                                    Lastfall.Lastkategorie = Kombibeiwerte
                                 End If
 
                                 HbvTraeger.Lastfaelle.Add(Lastfall)
@@ -278,7 +278,7 @@ Partial Public Class MainForm
                                 If DataGridView_Belastung.Rows(i).Cells(6).Value Is Nothing Then
                                     Lastfall.Lastkategorie = 0
                                 Else
-                                    Lastfall.Lastkategorie = DataGridView_Belastung.Rows(i).Cells(6).Value.ToString.Substring(0, 2)
+                                    Lastfall.Lastkategorie = Kombibeiwerte
                                 End If
 
                                 HbvTraeger.Lastfaelle.Add(Lastfall)
@@ -315,7 +315,7 @@ Partial Public Class MainForm
                                 If DataGridView_Belastung.Rows(i).Cells(6).Value Is Nothing Then
                                     Lastfall.Lastkategorie = 0
                                 Else
-                                    Lastfall.Lastkategorie = DataGridView_Belastung.Rows(i).Cells(6).Value.ToString.Substring(0, 2)
+                                    Lastfall.Lastkategorie = Kombibeiwerte
                                 End If
 
                                 HbvTraeger.Lastfaelle.Add(Lastfall)
