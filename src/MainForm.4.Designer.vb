@@ -32,7 +32,7 @@ Partial Class MainForm
         Me.Lbl_BS_AusnutzungSchub.Name = "Lbl_BS_AusnutzungSchub"
         Me.Lbl_BS_AusnutzungSchub.Size = New System.Drawing.Size(162, 13)
         Me.Lbl_BS_AusnutzungSchub.TabIndex = 13
-        Me.Lbl_BS_AusnutzungSchub.Text = "Ausnutzung Randspannung"
+        Me.Lbl_BS_AusnutzungSchub.Text = "Ausnutzung Schubspannung"
         '
         'Lbl_BS_AusnutzungRandspannung
         '
