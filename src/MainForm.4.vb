@@ -98,12 +98,12 @@ Partial Public Class MainForm
                 NumUpPic.Focus()
             End If
 
-            If NumUpPic.Value > HbvTraeger.Schubfuge.MaxVBAbstand Then
-                NumUpPic.Value = HbvTraeger.Schubfuge.MaxVBAbstand
+            If NumUpPic.Value > Math.Max(HbvTraeger.Schubfuge.MaxVBAbstand, 80D) Then
+                NumUpPic.Value = Math.Max(HbvTraeger.Schubfuge.MaxVBAbstand, 80D)
             End If
 
 
-            ' The upper clamp runs before the lower one, so if MaxVBAbstand is below 80 the value
+            ' The upper clamp never goes below 80, so if MaxVBAbstand is below 80 the value
             ' still ends at 80. Setting Value here raises ValueChanged again, and that second pass
             ' finds the value in range and changes nothing.
             If NumUpPic.Value < 80D Then
@@ -240,6 +240,7 @@ Partial Public Class MainForm
             Holzwerkstoffe.ReadXml(UserData_Dir & "\holzwerkstoffe.xml")
         Catch objException As Exception
             MsgBox(EM_ErrorWhileLoadingHolzdatas, MsgBoxStyle.Exclamation)
+            Exit Sub
         End Try
 
         'Fstg-Klassen in Festigkeitsklassen - Auswahlfeld übertragen
@@ -279,6 +280,7 @@ Partial Public Class MainForm
                 Holzwerkstoffe.ReadXml(UserData_Dir & "\holzwerkstoffe.xml")
             Catch objException As Exception
                 MsgBox(EM_ErrorWhileLoadingHolzdatas, MsgBoxStyle.Exclamation)
+                Exit Sub
             End Try
 
             HbvTraeger.Holzbalken.Festigkeitsklasse = Holzwerkstoffe.Tables(Prognorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)(0)
