@@ -152,7 +152,7 @@ Partial Public Class MainForm
                 Catch ex2 As Exception
                     For i = 0 To Rechenpunkte
                         w_Q_inst_rare(i) = 0
-                        w_G_fin(i) = 0
+                        Ueberhoehung(i) = 0
                         w_Q_fin_perm(i) = 0
                     Next
                 End Try
@@ -213,6 +213,8 @@ Partial Public Class MainForm
                 End Select
 
         End Select
+
+        dlgProgress.Dispose()
 
         Durchbiegung.Refresh()
 
@@ -440,8 +442,12 @@ Partial Public Class MainForm
         If MyOpenFileDlg.ShowDialog() = DialogResult.OK Then
             ' GDI+ keeps the image file open for as long as the Bitmap built from it lives.
             Dim MyBmp As New Bitmap(MyOpenFileDlg.FileName)
+            Dim AltesLogo As Image = PictureBox_Firmenlogo.Image
+            Dim AltesFirmenlogo As Image = Firmenlogo
             PictureBox_Firmenlogo.Image = MyBmp
             Firmenlogo = MyBmp
+            If AltesLogo IsNot Nothing Then AltesLogo.Dispose()
+            If AltesFirmenlogo IsNot Nothing AndAlso AltesFirmenlogo IsNot AltesLogo Then AltesFirmenlogo.Dispose()
             ' The path goes into the first row of the first config table, and config.xml is
             ' rewritten at once. That row must exist.
             Configs.Tables(0).Rows(0).Item("logo_path") = MyOpenFileDlg.FileName
@@ -540,6 +546,7 @@ Partial Public Class MainForm
             xmlDatei.ReadXml(UserData_Dir & "\empfehlungen.xml")
         Catch
             MsgBox(Sprache.EM_LoadingFileFailed, MsgBoxStyle.Exclamation)
+            Exit Sub
         End Try
 
         Select Case Norm

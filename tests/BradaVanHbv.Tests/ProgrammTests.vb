@@ -748,7 +748,7 @@ Public Class ProgrammTests
     Public Sub Firmenlogo_und_Seitenkopf_werden_geladen()
         Dim Logo As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".bmp")
         Call New Bitmap(40, 20).Save(Logo)
-        Dim Bild As Bitmap = F.Firmenlogo
+        Dim Bild As New Bitmap(F.Firmenlogo)
         Dim Zeile As DataRow = P.Konfiguration(Sub() P.Quittiert(Sub() Programm.Ausloesen(F.Btn_Ausgabe_LogoLaden, "OnClick", EventArgs.Empty), Datei:=Logo))
         Assert.Equal(Logo, Zeile("logo_path"))
         Assert.Equal(New Size(40, 20), F.PictureBox_Firmenlogo.Image.Size)
