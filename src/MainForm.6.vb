@@ -271,6 +271,7 @@ Partial Public Class MainForm
     Private Sub PicBox_System_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicBox_System.Paint
         ' The print copy is redrawn only here, so it matches the model only after this box has
         ' been painted. It has the fixed page width, twice the box height and 300 dpi.
+        If Laengsschnitt IsNot Nothing Then Laengsschnitt.Dispose()
         Laengsschnitt = New Bitmap(PicBox_System.Width, PicBox_System.Height)
 
         print_Laengsschnitt = New Bitmap(Seitenbreite, PicBox_System.Height * 2)
@@ -282,6 +283,8 @@ Partial Public Class MainForm
         ' The same drawer renders both the screen size and the print size from the same model.
         PrintDraw.Draw(HbvTraeger, Laengsschnitt.Size, Printgraphics, String_Abspriessung)
         PrintDraw.Draw(HbvTraeger, print_Laengsschnitt.Size, Plotgraphics, String_Abspriessung)
+        Printgraphics.Dispose()
+        Plotgraphics.Dispose()
 
         e.Graphics.DrawImage(Laengsschnitt, 0, 0)
 
@@ -291,6 +294,7 @@ Partial Public Class MainForm
 
 #Region " PicBox_Belastung_Paint "
     Private Sub PicBox_Belastung_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicBox_Belastung.Paint
+        If LastGrafik IsNot Nothing Then LastGrafik.Dispose()
         LastGrafik = New Bitmap(PicBox_Belastung.Width, PicBox_Belastung.Height)
 
         print_LastGrafik = New Bitmap(Seitenbreite, PicBox_Belastung.Height * 2)
@@ -301,6 +305,8 @@ Partial Public Class MainForm
         Dim Plotgraphics As Graphics = Graphics.FromImage(print_LastGrafik)
         PrintDraw.Draw(HbvTraeger, LastGrafik.Size, Printgraphics)
         PrintDraw.Draw(HbvTraeger, print_LastGrafik.Size, Plotgraphics)
+        Printgraphics.Dispose()
+        Plotgraphics.Dispose()
 
         e.Graphics.DrawImage(LastGrafik, 0, 0)
     End Sub
@@ -308,6 +314,7 @@ Partial Public Class MainForm
 
 #Region " PicBox_Verbinderanordnung_Paint "
     Private Sub PicBox_Verbinderanordnung_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicBox_Verbinderanordnung.Paint
+        If VB_Anordnung IsNot Nothing Then VB_Anordnung.Dispose()
         VB_Anordnung = New Bitmap(PicBox_Verbinderanordnung.Width, PicBox_Verbinderanordnung.Height)
 
         print_VB_Anordnung = New Bitmap(Seitenbreite, PicBox_Verbinderanordnung.Height * 2)
@@ -324,6 +331,9 @@ Partial Public Class MainForm
         PrintDraw.Draw(HbvTraeger, VB_Anordnung.Size, Printgraphics, Sprache)
         PrintDraw.Draw(HbvTraeger, print_VB_Anordnung.Size, Plotgraphics, Sprache)
         PrintDraw.Draw(HbvTraeger, plot_VB_Anordnung.Size, Plotgraphics_Plot, Sprache)
+        Printgraphics.Dispose()
+        Plotgraphics.Dispose()
+        Plotgraphics_Plot.Dispose()
 
         e.Graphics.DrawImage(VB_Anordnung, 0, 0)
 
@@ -337,6 +347,7 @@ Partial Public Class MainForm
     Private Sub PicBox_SystemQuerschnitt_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicBox_SystemQuerschnitt.Paint
         ' Round logs need their own cross-section drawer. Both branches fill the same bitmaps, so
         ' printing does not depend on the mode.
+        If Querschnitt_ohneVB IsNot Nothing Then Querschnitt_ohneVB.Dispose()
         Select Case RadioBtn_System_Dippelbaum.Checked
             Case False
                 Querschnitt_ohneVB = New Bitmap(PicBox_SystemQuerschnitt.Width, PicBox_SystemQuerschnitt.Height)
@@ -347,6 +358,8 @@ Partial Public Class MainForm
                 Dim Plotgraphics As Graphics = Graphics.FromImage(print_Querschnitt_ohneVB)
                 PrintDraw.Draw(HbvTraeger, Querschnitt_ohneVB.Size, Printgraphics)
                 PrintDraw.Draw(HbvTraeger, print_Querschnitt_ohneVB.Size, Plotgraphics)
+                Printgraphics.Dispose()
+                Plotgraphics.Dispose()
                 e.Graphics.DrawImage(Querschnitt_ohneVB, 0, 0)
             Case True
                 Querschnitt_ohneVB = New Bitmap(PicBox_SystemQuerschnitt.Width, PicBox_SystemQuerschnitt.Height)
@@ -357,6 +370,8 @@ Partial Public Class MainForm
                 Dim Plotgraphics As Graphics = Graphics.FromImage(print_Querschnitt_ohneVB)
                 PrintDraw.Draw(HbvTraeger, Querschnitt_ohneVB.Size, Printgraphics)
                 PrintDraw.Draw(HbvTraeger, print_Querschnitt_ohneVB.Size, Plotgraphics)
+                Printgraphics.Dispose()
+                Plotgraphics.Dispose()
                 e.Graphics.DrawImage(Querschnitt_ohneVB, 0, 0)
         End Select
 
@@ -365,6 +380,7 @@ Partial Public Class MainForm
 
 #Region " PicBox_Schubdeckung_Paint "
     Private Sub PicBox_Schubdeckung_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicBox_Schubdeckung.Paint
+        If VB_Schubdeckung IsNot Nothing Then VB_Schubdeckung.Dispose()
         VB_Schubdeckung = New Bitmap(PicBox_Schubdeckung.Width, PicBox_Schubdeckung.Height)
 
         ' Print copies of the shear diagram and the connector cross-sections use five times the
@@ -378,6 +394,8 @@ Partial Public Class MainForm
 
         PrintDraw.Draw(HbvTraeger, VB_Schubdeckung.Size, Printgraphics)
         PrintDraw.Draw(HbvTraeger, print_VB_Schubdeckung.Size, Plotgraphics)
+        Printgraphics.Dispose()
+        Plotgraphics.Dispose()
 
         e.Graphics.DrawImage(VB_Schubdeckung, 0, 0)
     End Sub
@@ -385,6 +403,7 @@ Partial Public Class MainForm
 
 #Region " PictureBox_Verbinder_Queschnitt_Paint "
     Private Sub PictureBox_Verbinder_Queschnitt_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox_Verbinder_Queschnitt.Paint
+        If Querschnitt_mitVB IsNot Nothing Then Querschnitt_mitVB.Dispose()
         Select Case RadioBtn_System_Dippelbaum.Checked
             Case False
                 Querschnitt_mitVB = New Bitmap(PictureBox_Verbinder_Queschnitt.Width, PictureBox_Verbinder_Queschnitt.Height)
@@ -395,6 +414,8 @@ Partial Public Class MainForm
                 Dim Plotgraphics As Graphics = Graphics.FromImage(print_Querschnitt_mitVB)
                 PrintDraw.Draw(HbvTraeger, Querschnitt_mitVB.Size, Printgraphics)
                 PrintDraw.Draw(HbvTraeger, print_Querschnitt_mitVB.Size, Plotgraphics)
+                Printgraphics.Dispose()
+                Plotgraphics.Dispose()
                 e.Graphics.DrawImage(Querschnitt_mitVB, 0, 0)
             Case True
                 Querschnitt_mitVB = New Bitmap(PictureBox_Verbinder_Queschnitt.Width, PictureBox_Verbinder_Queschnitt.Height)
@@ -405,6 +426,8 @@ Partial Public Class MainForm
                 Dim Plotgraphics As Graphics = Graphics.FromImage(print_Querschnitt_mitVB)
                 PrintDraw.Draw(HbvTraeger, Querschnitt_mitVB.Size, Printgraphics)
                 PrintDraw.Draw(HbvTraeger, print_Querschnitt_mitVB.Size, Plotgraphics)
+                Printgraphics.Dispose()
+                Plotgraphics.Dispose()
                 e.Graphics.DrawImage(Querschnitt_mitVB, 0, 0)
         End Select
     End Sub
@@ -412,6 +435,7 @@ Partial Public Class MainForm
 
 #Region " PictureBox_BS_ideellerRestquerschnitt_Paint "
     Private Sub PictureBox_BS_ideellerRestquerschnitt_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox_BS_ideellerRestquerschnitt.Paint
+        If Querschnitt_BS IsNot Nothing Then Querschnitt_BS.Dispose()
         Select Case RadioBtn_System_Dippelbaum.Checked
             Case False
                 Querschnitt_BS = New Bitmap(PictureBox_BS_ideellerRestquerschnitt.Width, PictureBox_BS_ideellerRestquerschnitt.Height)
@@ -424,6 +448,8 @@ Partial Public Class MainForm
                 ' text is not a number.
                 PrintDraw.Draw(HbvTraeger, Querschnitt_BS.Size, Printgraphics, CInt(Cbx_BS_Dauer.Text))
                 PrintDraw.Draw(HbvTraeger, print_Querschnitt_BS.Size, Plotgraphics, CInt(Cbx_BS_Dauer.Text))
+                Printgraphics.Dispose()
+                Plotgraphics.Dispose()
                 e.Graphics.DrawImage(Querschnitt_BS, 0, 0)
             Case True
                 Querschnitt_BS = New Bitmap(PictureBox_BS_ideellerRestquerschnitt.Width, PictureBox_BS_ideellerRestquerschnitt.Height)
@@ -434,6 +460,8 @@ Partial Public Class MainForm
                 Dim Plotgraphics As Graphics = Graphics.FromImage(print_Querschnitt_BS)
                 PrintDraw.Draw(HbvTraeger, Querschnitt_BS.Size, Printgraphics, CInt(Cbx_BS_Dauer.Text))
                 PrintDraw.Draw(HbvTraeger, print_Querschnitt_BS.Size, Plotgraphics, CInt(Cbx_BS_Dauer.Text))
+                Printgraphics.Dispose()
+                Plotgraphics.Dispose()
                 e.Graphics.DrawImage(Querschnitt_BS, 0, 0)
         End Select
     End Sub
@@ -448,6 +476,7 @@ Partial Public Class MainForm
 
 #Region " PictureBox_LegendeStahlbeton_Paint "
     Private Sub PictureBox_LegendeStahlbeton_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox_LegendeStahlbeton.Paint
+        If StahlbetonGrafik IsNot Nothing Then StahlbetonGrafik.Dispose()
         StahlbetonGrafik = New Bitmap(PictureBox_LegendeStahlbeton.Width, PictureBox_LegendeStahlbeton.Height)
         print_StahlbetonGrafik = New Bitmap(Seitenbreite, PictureBox_LegendeStahlbeton.Height * 2)
         print_StahlbetonGrafik.SetResolution(300, 300)
@@ -457,6 +486,8 @@ Partial Public Class MainForm
         Dim Plotgraphics As Graphics = Graphics.FromImage(print_StahlbetonGrafik)
         PrintDraw.Draw(HbvTraeger, StahlbetonGrafik.Size, Printgraphics)
         PrintDraw.Draw(HbvTraeger, print_StahlbetonGrafik.Size, Plotgraphics)
+        Printgraphics.Dispose()
+        Plotgraphics.Dispose()
         e.Graphics.DrawImage(StahlbetonGrafik, 0, 0)
     End Sub
 #End Region
