@@ -59,10 +59,10 @@ Public Class MomentenBox
             ' The span takes four fifths of the width and is centred, leaving a tenth on each
             ' side. For example, width 584 and l = 4000 give 467.2 px.
             kraeftX = (bmp.Width * 4 / 5) / Stuetzweite
-            ' MaxWertStuetz is refreshed only by the MaximalWertStuetz call further down, so this
-            ' uses the previous paint's value (0 the first time). If all moments are 0, the scale
+            ' MaxWertStuetz is refreshed here by the MaximalWertStuetz call, so the scale uses the
+            ' current values. If all moments are 0, the scale
             ' is infinite and the Integer conversions throw, so the Catch drops the whole paint.
-            kraeftY = (bmp.Height * 1 / 3) / (MaximalWertFeld + Math.Abs(MaxWertStuetz))
+            kraeftY = (bmp.Height * 1 / 3) / (MaximalWertFeld + Math.Abs(MaximalWertStuetz))
             s1X = bmp.Width / 2 - kraeftX * (Stuetzweite) / 2
             s1Y = bmp.Height / 2.5
             s2X = s1X + kraeftX * Stuetzweite
@@ -103,12 +103,22 @@ Public Class MomentenBox
             ' The min text went to the bottom right. Near puts the next text at the bottom left of
             ' the same rectangle.
             Sf.Alignment = StringAlignment.Near
-            ' MaxStelle is updated only by MaximalStelle or CreatePrintGraphic, so this shows
-            ' whatever they last stored.
-            s = "max = " & MaximalWertFeld.ToString("0.000") & " kNm" & ", x = " & MaxStelle.ToString("0.000") & " m"
+            ' MaximalStelle stores the signed maximum in MaxWertFeld, so value and position match.
+            s = ", x = " & MaximalStelle.ToString("0.000") & " m"
+            s = "max = " & MaxWertFeld.ToString("0.000") & " kNm" & s
             gr.DrawString(s, fnt, farbigBrush, farbigRectangleF, Sf)
 
             e.Graphics.DrawImage(bmp, 0, 0)
+            gr.Dispose()
+            schwarzBrush.Dispose()
+            blauBrush.Dispose()
+            farbigBrush.Dispose()
+            schwarzPen.Dispose()
+            blauPen.Dispose()
+            farbigHatchBrush.Dispose()
+            farbigPen.Dispose()
+            nullPen.Dispose()
+            Sf.Dispose()
         Catch
         End Try
     End Sub
@@ -202,9 +212,19 @@ Public Class MomentenBox
             gr.DrawString(Math.Ceiling(MaxWertFeld).ToString("0.00"), fnt, schwarzBrush, s1X - 20, s2Y - 5)
 
             s1Y = TargetPicSize.Height - 120
-            s = "max = " & MaxWertFeld.ToString("0.000") & " kNm" & ", x = " & MaxStelle.ToString("0.000") & " m"
+            s = "max = " & mv(m.GetUpperBound(0)).ToString("0.000") & " kNm" & ", x = " & MaxStelle.ToString("0.000") & " m"
             gr.DrawString(s, fnt, farbigBrush, farbigRectangleF, Sf)
         End If
+        gr.Dispose()
+        fnt.Dispose()
+        schwarzBrush.Dispose()
+        blauBrush.Dispose()
+        farbigBrush.Dispose()
+        schwarzPen.Dispose()
+        blauPen.Dispose()
+        farbigHatchBrush.Dispose()
+        farbigPen.Dispose()
+        Sf.Dispose()
         Return bmp1
     End Function
 
