@@ -106,7 +106,7 @@ Public Class PrintingTable
                 Catch
                 End Try
 
-                graph.DrawString(CStr(Me._datatable.Rows(l).Item(m)), tablerectangle)
+                graph.DrawString(Convert.ToString(Me._datatable.Rows(l).Item(m)), tablerectangle)
                 x = (x + CInt(Me.ColumnWidths.Item(Me._datatable.Columns(m).ColumnName)))
             Next
             x = 0
