@@ -133,9 +133,9 @@ Public Class Querkraftbox
                 g.DrawLine(Pe_Bl, CSng(x1 + (i * dxges * Stuetzweite / 4)), y1 - 3, CSng(x1 + (i * dxges * Stuetzweite / 4)), y1 + 3)
                 g.DrawString((i * Stuetzweite / 1000 / 4).ToString("0.0") & " m", myFont, Br_Bl, CInt(x1 + (i * dxges * Stuetzweite / 4)) - 4, y1 - 20)
             Next
-            ' The marker sits at np/200 of the span, so index 100 is at mid-span however many
-            ' values were set.
-            g.DrawLine(Pen_Np, CSng(x1 + (dxges * Stuetzweite * np / 200)), 0, CSng(x1 + (dxges * Stuetzweite * np / 200)), Me.PicBx.Height)
+            ' The marker sits at the position of value np along the span, however many values
+            ' were set.
+            g.DrawLine(Pen_Np, CSng(x1 + (dxges * Stuetzweite * np / v.GetUpperBound(0))), 0, CSng(x1 + (dxges * Stuetzweite * np / v.GetUpperBound(0))), Me.PicBx.Height)
             ' Drawing the axis and ticks again lays them over the dashed marker.
             g.DrawLine(Pe_Bl, x1 - 3, y1, x2 + 3, y2)
             For i = 0 To 4 ' unterteilung
@@ -168,11 +168,11 @@ Public Class Querkraftbox
             x1 = bmp.Width / 2 - dxges * Stuetzweite / 2 : x2 = x1
             y1 = bmp.Height / 2 : y2 = Math.Ceiling(FMyax * FMc) + y1
             g.DrawLine(Pe_Bl, x1, y1 - 3, x2, y2 + 3) : g.DrawLine(Pe_Bl, x1 - 2, y2, x1 + 2, y2) ' min oberste achse
-            g.DrawString("-" & Math.Ceiling(FMc).ToString("0.0"), myFont, Br_Bl, x1 - 20, y2 - 5) ' min oberster wert
+            g.DrawString(Math.Ceiling(FMc).ToString("0.0"), myFont, Br_Bl, x1 - 20, y2 - 5) ' min oberster wert
             y2 = CInt(bmp.Height / 2) - CInt(Math.Ceiling(FMyax * FMc)) - 3
             x2 = x1 + CInt(dxges * Stuetzweite)
             g.DrawLine(Pe_Bl, x2, y1 - 3, x2, y2) : g.DrawLine(Pe_Bl, x2 - 2, y2, x2 + 2, y2)
-            g.DrawString(Math.Ceiling(FMc).ToString("0.00"), myFont, Br_Bl, x2 + 2, y2 + 3)
+            g.DrawString((-Math.Ceiling(FMc)).ToString("0.00"), myFont, Br_Bl, x2 + 2, y2 + 3)
             ' caption und max Max. moment
             y1 = bmp.Height - 30
             If Math.Abs(MyAbs(0)) > Math.Abs(MyAbs(v.GetUpperBound(0))) Then
@@ -189,6 +189,9 @@ Public Class Querkraftbox
             e.Graphics.DrawImage(bmp, 0, 0)
 
         End If
+        g.Dispose() : SFt.Dispose() : Pen_Np.Dispose() : Pe_sc.Dispose()
+        Br_Bl.Dispose() : Br_Bla.Dispose() : Br_pol.Dispose() : BR_Sc.Dispose()
+        Pe_Bl.Dispose() : Pe_Bla.Dispose()
     End Sub
 
     Public Function CreatePrintGraphic(ByVal TargetPicSize As Size) As Bitmap
@@ -257,11 +260,11 @@ Public Class Querkraftbox
             x1 = TargetPicSize.Width / 2 - dxges * Stuetzweite / 2 : x2 = x1
             y1 = TargetPicSize.Height / 2 : y2 = Math.Ceiling(FMyax * FMc) + y1
             g.DrawLine(Pe_Bl, x1, y1 - 15, x2, y2 + 15) : g.DrawLine(Pe_Bl, x1 - 15, y2, x1 + 15, y2) ' min oberste achse
-            g.DrawString("-" & Math.Ceiling(FMc).ToString("0.0"), myFont, Br_Bl, x1 - 20, y2 - 5) ' min oberster wert
+            g.DrawString(Math.Ceiling(FMc).ToString("0.0"), myFont, Br_Bl, x1 - 20, y2 - 5) ' min oberster wert
             y2 = CInt(TargetPicSize.Height / 2) - CInt(Math.Ceiling(FMyax * FMc)) - 3
             x2 = x1 + CInt(dxges * Stuetzweite)
             g.DrawLine(Pe_Bl, x2, y1 - 15, x2, y2) : g.DrawLine(Pe_Bl, x2 - 15, y2, x2 + 15, y2)
-            g.DrawString(Math.Ceiling(FMc).ToString("0.00"), myFont, Br_Bl, x2 + 2, y2 + 3)
+            g.DrawString((-Math.Ceiling(FMc)).ToString("0.00"), myFont, Br_Bl, x2 + 2, y2 + 3)
             ' caption und max Max. moment
             y1 = TargetPicSize.Height - 120
             If Math.Abs(MyAbs(0)) > Math.Abs(MyAbs(v.GetUpperBound(0))) Then
@@ -274,6 +277,9 @@ Public Class Querkraftbox
             g.DrawString(Str2, myFont, Br_pol, MyF, SFt)
         End If
 
+        g.Dispose() : myFont.Dispose() : SFt.Dispose() : Pe_sc.Dispose()
+        Br_Bl.Dispose() : Br_Bla.Dispose() : Br_pol.Dispose() : BR_Sc.Dispose()
+        Pe_Bl.Dispose() : Pe_Bla.Dispose()
         ' When all values are zero, the returned bitmap is blank white.
         Return tgBmp
     End Function
