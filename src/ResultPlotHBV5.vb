@@ -268,6 +268,7 @@ Public Class ResultPlotHBV5
                 If sa.ShowDialog = DialogResult.OK Then
                     _ps.ExportToPdf(sa.FileName)
                 End If
+                sa.Dispose()
         End Select
 
     End Sub
