@@ -343,10 +343,10 @@ Public Class Schubfuge
                         _VB_Abstaende(index) = VB_Anordnung(9)
                     Next
                 Case Else
-                    For index = 0 To 20
+                    For index = 0 To 19
                         _VB_Abstaende(index) = VB_Anordnung(0)
                     Next
-                    For index = 21 To 39
+                    For index = 20 To 39
                         _VB_Abstaende(index) = VB_Anordnung(1)
                     Next
                     For index = 40 To 59
@@ -434,7 +434,7 @@ Public Class Schubfuge
                     Teilsicherheit = 1.5
                     If Brandfall = True Then
                         kmod = _hbv.kmod_fi_VB_Traglast
-                    Else
+                    ElseIf Not IsNothing(_hbv.LFK_Tragfaehigkeit) Then
                         kmod = _hbv.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Querkraft.Kmod
                     End If
 
@@ -443,7 +443,7 @@ Public Class Schubfuge
                     If Brandfall = True Then
                         kmod = _hbv.kmod_fi_VB_Traglast
                         Teilsicherheit = 1
-                    Else
+                    ElseIf Not IsNothing(_hbv.LFK_Tragfaehigkeit) Then
                         kmod = _hbv.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Querkraft.Kmod
                     End If
 
@@ -460,7 +460,7 @@ Public Class Schubfuge
                     If Brandfall = True Then
                         kmod = _hbv.kmod_fi_VB_Traglast
                         Teilsicherheit = 1
-                    Else
+                    ElseIf Not IsNothing(_hbv.LFK_Tragfaehigkeit) Then
                         kmod = _hbv.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Querkraft.Kmod
                     End If
             End Select
