@@ -310,6 +310,20 @@ Public Class Sigmabox
             End If
 
             e.Graphics.DrawImage(bmp, 0, 0)
+            g.Dispose()
+            Brush_3.Dispose()
+            Brush_4.Dispose()
+            Brush_5.Dispose()
+            Brush_6.Dispose()
+            Brush_7.Dispose()
+            Brush_10.Dispose()
+            Brush_11.Dispose()
+            Penden_2.Dispose()
+            Penden_3.Dispose()
+            Pens.Dispose()
+            Pen_1.Dispose()
+            Penma.Dispose()
+            Frmt_1.Dispose()
         Catch
         End Try
     End Sub
@@ -346,7 +360,7 @@ Public Class Sigmabox
         Dim Brush_10 As Brush = New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.Vertical, PolColH, Color.Transparent)
         Dim Brush_11 As Brush = New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.Vertical, PolColB, Color.Transparent)
         Dim Pens As Pen = New Pen(Color.Black)
-        Dim Pen_1 As Pen = New Pen(PicBx.BackColor)
+        Dim Pen_1 As Pen = New Pen(Color.White)
         Dim Penma As Pen = New Pen(Color.Black)
         ' A fixed 36 point font is used because the print bitmap is much larger than the screen
         ' one.
@@ -451,6 +465,21 @@ Public Class Sigmabox
             g.DrawString(sig(3).ToString("0.00"), F, Brush_6, Polp(2).X - 35, Polp(2).Y)
         End If
 
+        g.Dispose()
+        F.Dispose()
+        Brush_3.Dispose()
+        Brush_4.Dispose()
+        Brush_5.Dispose()
+        Brush_6.Dispose()
+        Brush_7.Dispose()
+        Brush_10.Dispose()
+        Brush_11.Dispose()
+        Penden_2.Dispose()
+        Penden_3.Dispose()
+        Pens.Dispose()
+        Pen_1.Dispose()
+        Penma.Dispose()
+        Frmt_1.Dispose()
         Return pic
     End Function
 
