@@ -143,8 +143,8 @@ Public Class SollavoVerbinder
                         Case 1
                             _zpFaktor = 0.625
                         Case 2
-                            ' 0.4 / 2 gives 0.2, against 0.625 for Nutzungsklasse 1.
-                            _zpFaktor = 0.4 / 2
+                            ' 1 / (1 + 0.8) gives about 0.56, against 0.625 for Nutzungsklasse 1.
+                            _zpFaktor = 1 / (1 + 0.8)
                     End Select
             End Select
 
