@@ -569,7 +569,7 @@ Public Class Sprachdaten
         Catch ex As Exception
             ' Execution goes on after the message. With no table loaded, Tables(0) below throws,
             ' so a missing or unreadable file still ends the constructor with an exception.
-            MsgBox(EM_MissingLanguageDatas, MsgBoxStyle.Exclamation)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
         ' Set before the lookups, because every Item call below reads it.
