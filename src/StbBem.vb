@@ -41,6 +41,7 @@ Public Class StbBem
             'Grundfall 1 - Zugfließen / Zugfestigkeit ausschöpfen
 
             'Grundfall 1 - Zugfestigkeit ausschöpfen
+            es = 25
             Call Stahlspannung(es)
             As1 = (NEd + FFcd) / sigsd
         Else
