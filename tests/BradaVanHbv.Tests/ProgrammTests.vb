@@ -389,6 +389,16 @@ Public Class ProgrammTests
         ' w,Q von Hand: 5·q·l⁴/(384·EI) mit der mittleren Biegesteifigkeit des Verbundträgers
         Dim EI As Double = F.HbvTraeger.EffSteifigkeitSpannrichtung * 1000000.0
         Assert.InRange(w(1) / (5 * 2 * 6000.0 ^ 4 / (384 * EI)), 0.97, 1.03)
+        ' Nur das Eigengewicht: w,net,fin,perm ist die Enddurchbiegung aus g, nicht 0.
+        P.Lasten()
+        P.Besuchen(F.TabPage_Gebrauchstauglichkeit, "OnEnter")
+        Assert.True(F.EtaPanel_Durchbiegungsnachweis2.Value > 0)
+        ' Nutzungsklasse 2: E,mean,fin = E,mean / (1 + kdef) mit kdef = 0,8.
+        F.Cbx_System_Nkl.SelectedIndex = 1
+        P.Besuchen(F.TabPage_System, "OnLeave")
+        Assert.Equal(F.HbvTraeger.Holzbalken.E_Mean_t0 / 1.8, F.HbvTraeger.Holzbalken.E_Mean_too, 1)
+        F.Cbx_System_Nkl.SelectedIndex = 0
+        P.Besuchen(F.TabPage_System, "OnLeave")
     End Sub
 
     <Fact>
@@ -514,6 +524,10 @@ Public Class ProgrammTests
         ' Der Balken, 200 mm breit, mittig unter der 1000 mm breiten Platte: x von 400 bis 600.
         Assert.Contains("400.00000", Zeilen)
         Assert.Contains("600.00000", Zeilen)
+        ' Jede Ebene nennt unter dem Gruppencode 6 ihren Linientyp.
+        Dim Ebenen = Enumerable.Range(0, Zeilen.Length).Where(Function(i) Zeilen(i) = "AcDbLayerTableRecord").ToList()
+        Assert.Equal(4, Ebenen.Count)
+        Assert.All(Ebenen, Sub(i) Assert.Equal("CONTINUOUS", Zeilen(Array.IndexOf(Zeilen, "  6", i) + 1)))
         File.Delete(Datei)
     End Sub
 
