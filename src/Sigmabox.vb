@@ -178,7 +178,7 @@ Public Class Sigmabox
             'Schraffen
             Dim Brush_10 As Brush = New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.Vertical, PolColH, Color.Transparent)
             Dim Brush_11 As Brush = New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.Vertical, PolColB, Color.Transparent)
-            Dim Pens As Pen = New Pen(Color.Black)
+            Dim PenSchwarz As Pen = New Pen(Color.Black)
             Dim Pen_1 As Pen = New Pen(PicBx.BackColor)
             Dim Penma As Pen = New Pen(Color.Black)
             Dim F As Font = Font
@@ -197,12 +197,12 @@ Public Class Sigmabox
             ' total depth 0.32 give 101.3 / 0.32 = 316.7. The total depth must be positive.
             Mass = (((bmp.Height * 2) / 3) / (traegerSystem.BetonPlatte.Plattendicke + traegerSystem.Schalungsdicke + traegerSystem.Holzbalken.Balkenhoehe))
             g.FillRectangle(Brush_4, X1, Y1, CSng(bmp.Width * 1 / 8), CSng(Mass * traegerSystem.BetonPlatte.Plattendicke))
-            g.DrawRectangle(Pens, X1, Y1, CSng(bmp.Width * 1 / 8), CSng(Mass * traegerSystem.BetonPlatte.Plattendicke))
+            g.DrawRectangle(PenSchwarz, X1, Y1, CSng(bmp.Width * 1 / 8), CSng(Mass * traegerSystem.BetonPlatte.Plattendicke))
             ' Skips the formwork thickness, so the formwork shows as an empty gap between slab and
             ' beam.
             Y1 += CInt(Mass * (traegerSystem.BetonPlatte.Plattendicke + traegerSystem.Schalungsdicke))
             g.FillRectangle(Brush_5, X1, Y1, CSng(bmp.Width * 1 / 8), CSng(Mass * traegerSystem.Holzbalken.Balkenhoehe))
-            g.DrawRectangle(Pens, X1, Y1, CSng(bmp.Width * 1 / 8), CSng(Mass * traegerSystem.Holzbalken.Balkenhoehe))
+            g.DrawRectangle(PenSchwarz, X1, Y1, CSng(bmp.Width * 1 / 8), CSng(Mass * traegerSystem.Holzbalken.Balkenhoehe))
             'SchwerLinie
             Penma.DashStyle = Drawing2D.DashStyle.DashDot
             X1 = bmp.Width * 1 / 10
@@ -320,7 +320,7 @@ Public Class Sigmabox
             Brush_11.Dispose()
             Penden_2.Dispose()
             Penden_3.Dispose()
-            Pens.Dispose()
+            PenSchwarz.Dispose()
             Pen_1.Dispose()
             Penma.Dispose()
             Frmt_1.Dispose()
@@ -359,7 +359,7 @@ Public Class Sigmabox
         'Schraffen
         Dim Brush_10 As Brush = New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.Vertical, PolColH, Color.Transparent)
         Dim Brush_11 As Brush = New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.Vertical, PolColB, Color.Transparent)
-        Dim Pens As Pen = New Pen(Color.Black)
+        Dim PenSchwarz As Pen = New Pen(Color.Black)
         Dim Pen_1 As Pen = New Pen(Color.White)
         Dim Penma As Pen = New Pen(Color.Black)
         ' A fixed 36 point font is used because the print bitmap is much larger than the screen
@@ -375,10 +375,10 @@ Public Class Sigmabox
         Y1 = TargetPicSize.Height * 1 / 6
         Mass = (((TargetPicSize.Height * 2) / 3) / (traegerSystem.BetonPlatte.Plattendicke + traegerSystem.Schalungsdicke + traegerSystem.Holzbalken.Balkenhoehe))
         g.FillRectangle(Brush_4, X1, Y1, CSng(TargetPicSize.Width * 1 / 8), CSng(Mass * traegerSystem.BetonPlatte.Plattendicke))
-        g.DrawRectangle(Pens, X1, Y1, CSng(TargetPicSize.Width * 1 / 8), CSng(Mass * traegerSystem.BetonPlatte.Plattendicke))
+        g.DrawRectangle(PenSchwarz, X1, Y1, CSng(TargetPicSize.Width * 1 / 8), CSng(Mass * traegerSystem.BetonPlatte.Plattendicke))
         Y1 += CInt(Mass * (traegerSystem.BetonPlatte.Plattendicke + traegerSystem.Schalungsdicke))
         g.FillRectangle(Brush_5, X1, Y1, CSng(TargetPicSize.Width * 1 / 8), CSng(Mass * traegerSystem.Holzbalken.Balkenhoehe))
-        g.DrawRectangle(Pens, X1, Y1, CSng(TargetPicSize.Width * 1 / 8), CSng(Mass * traegerSystem.Holzbalken.Balkenhoehe))
+        g.DrawRectangle(PenSchwarz, X1, Y1, CSng(TargetPicSize.Width * 1 / 8), CSng(Mass * traegerSystem.Holzbalken.Balkenhoehe))
         'SchwerLinie
         Penma.DashStyle = Drawing2D.DashStyle.DashDot
         X1 = TargetPicSize.Width * 1 / 10
@@ -476,7 +476,7 @@ Public Class Sigmabox
         Brush_11.Dispose()
         Penden_2.Dispose()
         Penden_3.Dispose()
-        Pens.Dispose()
+        PenSchwarz.Dispose()
         Pen_1.Dispose()
         Penma.Dispose()
         Frmt_1.Dispose()

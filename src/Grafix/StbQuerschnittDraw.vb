@@ -27,7 +27,7 @@ Public Class StbQuerschnittDraw
         Dim penRahmenWeiss As Pen = New Pen(Color.Black)
         Dim penRahmenRot As Pen = New Pen(Color.Black, 3.0F)
 
-        Dim ban As New Drawing.Font("Arial", 7)
+        Dim Schrift As New Drawing.Font("Arial", 7)
 
         'sChrift für maszlinien
 
@@ -56,7 +56,7 @@ Public Class StbQuerschnittDraw
         ' Inset by 1 px so the outline stays visible.
         g.FillRectangle(brMuldenblech, x + 1, y + 1, CInt(faktor * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(faktor * HBV.BetonPlatte.Plattendicke) - 1)
 
-        MaszLinie.show(g, ban, x + faktor * HBV.BetonPlatte.EffPlattenbreite, y, x + faktor * HBV.BetonPlatte.EffPlattenbreite, y + faktor * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString, MaszLinie.Place.Rechts, 10, Color.Black)
+        MaszLinie.show(g, Schrift, x + faktor * HBV.BetonPlatte.EffPlattenbreite, y, x + faktor * HBV.BetonPlatte.EffPlattenbreite, y + faktor * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString, MaszLinie.Place.Rechts, 10, Color.Black)
         ' The formwork band sits directly under the slab, at full effective width.
         g.DrawRectangle(penRahmenWeiss, x, CSng(y + CInt(faktor * HBV.BetonPlatte.Plattendicke)), CSng(faktor * HBV.BetonPlatte.EffPlattenbreite), CSng(faktor * HBV.Schalungsdicke))
         g.FillRectangle(brSchalung, x + 1, y + 1 + CInt(faktor * HBV.BetonPlatte.Plattendicke), CInt(faktor * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(faktor * HBV.Schalungsdicke) - 1)
@@ -65,7 +65,7 @@ Public Class StbQuerschnittDraw
         x = x + CInt(faktor * HBV.BetonPlatte.EffPlattenbreite / 2 - (faktor * HBV.Holzbalken.Balkenbreite / 2))
         y = y + CInt(faktor * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke))
         ' Skips the formwork dimension when there is no formwork.
-        If Not HBV.Schalungsdicke = 0 Then MaszLinie.show(g, ban, x, y - faktor * HBV.Schalungsdicke, x, y, HBV.Schalungsdicke.ToString, MaszLinie.Place.Links, 30, Color.Black)
+        If Not HBV.Schalungsdicke = 0 Then MaszLinie.show(g, Schrift, x, y - faktor * HBV.Schalungsdicke, x, y, HBV.Schalungsdicke.ToString, MaszLinie.Place.Links, 30, Color.Black)
         g.DrawRectangle(penRahmenWeiss, x, y, CSng(faktor * HBV.Holzbalken.Balkenbreite), CSng(faktor * (HBV.Holzbalken.Balkenhoehe)))
         g.FillRectangle(brHolz, x + 1, y + 1, CInt(faktor * HBV.Holzbalken.Balkenbreite) - 1, CInt(faktor * (HBV.Holzbalken.Balkenhoehe)) - 1)
 
@@ -75,7 +75,7 @@ Public Class StbQuerschnittDraw
         brSchalung.Dispose()
         penRahmenWeiss.Dispose()
         penRahmenRot.Dispose()
-        ban.Dispose()
+        Schrift.Dispose()
 
     End Sub
 End Class

@@ -33,7 +33,7 @@ Public Class VB_VerteilungDraw
         gs.Clear(Color.Transparent)
 
         ' Brushes und Pens
-        Dim ButlyWoodBrush As Brush
+        Dim BurlyWoodBrush As Brush
         Dim BrushGray As Brush
         Dim BrushBlack As Brush
         Dim PenBlack As Pen
@@ -41,7 +41,7 @@ Public Class VB_VerteilungDraw
 
         Dim Font As Font
 
-        ButlyWoodBrush = New SolidBrush(Color.BurlyWood)
+        BurlyWoodBrush = New SolidBrush(Color.BurlyWood)
         BrushGray = New SolidBrush(Color.Gray)
         BrushBlack = New SolidBrush(Color.Black)
         PenBlack = New Pen(Color.Black)
@@ -107,7 +107,7 @@ Public Class VB_VerteilungDraw
         stringFormat.LineAlignment = StringAlignment.Center
 
         gs.DrawRectangle(PenBlack, NullLinie_x, y, CInt(Lambda * Hbv.Stuetzweite), CInt(Lambda * Hbv.Holzbalken.Balkenhoehe))
-        gs.FillRectangle(ButlyWoodBrush, NullLinie_x + 1, y + 1, CInt(Lambda * Hbv.Stuetzweite) - 1, CInt(Lambda * Hbv.Holzbalken.Balkenhoehe) - 1)
+        gs.FillRectangle(BurlyWoodBrush, NullLinie_x + 1, y + 1, CInt(Lambda * Hbv.Stuetzweite) - 1, CInt(Lambda * Hbv.Holzbalken.Balkenhoehe) - 1)
 
         ' Auflagerpunkte zeichnen
         ' y-Position NullLinie zurückstellen damit alles auf NullLinie zeichnet
@@ -120,8 +120,8 @@ Public Class VB_VerteilungDraw
         'y-Pos. Holzbalken
         y = CInt(y + Lambda * (Hbv.BetonPlatte.Plattendicke + Hbv.Schalungsdicke))
 
-        gs.FillRectangle(ButlyWoodBrush, CInt(NullLinie_x - Lambda * 50), y, CInt(Lambda * 50), CInt(Lambda * Hbv.Holzbalken.Balkenhoehe))
-        gs.FillRectangle(ButlyWoodBrush, CInt(NullLinie_x + 1 + Lambda * Hbv.Stuetzweite), y, CInt(Lambda * 50), CInt(Lambda * Hbv.Holzbalken.Balkenhoehe))
+        gs.FillRectangle(BurlyWoodBrush, CInt(NullLinie_x - Lambda * 50), y, CInt(Lambda * 50), CInt(Lambda * Hbv.Holzbalken.Balkenhoehe))
+        gs.FillRectangle(BurlyWoodBrush, CInt(NullLinie_x + 1 + Lambda * Hbv.Stuetzweite), y, CInt(Lambda * 50), CInt(Lambda * Hbv.Holzbalken.Balkenhoehe))
 
         ' Zeichnen der Auflagerlinie
         gs.DrawLine(PenDashDot, CInt(NullLinie_x), 0, CInt(NullLinie_x), CInt(TargetPicSize.Height - 10))
@@ -471,7 +471,7 @@ Public Class VB_VerteilungDraw
             MassLinie.show(gs, Font, NullLinie_x + Lambda * CType(AbstandEffektiv(i_Mass), Double), y, NullLinie_x + Lambda * CType(AbstandEffektiv(CInt(i_Mass + 1)), Double), y, CStr(MassText), MaszLinie.Place.Unten, Lambda * 300, Color.Black)
         Next
 
-        ButlyWoodBrush.Dispose()
+        BurlyWoodBrush.Dispose()
         BrushGray.Dispose()
         BrushBlack.Dispose()
         PenBlack.Dispose()

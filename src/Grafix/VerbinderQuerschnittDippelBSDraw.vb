@@ -35,7 +35,7 @@ Namespace Grafix
 
             Dim pen1 As Pen = New Pen(Color.Black)                                  'Pen für kontouren
             Dim pen2 As Pen = New Pen(Color.Black, 3)                                'Pen für Bewehrung
-            Dim Feeden As Font = New Font("Arial", 7)                               'Schriftart
+            Dim Schrift As Font = New Font("Arial", 7)                               'Schriftart
 
             Dim MaszLinie1 As New MaszLinie
 
@@ -70,7 +70,7 @@ Namespace Grafix
             g.FillRectangle(AusbruchAußerhalbBrush, px + 1, py + 1, CInt((sf * 1000)) - 1, CInt((sf * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))) - 1)
 
 
-            MaszLinie.show(g, Feeden, px, py, px + sf * 1000, py, "b = 1000 mm", MaszLinie.Place.Oben, 20, Color.Black)               'Bemaßung
+            MaszLinie.show(g, Schrift, px, py, px + sf * 1000, py, "b = 1000 mm", MaszLinie.Place.Oben, 20, Color.Black)               'Bemaßung
 
             Dim lyMH As Integer                                                     'Laufvariable
             Dim lstMHPt As New ArrayList                                            'Positionsliste Massivholzbalken
@@ -206,7 +206,7 @@ Namespace Grafix
             End If
 
             ' Slab thickness dimension on the right edge of the strip.
-            MaszLinie.show(g, Feeden, StartPt.X + sf * 1000, StartPt.Y, StartPt.X + sf * 1000, StartPt.Y + sf * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString, MaszLinie.Place.Rechts, 20, Color.Black)
+            MaszLinie.show(g, Schrift, StartPt.X + sf * 1000, StartPt.Y, StartPt.X + sf * 1000, StartPt.Y + sf * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString, MaszLinie.Place.Rechts, 20, Color.Black)
 
             '''''''''''''''''''''''''''''''''''''Rückführung '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
@@ -230,7 +230,7 @@ Namespace Grafix
 
 
             ' The label is rounded to whole mm.
-            MaszLinie.show(g, Feeden, px, py, x2, y2, HBV.Holzbalken.Balkenbreite.ToString("0"), MaszLinie.Place.Unten, 50, Color.Black)
+            MaszLinie.show(g, Schrift, px, py, x2, y2, HBV.Holzbalken.Balkenbreite.ToString("0"), MaszLinie.Place.Unten, 50, Color.Black)
 
             'Abbrand einzeichnen
 
@@ -238,7 +238,7 @@ Namespace Grafix
 
             ' The char depth dimension sits at the right edge of that beam and points up from the
             ' underside.
-            MaszLinie.show(g, Feeden, px, py, px, py - sf * brandschutz.Abbrandtiefe, brandschutz.Abbrandtiefe.ToString, MaszLinie.Place.Rechts, 30, Color.Black)
+            MaszLinie.show(g, Schrift, px, py, px, py - sf * brandschutz.Abbrandtiefe, brandschutz.Abbrandtiefe.ToString, MaszLinie.Place.Rechts, 30, Color.Black)
             'Topplatte aufsetzten
             '-----------------------------------------------------
             py = py - CInt((sf * HBV.Schalungsdicke))
@@ -325,7 +325,7 @@ Namespace Grafix
             AbbrandBrush.Dispose()
             pen1.Dispose()
             pen2.Dispose()
-            Feeden.Dispose()
+            Schrift.Dispose()
 
         End Sub
 

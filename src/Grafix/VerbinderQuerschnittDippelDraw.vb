@@ -27,7 +27,7 @@ Public Class VerbinderQuerschnittDippelDraw
         Dim penRahmenWeiss As Pen = New Pen(Color.Black)
         Dim penRahmenRot As Pen = New Pen(Color.Black, 3.0F)
 
-        Dim ban As New Drawing.Font("Arial", 7)
+        Dim Schrift As New Drawing.Font("Arial", 7)
         Dim MaszLinie1 As New MaszLinie
 
         ' A zero Stuetzweite is stored back into the model as 1, not just used locally.
@@ -57,8 +57,8 @@ Public Class VerbinderQuerschnittDippelDraw
         ' Inset by 1 px so the outline stays visible. The beams drawn later cover the lower part
         ' of this fill.
         g.FillRectangle(brMuldenblech, x + 1, y + 1, CInt(faktor * 1000) - 1, CInt(faktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)) - 1)
-        MaszLinie1.show(g, ban, x, y, x + faktor * 1000, y, "b = 1000 mm", MaszLinie1.Place.Oben, 20, Color.Black)
-        MaszLinie.show(g, ban, x + faktor * 1000, y, x + faktor * 1000, y + faktor * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString, MaszLinie.Place.Rechts, 20, Color.Black)
+        MaszLinie1.show(g, Schrift, x, y, x + faktor * 1000, y, "b = 1000 mm", MaszLinie1.Place.Oben, 20, Color.Black)
+        MaszLinie.show(g, Schrift, x + faktor * 1000, y, x + faktor * 1000, y + faktor * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString, MaszLinie.Place.Rechts, 20, Color.Black)
         Dim arrVerbinderpunkt As New ArrayList
         Dim pos1 As PointF
         Dim radiusVerbinder As Double
@@ -94,12 +94,12 @@ Public Class VerbinderQuerschnittDippelDraw
                 ' Each step is rounded to whole pixels, so rounding errors add up along the row.
                 x = x + CInt(faktor * HBV.Holzbalken.Balkenbreite)
             Next
-            Dim poitnVB As SOLLAVOVerbinderDraw
+            Dim VerbinderSymbol As SOLLAVOVerbinderDraw
             Select Case HBV.Schubfuge.Verbindertyp.SchraubenTyp
                 Case Enums.Verbindertyp.SOLLAVO_VB_100
-                    poitnVB = New SOLLAVOVerbinderDraw_VB100
+                    VerbinderSymbol = New SOLLAVOVerbinderDraw_VB100
                 Case Else
-                    poitnVB = New SOLLAVOVerbinderDraw_VB165
+                    VerbinderSymbol = New SOLLAVOVerbinderDraw_VB165
             End Select
 
             'Zeichen methode : verbinderzahl + located
@@ -109,15 +109,15 @@ Public Class VerbinderQuerschnittDippelDraw
                 For Each objPunkt In arrVerbinderpunkt
                     Dim pointV As PointF = CType(objPunkt, PointF)
                     pointV.X = pointV.X - faktor * 10
-                    poitnVB.Draw(g, pointV, faktor, 1, 0, Color.Black)
+                    VerbinderSymbol.Draw(g, pointV, faktor, 1, 0, Color.Black)
                     pointV.X = pointV.X + faktor * 20
-                    poitnVB.Draw(g, pointV, faktor, 1, 0, Color.Black)
+                    VerbinderSymbol.Draw(g, pointV, faktor, 1, 0, Color.Black)
                 Next
             Else
                 Dim objPunkt As Object
                 For Each objPunkt In arrVerbinderpunkt
                     Dim pointV As PointF = CType(objPunkt, PointF)
-                    poitnVB.Draw(g, pointV, faktor, 1, 0, Color.Black)
+                    VerbinderSymbol.Draw(g, pointV, faktor, 1, 0, Color.Black)
                 Next
             End If
 
@@ -149,12 +149,12 @@ Public Class VerbinderQuerschnittDippelDraw
 
                 x = x + CInt(faktor * HBV.Holzbalken.Balkenbreite)
             Next
-            Dim poitnVB As SOLLAVOVerbinderDraw
+            Dim VerbinderSymbol As SOLLAVOVerbinderDraw
             Select Case HBV.Schubfuge.Verbindertyp.SchraubenTyp
                 Case Enums.Verbindertyp.SOLLAVO_VB_100
-                    poitnVB = New SOLLAVOVerbinderDraw_VB100
+                    VerbinderSymbol = New SOLLAVOVerbinderDraw_VB100
                 Case Else
-                    poitnVB = New SOLLAVOVerbinderDraw_VB165
+                    VerbinderSymbol = New SOLLAVOVerbinderDraw_VB165
             End Select
 
             'Zeichen methode : verbinderzahl + located
@@ -164,9 +164,9 @@ Public Class VerbinderQuerschnittDippelDraw
                 Dim pointV As PointF = CType(objPunkt, PointF)
                 ' The offset is rounded to whole pixels here, unlike the paired case above.
                 pointV.X = pointV.X - CInt(faktor * 10) 'mit auszumst 10 mm muss pointV auf die mitte der balkenbreite liegen
-                poitnVB.Draw(g, pointV, faktor, 1, 0, Color.Black)
+                VerbinderSymbol.Draw(g, pointV, faktor, 1, 0, Color.Black)
                 pointV.X = pointV.X + CInt(faktor * 20)
-                poitnVB.Draw(g, pointV, faktor, 1, 0, Color.Black)
+                VerbinderSymbol.Draw(g, pointV, faktor, 1, 0, Color.Black)
             Next
 
             'Rahmen um grafik
@@ -186,11 +186,11 @@ Public Class VerbinderQuerschnittDippelDraw
         x1 = x + CInt(faktor * HBV.Holzbalken.Balkenbreite)
         y1 = y
         ' Width dimension along the top edge of that beam, 50 px below it.
-        MaszLinie1.show(g, ban, x, y, x1, y1, HBV.Holzbalken.Balkenbreite.ToString("0"), MaszLinie1.Place.Unten, 50, Color.Black)
+        MaszLinie1.show(g, Schrift, x, y, x1, y1, HBV.Holzbalken.Balkenbreite.ToString("0"), MaszLinie1.Place.Unten, 50, Color.Black)
         x = x + CInt(faktor * HBV.Holzbalken.Balkenbreite)
 
         ' Height dimension along the beam's right edge.
-        MaszLinie1.show(g, ban, x, y, x, y + faktor * HBV.Holzbalken.Balkenhoehe, HBV.Holzbalken.Balkenhoehe.ToString, MaszLinie1.Place.Rechts, 30, Color.Black)
+        MaszLinie1.show(g, Schrift, x, y, x, y + faktor * HBV.Holzbalken.Balkenhoehe, HBV.Holzbalken.Balkenhoehe.ToString, MaszLinie1.Place.Rechts, 30, Color.Black)
         y = y - CInt(faktor * HBV.Schalungsdicke)
 
         Dim Punkt1 As New Point
@@ -264,7 +264,7 @@ Public Class VerbinderQuerschnittDippelDraw
         brSchalung.Dispose()
         penRahmenWeiss.Dispose()
         penRahmenRot.Dispose()
-        ban.Dispose()
+        Schrift.Dispose()
     End Sub
 
     
