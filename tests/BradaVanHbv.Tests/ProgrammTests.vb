@@ -48,6 +48,7 @@ Public Class Programm
     ''' </summary>
     Public Function Quittiert(ByVal Aktion As Action, Optional ByVal Ansehen As Action(Of Form) = Nothing, Optional ByVal Datei As String = Nothing) As Integer
         Dim Anzahl As Integer = 0
+        Dim Takte As Integer = 0
         Dim Uhr As New Timer With {.Interval = 100}
         AddHandler Uhr.Tick, Sub()
                                  For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -58,6 +59,9 @@ Public Class Programm
                                          Dialog.Close()
                                          Anzahl += 1
                                      Else
+                                         ' Mono's file dialog can hang when it is answered before it has filled its list.
+                                         Takte += 1
+                                         If Takte < 5 Then Continue For
                                          If Datei IsNot Nothing Then Annehmen.Parent.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Datei
                                          Annehmen.PerformClick()
                                      End If
