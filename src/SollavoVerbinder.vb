@@ -143,8 +143,8 @@ Public Class SollavoVerbinder
                         Case 1
                             _zpFaktor = 0.625
                         Case 2
-                            ' 1 / (1 + 0.8) gives about 0.56, against 0.625 for Nutzungsklasse 1.
-                            _zpFaktor = 1 / (1 + 0.8)
+                            ' 1 / (1 + kdef) with kdef = 0.8 gives about 0.56, against 0.625 for Nutzungsklasse 1.
+                            _zpFaktor = 1 / (1 + _hbv.Holzbalken.kdef_2)
                     End Select
             End Select
 
