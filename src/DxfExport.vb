@@ -27,7 +27,7 @@ Public Class DxfExport
             myMainAttributes = New DxfAttributes("MainLayer", 256, -1, "BYBLOCK")
             myDimAttributes = New DxfAttributes("DimLayer", 256, 2, "BYLAYER")
 
-            Dim BPBreite As Double = CDbl(HBV.BetonPlatte.EffPlattenbreite)
+            Dim BPBreite As Double = HBV.BetonPlatte.EffPlattenbreite
             Dim BPDicke As Double = CDbl(HBV.BetonPlatte.Plattendicke)
             Dim BHoehe As Double = CDbl(HBV.Holzbalken.Balkenhoehe)
             Dim BBreite As Double = CDbl(HBV.Holzbalken.Balkenbreite)

@@ -235,7 +235,7 @@ Public Class PrintingBrick
       _gr.DrawString("M 1 : ", New RectangleF(0, Offset, _gr.ClientPageSize.Width, _gr.MeasureString("M 1: ").Height))
       Offset = Offset + _gr.MeasureString("M 1: ").Height
 
-      _lalo = CType(Offset, Single)
+      _lalo = Offset
    End Sub
 
 End Class

@@ -89,8 +89,7 @@ Partial Public Class MainForm
     Private Sub NumUp01_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumUp01.ValueChanged, NumUp02.ValueChanged, NumUp03.ValueChanged, NumUp04.ValueChanged, NumUp05.ValueChanged, NumUp06.ValueChanged, NumUp07.ValueChanged, NumUp08.ValueChanged, NumUp09.ValueChanged, NumUp10.ValueChanged, NumUp01.Leave, NumUp02.Leave, NumUp03.Leave, NumUp04.Leave, NumUp05.Leave, NumUp06.Leave, NumUp07.Leave, NumUp08.Leave, NumUp09.Leave, NumUp10.Leave
 
         Dim Verbinderanordnung(9) As Double
-        Dim NumUpPic As New NumericUpDown
-        NumUpPic = sender
+        Dim NumUpPic As NumericUpDown = sender
 
         If FlagInitialized = True Then
 

@@ -36,8 +36,7 @@ Partial Public Class MainForm
         Dim w_fin_perm_R(200) As Double
 
         ' sender is ComboBox_Durchbiegungsanteile; only its SelectedIndex is read below.
-        Dim ComboBoxDurchbiegung As New System.Windows.Forms.ComboBox
-        ComboBoxDurchbiegung = sender
+        Dim ComboBoxDurchbiegung As System.Windows.Forms.ComboBox = sender
 
         Durchbiegung.Stuetzweite = HbvTraeger.Stuetzweite
 

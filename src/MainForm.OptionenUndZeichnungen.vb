@@ -60,8 +60,7 @@ Partial Public Class MainForm
 
 #Region " CheckBox_Innenlager_CheckedChanged "
     Private Sub CheckBox_System_Innenlager1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_System_Innenlager1.CheckedChanged
-        Dim CheckBox As New CheckBox
-        CheckBox = CType(sender, CheckBox)
+        Dim CheckBox As CheckBox = CType(sender, CheckBox)
         Tbx_System_Innenlager1.Enabled = CheckBox.Checked
         ' Clearing the position to "0" keeps an old value from lingering in a support that no
         ' longer exists.
@@ -70,8 +69,7 @@ Partial Public Class MainForm
         PicBox_System.Refresh()
     End Sub
     Private Sub CheckBox_System_Innenlager2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_System_Innenlager2.CheckedChanged
-        Dim CheckBox As New CheckBox
-        CheckBox = CType(sender, CheckBox)
+        Dim CheckBox As CheckBox = CType(sender, CheckBox)
         Tbx_System_Innenlager2.Enabled = CheckBox.Checked
         If CheckBox.Checked = False Then Tbx_System_Innenlager2.Text = "0"
         HbvTraeger.InnenLager2.Lager_Existiert = CheckBox.Checked
@@ -82,8 +80,7 @@ Partial Public Class MainForm
 
 #Region " RadioBtn_System_Dippelbaum_CheckedChanged "
     Private Sub RadioBtn_System_Dippelbaum_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioBtn_System_Dippelbaum.CheckedChanged
-        Dim _RadioButton As New RadioButton
-        _RadioButton = CType(sender, RadioButton)
+        Dim _RadioButton As RadioButton = CType(sender, RadioButton)
         PicBox_System_DippelbaumNummer.Visible = _RadioButton.Checked
         PicBox_System_Dippelbaum.Visible = _RadioButton.Checked
         Tbx_System_Radius.Enabled = _RadioButton.Checked
