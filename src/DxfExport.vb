@@ -12,7 +12,6 @@ Public Class DxfExport
 
     'Creates a simple Verbinder-Cross-Section as DXF-File
     Public Sub ExportVerbinderQuerschnitt(ByVal HBV As HbvTraeger, ByVal fileName As String)
-        Try
             'Open New File
             Using sw As StreamWriter = New StreamWriter(fileName, False, System.Text.Encoding.ASCII)
             Dim dw As DxfWriter = New DxfWriter(sw)
@@ -271,10 +270,6 @@ Public Class DxfExport
             sw.Flush()
             sw.Close()
             End Using
-
-        Catch ex As Exception
-            Throw
-        End Try
 
     End Sub
 
