@@ -121,19 +121,18 @@ Public Class QuerschnittDippelDraw
             'Wenn die Breite des Balkens größer als 1000mm
             'Annahme: nur ein Packl zwischen 0 und 1000
             'Der Packel soll auf der Mitte des Stich zeichnet sein
-            HBV.Holzbalken.RadiusDippelbaum = HBV.Holzbalken.Balkenbreite
-
-            ' Reached when RadiusDippelbaum is not below Balkenbreite. The radius has just been
-            ' set to Balkenbreite in HBV itself, so the changed value outlasts this drawing. The
-            ' layout below is the same as in the other branch.
+            ' Reached when RadiusDippelbaum is not below Balkenbreite. A local radius of half the
+            ' beam width is used for drawing, and HBV keeps its own. The layout below is the same
+            ' as in the other branch.
+            Dim rDippel As Double = HBV.Holzbalken.Balkenbreite / 2
             posX = posX - CInt(zeichenFaktor * 0.5 * (Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite) * HBV.Holzbalken.Balkenbreite - 1000))
 
             For i As Integer = 1 To Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite)
                 'First Left
-                grafik.FillEllipse(BrushBalken, New RectangleF(posX, posY + CSng(zeichenFaktor * HBV.BetonPlatte.Plattendicke), 2 * CSng(zeichenFaktor * HBV.Holzbalken.RadiusDippelbaum), 2 * CSng(zeichenFaktor * HBV.Holzbalken.RadiusDippelbaum)))
-                grafik.FillEllipse(BrushBalken, New RectangleF(posX + CSng(zeichenFaktor * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum)), posY + CSng(zeichenFaktor * HBV.BetonPlatte.Plattendicke), 2 * CSng(zeichenFaktor * HBV.Holzbalken.RadiusDippelbaum), 2 * CSng(zeichenFaktor * HBV.Holzbalken.RadiusDippelbaum)))
-                grafik.FillRectangle(BrushBalken, New RectangleF(posX + CSng(zeichenFaktor * HBV.Holzbalken.RadiusDippelbaum), posY + CSng(zeichenFaktor * HBV.BetonPlatte.Plattendicke), CSng(zeichenFaktor * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum)), CSng(zeichenFaktor * HBV.Holzbalken.Balkenhoehe)))
-                grafik.FillRectangle(BrushBalken, New RectangleF(posX, posY + CSng(zeichenFaktor * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.RadiusDippelbaum)), CSng(zeichenFaktor * HBV.Holzbalken.Balkenbreite), CSng(zeichenFaktor * (HBV.Holzbalken.Balkenhoehe - HBV.Holzbalken.RadiusDippelbaum))))
+                grafik.FillEllipse(BrushBalken, New RectangleF(posX, posY + CSng(zeichenFaktor * HBV.BetonPlatte.Plattendicke), 2 * CSng(zeichenFaktor * rDippel), 2 * CSng(zeichenFaktor * rDippel)))
+                grafik.FillEllipse(BrushBalken, New RectangleF(posX + CSng(zeichenFaktor * (HBV.Holzbalken.Balkenbreite - 2 * rDippel)), posY + CSng(zeichenFaktor * HBV.BetonPlatte.Plattendicke), 2 * CSng(zeichenFaktor * rDippel), 2 * CSng(zeichenFaktor * rDippel)))
+                grafik.FillRectangle(BrushBalken, New RectangleF(posX + CSng(zeichenFaktor * rDippel), posY + CSng(zeichenFaktor * HBV.BetonPlatte.Plattendicke), CSng(zeichenFaktor * (HBV.Holzbalken.Balkenbreite - 2 * rDippel)), CSng(zeichenFaktor * HBV.Holzbalken.Balkenhoehe)))
+                grafik.FillRectangle(BrushBalken, New RectangleF(posX, posY + CSng(zeichenFaktor * (HBV.BetonPlatte.Plattendicke + rDippel)), CSng(zeichenFaktor * HBV.Holzbalken.Balkenbreite), CSng(zeichenFaktor * (HBV.Holzbalken.Balkenhoehe - rDippel))))
 
                 posX = posX + CInt(zeichenFaktor * HBV.Holzbalken.Balkenbreite)
             Next
