@@ -157,7 +157,7 @@ Public Class HbvTraeger
 
             'Order matters!
             If Me.InnenLager1.Lager_Existiert Then
-                ' zwei is filled only here and is read by the two-support branch below, so this
+                ' eins is filled only here and is read by the two-support branch below, so this
                 ' block must run first. Example: a 6000 mm span with a support at 2500 mm gives
                 ' max(2500, 3500) = 3500.
                 eins = Me.InnenLager1.LagerPosition
@@ -174,8 +174,8 @@ Public Class HbvTraeger
                 ElseIf Me.InnenLager1.Lager_Existiert = eineFlag Then
                     Dim sammelln(2) As Double
                     sammelln(0) = Me.InnenLager1.LagerPosition
-                    sammelln(1) = Me.InnenLager2.LagerPosition
-                    sammelln(2) = Me.Stuetzweite - zwei
+                    sammelln(1) = Me.InnenLager2.LagerPosition - eins
+                    sammelln(2) = Me.Stuetzweite - Me.InnenLager2.LagerPosition
                     eindeutig = Feldoperationen.Feldmaximum(sammelln)
                 End If
             End If
@@ -863,7 +863,7 @@ Public Class HbvTraeger
     Public ReadOnly Property Beschleunigung(ByVal Deckenbreite_m As Double, ByVal Daempfungsmasz As Double) As Double
         Get
             ' A damping ratio of 0 or a mass of 0 gives an infinite result.
-            Return ((56 / QuasistaendingeMasse) / Me.Deckenbreite_m) / (Me.Stuetzweite / 1000) / 0.912 / Daempfungsmasz
+            Return ((56 / QuasistaendingeMasse) / Deckenbreite_m) / (Me.Stuetzweite / 1000) / 0.912 / Daempfungsmasz
         End Get
     End Property
 
@@ -992,9 +992,9 @@ Public Class HbvTraeger
 #Region "Konstruktor"
     Public Sub New(ByVal Holzbalken As Holzbalken, Platte As Betonplatte, ByVal Stuetzweite As Integer)
 
-        ' Every new instance starts with a 6000 mm span and a 1000 mm axis spacing.
-        _Stuetzweite = 6000
-        _StuetzweiteF1 = 6000           'Randfelder werden aktuell
+        ' Every new instance starts with the given span and a 1000 mm axis spacing.
+        _Stuetzweite = Stuetzweite
+        _StuetzweiteF1 = Stuetzweite    'Randfelder werden aktuell
         _StuetzweiteF2 = 0F             'vorerst außer acht gelassen.
         _StuetzweiteF3 = 0F
 
