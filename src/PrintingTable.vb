@@ -89,8 +89,7 @@ Public Class PrintingTable
         y = (y + 12)
         Dim l As Integer
         Dim m As Integer
-        ' RowCount and StepRows default to 0. StepRows must be set to a positive value before
-        ' Print, because a For loop with Step 0 never ends.
+        ' RowCount defaults to 0 and StepRows to 1, so every row is drawn unless StepRows is set.
         For l = 0 To (Me._countrows - 1) Step Me._steprows
             For m = 0 To Me._datatable.Columns.Count - 1
                 tablerectangle = New RectangleF(x, y, CSng(Me.ColumnWidths.Item(Me._datatable.Columns(m).ColumnName)), CInt(graph.MeasureString(CStr(Me._datatable.Rows(l).Item(0))).Height + 1))
@@ -236,6 +235,6 @@ Public Class PrintingTable
     Private _ps As PrintingSystem
     Private _sf As StringFormat
     Private _standardcolwidth As Single
-    Private _steprows As Integer
+    Private _steprows As Integer = 1
     Private _tablehead As String
 End Class
