@@ -23,8 +23,9 @@ Public Class MomentenBox
 
     Private Sub PicBxMomente_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicBxMomente.Paint
         Try
-            ' A new bitmap is made on each paint. Grafik returns the one from the last paint, and
-            ' Nothing before the first paint.
+            ' A new bitmap is made on each paint, and the one before is released. Grafik returns
+            ' the one from the last paint, and Nothing before the first paint.
+            If bmp IsNot Nothing Then bmp.Dispose()
             bmp = New Bitmap(Me.PicBxMomente.Width, Me.PicBxMomente.Height)
             LblBezeichnung.BackColor = PicBxMomente.BackColor
             LblBezeichnung.Text = Me.caption

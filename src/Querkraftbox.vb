@@ -91,7 +91,9 @@ Public Class Querkraftbox
 #End Region
 
     Private Sub PicBx_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicBx.Paint
-        ' A new bitmap is made on every paint. Grafik returns the one from the last paint.
+        ' A new bitmap is made on every paint, and the one before is released. Grafik returns the
+        ' one from the last paint.
+        If bmp IsNot Nothing Then bmp.Dispose()
         bmp = New Bitmap(PicBx.Width, PicBx.Height)
         LblBezeichnung.Text = caption
         Dim g As Graphics = Graphics.FromImage(bmp) : g.Clear(Color.Transparent)

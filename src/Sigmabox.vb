@@ -152,11 +152,13 @@ Public Class Sigmabox
     End Property
 
     ''' <summary>
-    ''' Rebuilds bmp on every paint, so Grafik returns whatever was drawn last. Any exception, for
-    ''' example from an unset HbvSystem or a short array, is swallowed and nothing is shown.
+    ''' Rebuilds bmp on every paint, releasing the one before, so Grafik returns whatever was drawn
+    ''' last. Any exception, for example from an unset HbvSystem or a short array, is swallowed and
+    ''' nothing is shown.
     ''' </summary>
     Private Sub PicBx_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicBx.Paint
         Try
+            If bmp IsNot Nothing Then bmp.Dispose()
             bmp = New Bitmap(PicBx.Width, PicBx.Height)
             LblBezeichnung.Text = Caption
             LblBezeichnung.BackColor = PicBx.BackColor
