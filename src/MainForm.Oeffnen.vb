@@ -139,7 +139,8 @@ Partial Public Class MainForm
                 ' languages, so the index is looked up below. Newer files store the index itself,
                 ' which is passed straight to the constructors.
                 If ds.Tables("metadata").Rows(0)("version").ToString < "5.1.7 © 2013-07-05" Then
-                    ' Any bad row ends the loop. Rows read before it stay in Lastfaelle.
+                    ' Any bad row ends the loop with a message. Rows read before it stay in
+                    ' Lastfaelle.
                     Try
                         For Each row As DataRow In ds.Tables("loadingcase").Rows
 
@@ -211,6 +212,7 @@ Partial Public Class MainForm
 
                         Next
                     Catch
+                        MsgBox(Sprache.EM_LoadingFileFailed)
                     End Try
 
                 Else
@@ -262,6 +264,7 @@ Partial Public Class MainForm
 
                         Next
                     Catch
+                        MsgBox(Sprache.EM_LoadingFileFailed)
                     End Try
 
                 End If
