@@ -499,6 +499,11 @@ Public Class ProgrammTests
         Assert.Equal(2.5F, F.HbvTraeger.Lastfaelle(1).Betrag)
         Assert.Equal("2.5", F.DataGridView_Belastung.Rows(1).Cells(2).Value)
         Assert.Equal("55", F.Tbx_Schall_Ln_w.Text)
+        ' Eine Lastzeile, die sich nicht lesen lässt, meldet das Programm.
+        File.WriteAllText(Datei, File.ReadAllText(Datei).Replace("<betrag>2.5</betrag>", "<betrag>x</betrag>"))
+        Dim Text As String = Nothing
+        Assert.Equal(1, P.Quittiert(Sub() F.MenuItem_open.PerformClick(), Sub(Dlg) Text = Programm.Meldungstext(Dlg)))
+        Assert.Equal(F.Sprache.EM_LoadingFileFailed, Text)
         File.Delete(Datei)
     End Sub
 
@@ -659,6 +664,10 @@ Public Class ProgrammTests
         Assert.True(P.Eingeben(F.Tbx_System_Radius, "5"))
         ' 12/22 mit r = 50 mm: Rechteck b·(h − r), darüber (b − 2r)·r und der Halbkreis π·r²/2
         Assert.Equal(120 * 170 + 20 * 50 + Math.PI * 50 ^ 2 / 2, F.HbvTraeger.Holzbalken.Balkenflaeche, 6)
+        ' Ein Radius über der Breite wird mit b/2 gezeichnet; der Träger behält den eingegebenen.
+        Assert.True(P.Eingeben(F.Tbx_System_Radius, "15"))
+        Zeichnen(F.PicBox_SystemQuerschnitt)
+        Assert.Equal(150.0, F.HbvTraeger.Holzbalken.RadiusDippelbaum)
         F.RadioBtn_System_Rechteckquerschnitt.Checked = True
         Assert.True(P.Eingeben(F.Tbx_System_Radius, "8"))
         Assert.Equal(120.0 * 220, F.HbvTraeger.Holzbalken.Balkenflaeche)
